@@ -1,4 +1,4 @@
-Imports System.Data.SqlClient
+﻿Imports System.Data.SqlClient
 Imports System.Net
 Imports System.Text.RegularExpressions
 Module Common
@@ -50,6 +50,11 @@ Module Common
     ''' Selects the branch used in CheckJobStatus.
     ''' </summary>
     Public iLanguage As Int32 = 1
+    Public Enum language
+        English = 1
+        Chinese = 2
+        ChineseTraditional = 3
+    End Enum
     Public sSearchCode As String = ""
     Public sSearchItem As String = ""
     Public iLanguageCode As Int16 = 0

@@ -14,7 +14,7 @@ Public Class frmAdhoc
     Private Sub ApplyLanguage()
         Try
 
-            If iLanguage = gLanguage.iCHN Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "特设消息"
                 TabPage1.Text = "编写及发送消息"
                 TabPage2.Text = "查询消息状态"
@@ -74,7 +74,7 @@ Public Class frmAdhoc
                 lblQCnt.Text = "记录总数"
 
 
-            ElseIf iLanguage = gLanguage.iTW Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "特設訊息"
                 TabPage1.Text = "撰寫及傳送訊息"
                 TabPage2.Text = "查詢訊息狀態"
@@ -338,7 +338,7 @@ Public Class frmAdhoc
             End If
 
             sSql &= " order by AdhocID desc"
-            If iLanguage = gLanguage.iCHN Then lblUpdated.Text = "最后更新：" & Now() Else If iLanguage = gLanguage.iTW Then lblUpdated.Text = "最後更新：" & Now() Else lblUpdated.Text = "Last updated on :" & Now()
+            If iLanguage = language.Chinese Then lblUpdated.Text = "最后更新：" & Now() Else If iLanguage = language.ChineseTraditional Then lblUpdated.Text = "最後更新：" & Now() Else lblUpdated.Text = "Last updated on :" & Now()
             lstAdhocMsg.Items.Clear()
             If ExecRS(sSql, rs) Then
 
@@ -400,7 +400,7 @@ Public Class frmAdhoc
                 End If
                 rs = Nothing
             Else
-                If iLanguage = gLanguage.iCHN Then MsgBox(Search & " 没有在数据库中找到！！！！") Else If iLanguage = gLanguage.iTW Then MsgBox(Search & " 沒有在資料庫中找到！！！！") Else MsgBox(Search & " Not found in the database!!!!")
+                If iLanguage = language.Chinese Then MsgBox(Search & " 没有在数据库中找到！！！！") Else If iLanguage = language.ChineseTraditional Then MsgBox(Search & " 沒有在資料庫中找到！！！！") Else MsgBox(Search & " Not found in the database!!!!")
                 lstGroupUsers.Items.Clear()
                 txtMessage.Text = "From: " + g_UserID + "--> "
             End If
@@ -843,7 +843,7 @@ Public Class frmAdhoc
         For i As Integer = 0 To lstGroupUsers.Items.Count - 1
             If lstGroupUsers.Items(i).Checked = True Then iCnt = iCnt + 1
         Next
-        If iLanguage = gLanguage.iCHN Then lblSelected.Text = "已选择：" & iCnt Else If iLanguage = gLanguage.iTW Then lblSelected.Text = "已選擇：" & iCnt Else lblSelected.Text = "Selected : " & iCnt
+        If iLanguage = language.Chinese Then lblSelected.Text = "已选择：" & iCnt Else If iLanguage = language.ChineseTraditional Then lblSelected.Text = "已選擇：" & iCnt Else lblSelected.Text = "Selected : " & iCnt
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click

@@ -2,7 +2,7 @@ Public Class frmAdhocSpeedDial
     Dim m_SortingColumn As ColumnHeader
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = enuLanguage.Chinese Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "特设快捷键"
                 GroupBox1.Text = "明细"
                 Label1.Text = "代码"
@@ -17,7 +17,7 @@ Public Class frmAdhocSpeedDial
                 cmdDelete.Text = "删除"
                 cmdUpdate.Text = "更新"
                 cmdPrint.Text = "打印"
-            ElseIf iLanguage = enuLanguage.TradChinese Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "特設快捷鍵"
                 GroupBox1.Text = "詳細資料"
                 Label1.Text = "編號"

@@ -47,7 +47,7 @@ Public Class frmChangePassword
             If iOldPassword = False Then
                 strSQL = "update tbSecurityUser set sUserpassword='" & SqlText(txtNewPW.Text) & "' where sUserid ='" & SqlText(g_UserID) & "'"
             Else
-                strSQL = "update tbSecurityUser set sUserpassword='" & SqlText(Encrypt(txtNewPW.Text, "vms123" & g_UserID.ToLower)) & "' where sUserid ='" & SqlText(g_UserID) & "'"
+                strSQL = "update tbSecurityUser set sUserpassword='" & SqlText(Crypto.Encrypt(txtNewPW.Text, "vms123" & g_UserID.ToLower)) & "' where sUserid ='" & SqlText(g_UserID) & "'"
             End If
             ExecQuery(strSQL, msg)
             ChangePassword = True
@@ -63,7 +63,7 @@ Public Class frmChangePassword
             If iOldPassword = False Then
                 strSQL = "select count(*) from tbSecurityUser where suserid ='" & SqlText(g_UserID) & "' and sUserpassword = '" & SqlText(txtExistingPW.Text) & "'"
             Else
-                strSQL = "select count(*) from tbSecurityUser where suserid ='" & SqlText(g_UserID) & "' and sUserpassword = '" & SqlText(Encrypt(txtExistingPW.Text, "vms123" & g_UserID.ToLower)) & "'"
+                strSQL = "select count(*) from tbSecurityUser where suserid ='" & SqlText(g_UserID) & "' and sUserpassword = '" & SqlText(Crypto.Encrypt(txtExistingPW.Text, "vms123" & g_UserID.ToLower)) & "'"
             End If
 
             ExecRS(strSQL, rs)

@@ -176,7 +176,7 @@ Public Class frmLogin
             Else
                 If UCase(txtUserID.Text) = "VENDOR" Then
                     params.Add(txtUserID.Text)
-                    params.Add(Crypto.Encrypt(txtPassword.Text, "PASSWORD_KEY_PLACEHOLDER" & txtUserID.Text.ToLower))
+                    params.Add(Crypto.Encrypt(txtPassword.Text, "vms123" & txtUserID.Text.ToLower))
                     params.Add(Common.sMyIPAddress)
 
                     xml = Common.GenerateXml(params, "Login")
@@ -185,14 +185,14 @@ Public Class frmLogin
                 End If
 
 
-                sSqlStmt = "select * from tbSecurityUser where sUserId = '" & Replace(txtUserID.Text, "'", "''") & "' and sUserPassword = '" & Replace(Crypto.Encrypt(txtPassword.Text, "PASSWORD_KEY_PLACEHOLDER" & txtUserID.Text.ToLower), "'", "''") & "'"
+                sSqlStmt = "select * from tbSecurityUser where sUserId = '" & Replace(txtUserID.Text, "'", "''") & "' and sUserPassword = '" & Replace(Crypto.Encrypt(txtPassword.Text, "vms123" & txtUserID.Text.ToLower), "'", "''") & "'"
                 Common.DisplayMessage("UserLogin:" & txtUserID.Text, "")
                 If Common.ExecRS(sSqlStmt, rs) Then
                     If Not rs.EOF Then
                         Common.g_UserID = txtUserID.Text
                         Common.DisplayMessage("Login As :" & Common.g_UserID, "")
                         params.Add(txtUserID.Text)
-                        params.Add(Crypto.Encrypt(txtPassword.Text, "PASSWORD_KEY_PLACEHOLDER" & txtUserID.Text.ToLower))
+                        params.Add(Crypto.Encrypt(txtPassword.Text, "vms123" & txtUserID.Text.ToLower))
                         params.Add(Common.sMyIPAddress)
                         xml = Common.GenerateXml(params, "Login")
                         Me.send(xml)

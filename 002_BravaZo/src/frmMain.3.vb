@@ -147,13 +147,13 @@ Partial Public Class frmMain
             res = ExecRS(sSQL, recTemp)
             If res Then
                 If Not recTemp.EOF Then
-                    iSmartoneApp = recTemp.Fields(0).Value.Trim
+                    iGallazoApp = recTemp.Fields(0).Value.Trim
                     recTemp.Close()
                 End If
                 recTemp = Nothing
             Else
                 DisplayMessage("SmartoneApp not defined in tbCCSsetting!", "Err")
-                iSmartoneApp = 0
+                iGallazoApp = 0
                 Dim sSQL2 As String = "insert into tbCCSsetting(setting_name,setting_value) VALUES('SmartoneApp','0')"
                 ExecQuery(sSQL2, "")
             End If

@@ -1,4 +1,4 @@
-Imports System.Runtime.InteropServices
+﻿Imports System.Runtime.InteropServices
 Imports System.ComponentModel
 Imports System.Drawing.Imaging
 Imports CrystalDecisions
@@ -102,13 +102,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
-        Dim frmOpen = (From fr In Application.OpenForms.OfType(Of frmQuery) Select fr).Any
+        Dim frmOpen = (From fr In Application.OpenForms.OfType(Of frmJobView) Select fr).Any
         ' The toolbar button and QueryToolStripMenuItem open the same form, but this path sets no
         ' wait cursor.
         If frmOpen = True Then
-            frmQuery.Close()
+            frmJobView.Close()
         End If
-        frmQuery.Show()
+        frmJobView.Show()
     End Sub
 
     Private Sub AdhocMessagingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdhocMessagingToolStripMenuItem.Click
@@ -249,12 +249,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub QueryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueryToolStripMenuItem.Click
-        Dim frmOpen = (From fr In Application.OpenForms.OfType(Of frmQuery) Select fr).Any
+        Dim frmOpen = (From fr In Application.OpenForms.OfType(Of frmJobView) Select fr).Any
         If frmOpen = True Then
-            frmQuery.Close()
+            frmJobView.Close()
         End If
         Me.Cursor = Cursors.WaitCursor
-        frmQuery.Show()
+        frmJobView.Show()
         Me.Cursor = Cursors.Default
     End Sub
 

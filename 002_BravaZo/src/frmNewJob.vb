@@ -401,7 +401,7 @@ Public Class frmNewJob
                     End If
 
                 End If
-                If iSmartoneApp = 1 Then
+                If iGallazoApp = 1 Then
                     ' Update concierge stock if the job code is a concierge item
                     If RecExist("sJobCode", "tbConcierge", "sJobCode='" & SqlText(sJobCode) & "'") Then
 

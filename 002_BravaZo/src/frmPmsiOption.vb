@@ -5,7 +5,7 @@ Public Class frmPmsiOption
     ''' </summary>
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = Common.language.chinese Then
+            If iLanguage = Common.language.Chinese Then
                 Me.Text = "PMSi选项"
                 GroupBox1.Text = "发送入住或退房"
                 GroupBox2.Text = "PMSi按房间分配"
@@ -22,7 +22,7 @@ Public Class frmPmsiOption
                 Label4.Text = "VIP代码"
                 Label5.Text = "退房通知"
                 Button1.Text = "储存"
-            ElseIf iLanguage = Common.language.chineseTraditional Then
+            ElseIf iLanguage = Common.language.ChineseTraditional Then
                 Me.Text = "PMSi選項"
                 GroupBox1.Text = "傳送入住或退房"
                 GroupBox2.Text = "PMSi依房間分配"

@@ -33,7 +33,7 @@ Public Class frmRoomList
     Private Sub ApplyLanguage()
         Try
             ' Any other language keeps the English labels from the designer.
-            If Common.iLanguage = enumLanguage.Chinese Then
+            If Common.iLanguage = language.Chinese Then
                 Me.Text = "房间列表"
                 ListView1.Columns(2).Text = "物业"
                 ListView1.Columns(3).Text = "房间号码"
@@ -45,7 +45,7 @@ Public Class frmRoomList
                 ListView1.Columns(9).Text = "VIP"
                 ListView1.Columns(10).Text = "语言"
 
-            ElseIf Common.iLanguage = enumLanguage.TradChinese Then
+            ElseIf Common.iLanguage = language.ChineseTraditional Then
                 Me.Text = "房間清單"
                 ListView1.Columns(2).Text = "物業"
                 ListView1.Columns(3).Text = "房間號碼"

@@ -1,0 +1,3 @@
+Public Class frmCallPath
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmLostAndFound
+    Inherits System.Windows.Forms.Form
+End Class

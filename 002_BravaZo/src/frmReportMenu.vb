@@ -1,0 +1,3 @@
+Public Class frmReportMenu
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmViewMessage
+    Inherits frmCourtesy
+End Class
