@@ -78,7 +78,7 @@ Public Class Form1
             _Downloader.DownloadFileWithProgress(sUrl, sFileSavePath)
 
             Dim sFileInfo As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(sFileSavePath)
-            txtAction.Text += "File Size : " & sFileInfo.Length + vbCrLf
+            txtAction.Text += "File Size : " & sFileInfo.Length & vbCrLf
 
             If sFileInfo.Length = 0 Then
                 txtAction.Text += "Download File failed!" + vbCrLf
@@ -220,7 +220,7 @@ Public Class Form1
 
         ConnectDB = False
         Try
-            ConnStr = "Provider=MSDASQL;DSN=CallCenter;UID=sa; PWD=<password>;"
+            ConnStr = "Provider=MSDASQL;DSN=CallCenter;UID=sa; PWD=YOUR_DB_PASSWORD;"
 
             If g_Connection IsNot Nothing Then
                 g_Connection.Close()

@@ -70,7 +70,7 @@ Namespace ADODB
             b.Database = CStr(key.GetValue("Database", ""))
             b.UserID = If(parts.ContainsKey("UID"), parts("UID"), "")
             b.Password = If(parts.ContainsKey("PWD"), parts("PWD"), "")
-            b.SslMode = MySqlSslMode.None
+            b.SslMode = MySqlSslMode.Disabled
             b.AllowUserVariables = True
             b.CharacterSet = "utf8mb4"
             b.ConvertZeroDateTime = True
