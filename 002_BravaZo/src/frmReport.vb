@@ -83,8 +83,8 @@ Public Class frmReport
                     Dim myDiscreteValue As ParameterDiscreteValue
 
                     myFields = oRpt.DataDefinition.ParameterFields
-                    ' Fills parameter fields 1 to 5 from GetJobParameters(1) to (5). Entry 5 is
-                    ' also the followup subreport's formula.
+                    ' Fills parameter fields 1 to 5 from GetJobParameters(1) to (5). Entry 6 is
+                    ' the followup subreport's formula.
                     For iCount As Integer = 1 To 5
                         myField = myFields(iCount)
                         myValues = myField.CurrentValues
@@ -94,7 +94,7 @@ Public Class frmReport
                         myField.ApplyCurrentValues(myValues)
                     Next
 
-                    oRpt.OpenSubreport("followup").RecordSelectionFormula = GetJobParameters(5)
+                    oRpt.OpenSubreport("followup").RecordSelectionFormula = GetJobParameters(6)
                 End If
 
 
