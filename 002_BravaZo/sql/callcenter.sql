@@ -9,7 +9,6 @@ CREATE FUNCTION LEN(s LONGTEXT) RETURNS INT DETERMINISTIC SQL SECURITY INVOKER
 
 -- 1. Settings, security, log
 CREATE TABLE tbCCSsetting (setting_id INT AUTO_INCREMENT PRIMARY KEY, setting_name VARCHAR(100), setting_value VARCHAR(500));
-CREATE TABLE tbVELRANEXSetting (setting_id INT AUTO_INCREMENT PRIMARY KEY, setting_name VARCHAR(100), setting_value VARCHAR(500));
 CREATE TABLE tbSecurityUser (sUserId VARCHAR(50) PRIMARY KEY, sUserName VARCHAR(100), sUserPassword VARCHAR(50),
   UserGroupId INT, sDept VARCHAR(50), sShowAddedBy CHAR(1), sShowByType CHAR(1),
   JobType1 INT, JobType2 INT, JobType3 INT, JobType4 INT, JobType5 INT, JobType6 INT, JobType7 INT, JobType8 INT, JobType9 INT,

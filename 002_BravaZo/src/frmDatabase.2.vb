@@ -473,7 +473,8 @@ Partial Public Class frmDatabase
             If Not ExecQuery(sqlstr, strWhere) Then
                 DisplayMessage(Me.Name & " Update : " & sqlstr, "Err")
             End If
-            sqlstr = "Delete from Room Where RoomNo = '" & Replace(lblIDLocation.Text, "'", "''") & "'"
+            ' The location's Room row has the LocationID as RoomNo: the one of the row picked in the list.
+            sqlstr = "Delete from Room Where RoomNo = '" & Replace(lstLocation.FocusedItem.SubItems(1).Text.Trim(), "'", "''") & "'"
             If Not ExecQuery(sqlstr, strWhere) Then
                 DisplayMessage(Me.Name & " Update : " & sqlstr, "Err")
             End If

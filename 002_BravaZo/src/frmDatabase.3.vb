@@ -7,7 +7,7 @@ Imports CrystalDecisions.Shared
 Partial Public Class frmDatabase
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button15_Click(sender As Object, e As EventArgs) 'Delete Setting
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click 'Delete Setting
         Dim ssql As String = ""
         Dim whereclause As String = ""
         Dim sErrorMsg As String = ""
@@ -24,15 +24,15 @@ Partial Public Class frmDatabase
                 i += 1
             Next
             whereclause += ")"
-            ssql = "delete from tbVELRANEXSetting where " & whereclause
+            ssql = "delete from tbCCSsetting where " & whereclause
 
             If Not ExecQuery(ssql, sErrorMsg) Then
-                DisplayMessage("tbVELRANEXSetting Delete function : " & sErrorMsg, "")
+                DisplayMessage("tbCCSsetting Delete function : " & sErrorMsg, "")
             Else
                 cboSettingName.Text = ""
                 txtValue.Text = ""
             End If
-            DisplayMessage("tbVELRANEXSetting Deleted " & ssql, "")
+            DisplayMessage("tbCCSsetting Deleted " & ssql, "")
             ' Reloads the list so the removed rows disappear from the view.
             ReloadSetting("")
 
@@ -42,7 +42,7 @@ Partial Public Class frmDatabase
 
     End Sub
 
-    Private Sub Button10_Click(sender As Object, e As EventArgs) 'Print Room
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click 'Print Room
         Try
             Cursor = Cursors.WaitCursor
             sReportName = "Room.rpt"
@@ -67,7 +67,7 @@ Partial Public Class frmDatabase
         End Try
     End Sub
 
-    Private Sub Button14_Click(sender As Object, e As EventArgs)
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         Try
             Cursor = Cursors.WaitCursor
             sReportName = "Location.rpt"
@@ -91,11 +91,11 @@ Partial Public Class frmDatabase
     End Sub
 
 
-    Private Sub TabPage4_Click(sender As Object, e As EventArgs)
+    Private Sub TabPage4_Click(sender As Object, e As EventArgs) Handles TabPage4.Click
 
     End Sub
 
-    Private Sub lstSlipPrinter_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lstSlipPrinter_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstSlipPrinter.SelectedIndexChanged
         Dim i As Integer
 
         Try
@@ -117,7 +117,7 @@ Partial Public Class frmDatabase
         End Try
     End Sub
 
-    Private Sub lstSlipPrinter_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs)
+    Private Sub lstSlipPrinter_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles lstSlipPrinter.ColumnClick
         Try
             Dim new_sorting_column As ColumnHeader = lstSlipPrinter.Columns(e.Column)
 
@@ -161,7 +161,7 @@ Partial Public Class frmDatabase
     End Sub
 
 
-    Private Sub Button20_Click(sender As Object, e As EventArgs) 'Add PrintSlip
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click 'Add PrintSlip
         Try
             Dim rstSetting As ADODB.Recordset = New ADODB.Recordset
             Dim str As String
@@ -193,7 +193,7 @@ Partial Public Class frmDatabase
         End Try
     End Sub
 
-    Private Sub Button18_Click(sender As Object, e As EventArgs) 'Update PrintSlip
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click 'Update PrintSlip
         Try
             Dim rstSetting As ADODB.Recordset = New ADODB.Recordset
             Dim str As String
@@ -216,7 +216,7 @@ Partial Public Class frmDatabase
         End Try
     End Sub
 
-    Private Sub Button19_Click(sender As Object, e As EventArgs) 'Delete PrinterSlip
+    Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click 'Delete PrinterSlip
         Dim ssql As String = ""
         Dim whereclause As String = ""
         Dim sErrorMsg As String = ""
@@ -250,15 +250,15 @@ Partial Public Class frmDatabase
 
     End Sub
 
-    Private Sub TabPage3_Click(sender As Object, e As EventArgs)
+    Private Sub TabPage3_Click(sender As Object, e As EventArgs) Handles TabPage3.Click
 
     End Sub
 
-    Private Sub txtCredit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtCredit_TextChanged(sender As Object, e As EventArgs) Handles txtCredit.TextChanged
 
     End Sub
 
-    Private Sub txtCredit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCredit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCredit.KeyPress
         ' Backspace always passes. Every other key is swallowed unless it is a digit.
         If Not e.KeyChar = ChrW(Keys.Back) Then
             e.Handled = Not Char.IsDigit(e.KeyChar)
@@ -284,7 +284,7 @@ Partial Public Class frmDatabase
         End Try
     End Sub
 
-    Private Sub TabPage5_Click(sender As Object, e As EventArgs)
+    Private Sub TabPage5_Click(sender As Object, e As EventArgs) Handles TabPage5.Click
 
     End Sub
 End Class

@@ -127,7 +127,7 @@ Partial Public Class frmDatabase
             DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
         End Try
     End Sub
-    Private Sub frmDatabase_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmDatabase_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim sSql As String
         Dim RS As ADODB.Recordset
 
@@ -436,7 +436,7 @@ Partial Public Class frmDatabase
             Call DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
         End Try
     End Sub
-    Private Sub lstJobType_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lstJobType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstJobType.SelectedIndexChanged
         Dim i As Integer
         Try
             ' The row is taken from FocusedItem, not SelectedItems. If no item has focus, this
@@ -451,7 +451,7 @@ Partial Public Class frmDatabase
             Call DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
         End Try
     End Sub
-    Private Sub lstJobType_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub lstJobType_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstJobType.ColumnClick
         Dim new_sorting_column As ColumnHeader
 
         Try
@@ -491,7 +491,7 @@ Partial Public Class frmDatabase
         End Try
     End Sub
 
-    Private Sub Button8_Click(sender As Object, e As EventArgs)
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         Dim RS As ADODB.Recordset
         Dim sSql As String
         Dim sConString As String
@@ -520,7 +520,7 @@ Partial Public Class frmDatabase
             Call DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
         End Try
     End Sub
-    Private Sub Button7_Click(sender As Object, e As EventArgs)
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Dim RS As ADODB.Recordset
         Dim sSql As String
         Dim sConString As String
@@ -543,7 +543,7 @@ Partial Public Class frmDatabase
             Call DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
         End Try
     End Sub
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         Dim sSql As String
         Dim sCriteria As String
         Dim sConnectionString As String
