@@ -462,7 +462,7 @@ Partial Class frmJobView
         Me.ClientSize = New System.Drawing.Size(1207, 664)
         Me.Controls.Add(Me.SplitContainer1)
         Me.Name = "frmJobView"
-        Me.Text = "frmJobView"
+        Me.Text = "Query"
         Me.SplitContainer1.Panel1.ResumeLayout(False)
         Me.SplitContainer1.Panel2.ResumeLayout(False)
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()

@@ -1,3 +1,117 @@
+''' <summary>
+''' Lost-and-found items in tbLostAndFound: record, list, update, delete, and print the chosen item
+''' through frmReport (LostAndFound.rpt).
+''' </summary>
 Public Class frmLostAndFound
-    Inherits System.Windows.Forms.Form
+    Private Function SqlText(ByVal sValue As String) As String
+        Return Replace(sValue, "'", "''")
+    End Function
+
+    Private Sub frmLostAndFound_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ReloadItem()
+    End Sub
+
+    Private Sub ReloadItem()
+        Dim rs As New ADODB.Recordset
+        Try
+            lstItem.Items.Clear()
+            ' Fields line up with the columns after Idx: ID, Date Found, Location, Description,
+            ' Found By, Remarks.
+            If ExecRS("select ID, dtFound, sLocation, sDescription, sFoundBy, sRemarks from tbLostAndFound order by dtFound desc, ID desc", rs) Then
+                PortToListViewNew(lstItem, rs, True, 0)
+                rs.Close()
+            End If
+        Catch ex As Exception
+            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+        End Try
+    End Sub
+
+    Private Sub lstItem_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstItem.SelectedIndexChanged
+        Try
+            If lstItem.SelectedItems.Count = 0 Then Exit Sub
+            With lstItem.SelectedItems(0)
+                lblID.Text = .SubItems(1).Text
+                DTFound.Value = CDate(.SubItems(2).Text)
+                txtLocation.Text = .SubItems(3).Text
+                txtDescription.Text = .SubItems(4).Text
+                txtFoundBy.Text = .SubItems(5).Text
+                txtRemarks.Text = .SubItems(6).Text
+            End With
+        Catch ex As Exception
+            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+        End Try
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim sSQL As String
+        Try
+            sSQL = "insert into tbLostAndFound (dtFound, sLocation, sDescription, sFoundBy, sRemarks) VALUES ('" & DTFound.Value.ToString("yyyy-MM-dd HH:mm:ss") & "',N'" &
+                SqlText(Trim(txtLocation.Text)) & "',N'" & SqlText(Trim(txtDescription.Text)) & "',N'" & SqlText(Trim(txtFoundBy.Text)) & "',N'" & SqlText(Trim(txtRemarks.Text)) & "')"
+            If ExecQuery(sSQL, "") = False Then
+                DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+            End If
+            DisplayMessage("Lost and found added: " & Trim(txtDescription.Text), "")
+            ReloadItem()
+        Catch ex As Exception
+            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+        End Try
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Dim sSQL As String
+        Try
+            ' lblID holds the key of the last item picked. Until one is picked it reads "ID", so
+            ' CLng throws and the Catch reports it with nothing written.
+            sSQL = "update tbLostAndFound set dtFound = '" & DTFound.Value.ToString("yyyy-MM-dd HH:mm:ss") & "', sLocation = N'" & SqlText(Trim(txtLocation.Text)) &
+                "', sDescription = N'" & SqlText(Trim(txtDescription.Text)) & "', sFoundBy = N'" & SqlText(Trim(txtFoundBy.Text)) & "', sRemarks = N'" & SqlText(Trim(txtRemarks.Text)) &
+                "' where ID = " & CLng(lblID.Text)
+            If ExecQuery(sSQL, "") = False Then
+                DisplayMessage(Me.Name & " Update : " & sSQL, "Err")
+            End If
+            DisplayMessage("Lost and found updated: " & lblID.Text, "")
+            ReloadItem()
+        Catch ex As Exception
+            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+        End Try
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        Dim sSQL As String
+        Try
+            If lstItem.SelectedItems.Count = 0 Then Exit Sub
+            sSQL = "delete from tbLostAndFound where ID in (" & String.Join(",", lstItem.SelectedItems.Cast(Of ListViewItem).Select(Function(i) CLng(i.SubItems(1).Text))) & ")"
+            If ExecQuery(sSQL, "") = False Then
+                DisplayMessage(Me.Name & " Delete : " & sSQL, "Err")
+            End If
+            DisplayMessage("Lost and found deleted " & sSQL, "")
+            ReloadItem()
+        Catch ex As Exception
+            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+        End Try
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        Dim oForm As frmReport
+        Try
+            If lstItem.SelectedItems.Count = 0 Then Exit Sub
+            ' frmReport reads these through Common: the selection formula and title, and the
+            ' chosen item's ID, date, location, description, finder and remarks as report fields
+            ' 1 to 6.
+            sReportName = "LostAndFound.rpt"
+            GetParameters = New List(Of String)
+            GetParameters.Add("{tbLostAndFound.ID} = " & lstItem.SelectedItems(0).SubItems(1).Text)
+            GetParameters.Add("Lost And Found")
+            GetJobParameters = New List(Of String)
+            For i As Integer = 1 To 6
+                GetJobParameters.Add(lstItem.SelectedItems(0).SubItems(i).Text)
+            Next
+            oForm = Application.OpenForms.OfType(Of frmReport).FirstOrDefault
+            If oForm IsNot Nothing Then oForm.Close()
+            Dim frm As New frmReport
+            frm.Show()
+            DisplayMessage("Lost and found printed", "")
+        Catch ex As Exception
+            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+        End Try
+    End Sub
 End Class
