@@ -36,8 +36,16 @@ Namespace ADODB
         adModeReadWrite = 3
     End Enum
 
-    ''' <summary>Declared by the program, never used.</summary>
+    ''' <summary>A statement with ? placeholders, run with the values handed to Execute.</summary>
     Public Class Command
+        Public Property ActiveConnection As Connection
+        Public Property CommandText As String
+
+        Public Function Execute(Optional ByRef RecordsAffected As Object = Nothing, Optional Parameters As Object = Nothing) As Recordset
+            Dim rs As New Recordset
+            rs.Open(CommandText, ActiveConnection, values:=CType(Parameters, Object()))
+            Return rs
+        End Function
     End Class
 
     Public Class Connection
@@ -170,13 +178,26 @@ Namespace ADODB
         Public Property State As ObjectStateEnum
 
         ''' <summary>Runs the statement; a statement that returns rows leaves the recordset open on its first row.</summary>
-        Public Sub Open(Source As Object, ActiveConnection As Object, Optional CursorType As CursorTypeEnum = CursorTypeEnum.adOpenForwardOnly, Optional LockType As LockTypeEnum = LockTypeEnum.adLockReadOnly)
+        Public Sub Open(Source As Object, ActiveConnection As Object, Optional CursorType As CursorTypeEnum = CursorTypeEnum.adOpenForwardOnly, Optional LockType As LockTypeEnum = LockTypeEnum.adLockReadOnly, Optional values As Object() = Nothing)
             Dim conn As Connection = TryCast(ActiveConnection, Connection)
             If conn Is Nothing OrElse conn.Db Is Nothing Then Throw New COMException("Operation is not allowed when the object is closed.", &H800A0E78)
             If State = ObjectStateEnum.adStateOpen Then Throw New COMException("Operation is not allowed when the object is open.", &H800A0E79)
             rows.Clear() : Fields.List.Clear() : pos = 0
             Try
-                Using cmd As New MySqlCommand(Connection.Rewrite(CStr(Source)), conn.Db)
+                Dim sql As String = Connection.Rewrite(CStr(Source))
+                Using cmd As New MySqlCommand("", conn.Db)
+                    If values IsNot Nothing Then   ' each ? outside a string literal takes the next value
+                        Dim seg() As String = sql.Split("'"c), n As Integer = 0
+                        For i As Integer = 0 To seg.Length - 1 Step 2
+                            seg(i) = Regex.Replace(seg(i), "\?", Function(m)
+                                                                    cmd.Parameters.AddWithValue("@p" & n, values(n))
+                                                                    n += 1
+                                                                    Return "@p" & (n - 1)
+                                                                End Function)
+                        Next
+                        sql = String.Join("'", seg)
+                    End If
+                    cmd.CommandText = sql
                     Using r As MySqlDataReader = cmd.ExecuteReader()
                         Do
                             If r.FieldCount > 0 Then
@@ -184,15 +205,15 @@ Namespace ADODB
                                     Fields.List.Add(New Field(Me, i, r.GetName(i)))
                                 Next
                                 While r.Read()
-                                    Dim values(r.FieldCount - 1) As Object
+                                    Dim row(r.FieldCount - 1) As Object
                                     For i As Integer = 0 To r.FieldCount - 1
                                         Try
-                                            values(i) = r.GetValue(i)
+                                            row(i) = r.GetValue(i)
                                         Catch ex As MySql.Data.Types.MySqlConversionException
-                                            values(i) = DBNull.Value
+                                            row(i) = DBNull.Value
                                         End Try
                                     Next
-                                    rows.Add(values)
+                                    rows.Add(row)
                                 End While
                                 State = ObjectStateEnum.adStateOpen
                                 Exit Do
