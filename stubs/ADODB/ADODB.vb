@@ -198,6 +198,7 @@ Namespace ADODB
                         sql = String.Join("'", seg)
                     End If
                     cmd.CommandText = sql
+                    If values IsNot Nothing Then cmd.Prepare()   ' sent apart from the text: the client would escape with \, which NO_BACKSLASH_ESCAPES does not read
                     Using r As MySqlDataReader = cmd.ExecuteReader()
                         Do
                             If r.FieldCount > 0 Then
