@@ -3,8 +3,15 @@
 ''' tbCallPath has no key column, so a level row is found by all five of its values.
 ''' </summary>
 Public Class frmCallPath
-    Private Function SqlText(ByVal sValue As String) As String
-        Return Replace(sValue, "'", "''")
+    ''' <summary>Runs sSQL, each ? taking the next value; Nothing when it fails (the error is logged).</summary>
+    Private Function ExecCmd(ByVal sSQL As String, ByVal ParamArray values() As Object) As ADODB.Recordset
+        Try
+            Dim c As New ADODB.Command With {.ActiveConnection = g_Connection, .CommandText = sSQL}
+            Return c.Execute(, values)
+        Catch ex As Exception
+            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+            Return Nothing
+        End Try
     End Function
 
     Private Sub frmCallPath_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -45,13 +52,12 @@ Public Class frmCallPath
     End Sub
 
     Private Sub lstPath_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstPath.SelectedIndexChanged
-        Dim rs As New ADODB.Recordset
-        Dim sSQL As String
+        Dim rs As ADODB.Recordset
         Try
             lstCallPath.Items.Clear()
             cboPath.Text = lstPath.Text
-            sSQL = "select nLevel, dtStartTime, dtEndTime, sPagerNo FROM tbCallPath where sPath='" & SqlText(lstPath.Text) & "' order by nLevel,dtStartTime"
-            If ExecRS(sSQL, rs) Then
+            rs = ExecCmd("select nLevel, dtStartTime, dtEndTime, sPagerNo FROM tbCallPath where sPath=? order by nLevel,dtStartTime", lstPath.Text)
+            If rs IsNot Nothing AndAlso Not rs.EOF Then
                 PortToListViewNew(lstCallPath, rs, True, 0)
                 rs.Close()
             End If
@@ -76,30 +82,32 @@ Public Class frmCallPath
         End Try
     End Sub
 
-    ''' <summary>The where clause that finds one listed level row of the chosen path.</summary>
-    Private Function RowWhere(ByVal item As ListViewItem) As String
-        Return " where sPath='" & SqlText(lstPath.Text) & "' and nLevel=" & CInt(item.SubItems(1).Text) & " and dtStartTime='" & SqlText(item.SubItems(2).Text) &
-            "' and dtEndTime='" & SqlText(item.SubItems(3).Text) & "' and sPagerNo='" & SqlText(item.SubItems(4).Text) & "'"
+    ''' <summary>Finds one level row by its five values, given in column order.</summary>
+    Private Const RowWhere As String = " where sPath=? and nLevel=? and dtStartTime=? and dtEndTime=? and sPagerNo=?"
+
+    ''' <summary>The five values of a listed level row of the chosen path.</summary>
+    Private Function RowValues(ByVal item As ListViewItem) As Object()
+        Return {lstPath.Text, CInt(item.SubItems(1).Text), item.SubItems(2).Text, item.SubItems(3).Text, item.SubItems(4).Text}
     End Function
 
-    ''' <summary>The input values as "sPath=.., nLevel=.., .." text.</summary>
-    Private Function InputValues(ByVal sJoin As String) As String
-        Return "sPath='" & SqlText(Trim(cboPath.Text)) & "'" & sJoin & "nLevel=" & CInt(txtLevel.Text) & sJoin & "dtStartTime='" & DTStart.Value.ToString("HHmmss") &
-            "'" & sJoin & "dtEndTime='" & DTEnd.Value.ToString("HHmmss") & "'" & sJoin & "sPagerNo='" & SqlText(Trim(cboReceiver.Text)) & "'"
+    ''' <summary>The five input values, in column order.</summary>
+    Private Function InputValues() As Object()
+        Return {Trim(cboPath.Text), CInt(txtLevel.Text), DTStart.Value.ToString("HHmmss"), DTEnd.Value.ToString("HHmmss"), Trim(cboReceiver.Text)}
     End Function
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim sSQL As String
+        Dim rs As ADODB.Recordset
         Try
             ' The same five values twice would make one row that Update and Delete cannot tell
             ' apart.
-            If RecExist("sPath", "tbCallPath", InputValues(" and ")) = True Then
+            rs = ExecCmd("select sPath from tbCallPath" & RowWhere, InputValues())
+            If rs IsNot Nothing AndAlso Not rs.EOF Then
                 MessageBox.Show("Record Already Exist", "Duplicate", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
-            sSQL = "insert into tbCallPath (sPath, nLevel, dtStartTime, dtEndTime, sPagerNo) VALUES ('" & SqlText(Trim(cboPath.Text)) & "'," & CInt(txtLevel.Text) & ",'" &
-                DTStart.Value.ToString("HHmmss") & "','" & DTEnd.Value.ToString("HHmmss") & "','" & SqlText(Trim(cboReceiver.Text)) & "')"
-            If ExecQuery(sSQL, "") = False Then
+            sSQL = "insert into tbCallPath (sPath, nLevel, dtStartTime, dtEndTime, sPagerNo) VALUES (?, ?, ?, ?, ?)"
+            If ExecCmd(sSQL, InputValues()) Is Nothing Then
                 DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
             End If
             DisplayMessage("CallPath Added: " & Trim(cboPath.Text) & " level " & Trim(txtLevel.Text), "")
@@ -114,8 +122,8 @@ Public Class frmCallPath
         Try
             ' Rewrites the chosen level row; with no row chosen SelectedItems(0) throws and the
             ' Catch reports it with nothing written.
-            sSQL = "update tbCallPath set " & InputValues(", ") & RowWhere(lstCallPath.SelectedItems(0))
-            If ExecQuery(sSQL, "") = False Then
+            sSQL = "update tbCallPath set sPath=?, nLevel=?, dtStartTime=?, dtEndTime=?, sPagerNo=?" & RowWhere
+            If ExecCmd(sSQL, InputValues().Concat(RowValues(lstCallPath.SelectedItems(0))).ToArray()) Is Nothing Then
                 DisplayMessage(Me.Name & " Update : " & sSQL, "Err")
             End If
             DisplayMessage("CallPath updated: " & Trim(cboPath.Text) & " level " & Trim(txtLevel.Text), "")
@@ -130,8 +138,8 @@ Public Class frmCallPath
         Dim sPath As String = lstPath.Text
         Try
             For Each item As ListViewItem In lstCallPath.SelectedItems
-                sSQL = "delete from tbCallPath" & RowWhere(item)
-                If ExecQuery(sSQL, "") = False Then
+                sSQL = "delete from tbCallPath" & RowWhere
+                If ExecCmd(sSQL, RowValues(item)) Is Nothing Then
                     DisplayMessage(Me.Name & " Delete : " & sSQL, "Err")
                 End If
                 DisplayMessage("CallPath Deleted " & sSQL, "")

@@ -3,8 +3,15 @@
 ''' through frmReport (LostAndFound.rpt).
 ''' </summary>
 Public Class frmLostAndFound
-    Private Function SqlText(ByVal sValue As String) As String
-        Return Replace(sValue, "'", "''")
+    ''' <summary>Runs sSQL, each ? taking the next value; Nothing when it fails (the error is logged).</summary>
+    Private Function ExecCmd(ByVal sSQL As String, ByVal ParamArray values() As Object) As ADODB.Recordset
+        Try
+            Dim c As New ADODB.Command With {.ActiveConnection = g_Connection, .CommandText = sSQL}
+            Return c.Execute(, values)
+        Catch ex As Exception
+            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+            Return Nothing
+        End Try
     End Function
 
     Private Sub frmLostAndFound_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -42,12 +49,16 @@ Public Class frmLostAndFound
         End Try
     End Sub
 
+    ''' <summary>The date found, location, description, finder and remarks, in column order.</summary>
+    Private Function InputValues() As Object()
+        Return {DTFound.Value, Trim(txtLocation.Text), Trim(txtDescription.Text), Trim(txtFoundBy.Text), Trim(txtRemarks.Text)}
+    End Function
+
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim sSQL As String
         Try
-            sSQL = "insert into tbLostAndFound (dtFound, sLocation, sDescription, sFoundBy, sRemarks) VALUES ('" & DTFound.Value.ToString("yyyy-MM-dd HH:mm:ss") & "',N'" &
-                SqlText(Trim(txtLocation.Text)) & "',N'" & SqlText(Trim(txtDescription.Text)) & "',N'" & SqlText(Trim(txtFoundBy.Text)) & "',N'" & SqlText(Trim(txtRemarks.Text)) & "')"
-            If ExecQuery(sSQL, "") = False Then
+            sSQL = "insert into tbLostAndFound (dtFound, sLocation, sDescription, sFoundBy, sRemarks) VALUES (?, ?, ?, ?, ?)"
+            If ExecCmd(sSQL, InputValues()) Is Nothing Then
                 DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
             End If
             DisplayMessage("Lost and found added: " & Trim(txtDescription.Text), "")
@@ -62,10 +73,8 @@ Public Class frmLostAndFound
         Try
             ' lblID holds the key of the last item picked. Until one is picked it reads "ID", so
             ' CLng throws and the Catch reports it with nothing written.
-            sSQL = "update tbLostAndFound set dtFound = '" & DTFound.Value.ToString("yyyy-MM-dd HH:mm:ss") & "', sLocation = N'" & SqlText(Trim(txtLocation.Text)) &
-                "', sDescription = N'" & SqlText(Trim(txtDescription.Text)) & "', sFoundBy = N'" & SqlText(Trim(txtFoundBy.Text)) & "', sRemarks = N'" & SqlText(Trim(txtRemarks.Text)) &
-                "' where ID = " & CLng(lblID.Text)
-            If ExecQuery(sSQL, "") = False Then
+            sSQL = "update tbLostAndFound set dtFound = ?, sLocation = ?, sDescription = ?, sFoundBy = ?, sRemarks = ? where ID = ?"
+            If ExecCmd(sSQL, InputValues().Append(CLng(lblID.Text)).ToArray()) Is Nothing Then
                 DisplayMessage(Me.Name & " Update : " & sSQL, "Err")
             End If
             DisplayMessage("Lost and found updated: " & lblID.Text, "")
@@ -77,10 +86,12 @@ Public Class frmLostAndFound
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim sSQL As String
+        Dim ids() As Object
         Try
             If lstItem.SelectedItems.Count = 0 Then Exit Sub
-            sSQL = "delete from tbLostAndFound where ID in (" & String.Join(",", lstItem.SelectedItems.Cast(Of ListViewItem).Select(Function(i) CLng(i.SubItems(1).Text))) & ")"
-            If ExecQuery(sSQL, "") = False Then
+            ids = lstItem.SelectedItems.Cast(Of ListViewItem).Select(Function(i) CObj(CLng(i.SubItems(1).Text))).ToArray()
+            sSQL = "delete from tbLostAndFound where ID in (" & String.Join(",", ids.Select(Function(i) "?")) & ")"
+            If ExecCmd(sSQL, ids) Is Nothing Then
                 DisplayMessage(Me.Name & " Delete : " & sSQL, "Err")
             End If
             DisplayMessage("Lost and found deleted " & sSQL, "")

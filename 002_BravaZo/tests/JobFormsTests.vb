@@ -78,9 +78,9 @@ Public Class JobFormsTests
             f.txtLevel.Text = "0"
             f.DTStart.Value = Today.AddHours(8)
             f.DTEnd.Value = Today.AddHours(18).AddSeconds(-1)
-            f.cboReceiver.Text = "H6TPager"
+            f.cboReceiver.Text = "H6TO'Neil\x"
             f.Button1.PerformClick()
-            Assert.Equal("080000-175959-H6TPager", CStr(Scalar("select concat(dtStartTime,'-',dtEndTime,'-',sPagerNo) from tbCallPath where sPath='H6TPath' and nLevel=0")))
+            Assert.Equal("080000-175959-H6TO'Neil\x", CStr(Scalar("select concat(dtStartTime,'-',dtEndTime,'-',sPagerNo) from tbCallPath where sPath='H6TPath' and nLevel=0")))
             Assert.Equal("H6TPath", CStr(f.lstPath.SelectedItem))
             Assert.Equal(1, f.lstCallPath.Items.Count)
 
@@ -112,10 +112,10 @@ Public Class JobFormsTests
             Dim f As frmLostAndFound = Forms.frmLostAndFound
             f.DTFound.Value = New Date(2026, 3, 4, 10, 30, 0)
             f.txtLocation.Text = "Lobby"
-            f.txtDescription.Text = "H6T umbrella, O'Neil"
+            f.txtDescription.Text = "H6T umbrella, O'Neil\x"
             f.txtFoundBy.Text = "Anna"
             f.Button1.PerformClick()
-            Dim id As String = CStr(Scalar("select ID from tbLostAndFound where sDescription='H6T umbrella, O''Neil'"))
+            Dim id As String = CStr(Scalar("select ID from tbLostAndFound where sDescription='H6T umbrella, O''Neil\x'"))
             Assert.Equal("2026-03-04 10:30", CDate(Scalar("select dtFound from tbLostAndFound where ID=" & id)).ToString("yyyy-MM-dd HH:mm"))
             Dim item As ListViewItem = f.lstItem.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = id)
 
@@ -130,7 +130,7 @@ Public Class JobFormsTests
             Assert.Single(Application.OpenForms.OfType(Of frmReport))
             Assert.Equal("LostAndFound.rpt", sReportName)
             Assert.Equal(New String() {"{tbLostAndFound.ID} = " & id, "Lost And Found"}, GetParameters.ToArray())
-            Assert.Equal(New String() {id, "Lobby", "H6T umbrella, O'Neil", "Anna", "At front desk"}, GetJobParameters.Where(Function(v, i) i <> 1).ToArray())
+            Assert.Equal(New String() {id, "Lobby", "H6T umbrella, O'Neil\x", "Anna", "At front desk"}, GetJobParameters.Where(Function(v, i) i <> 1).ToArray())
             Application.OpenForms.OfType(Of frmReport).Single().Close()
 
             f.lstItem.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = id).Selected = True
