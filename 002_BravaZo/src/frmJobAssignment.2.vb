@@ -248,7 +248,7 @@ Partial Public Class frmJobAssignment
     ''' Order matters: captions are set first, the combos are filled next, and the first tab's list
     ''' is loaded last. The other tabs are filled only when they are selected.
     ''' </summary>
-    Private Sub frmJobAssignment_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmJobAssignment_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Try
             Me.Cursor = Cursors.WaitCursor
             ApplyLanguage()
@@ -652,7 +652,7 @@ Partial Public Class frmJobAssignment
     ''' Works like lstExt_SelectedIndexChanged, but this list has a different layout: the ID is in
     ''' SubItems(1) and room, job code and path are in SubItems(2) to (4).
     ''' </summary>
-    Private Sub lstExtByJob_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lstExtByJob_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstExtByJob.SelectedIndexChanged
         Try
             Dim n As Integer
 
@@ -677,7 +677,7 @@ Partial Public Class frmJobAssignment
     ''' Same sorting as lstExt_ColumnClick. Both handlers share m_SortingColumn, so sorting here
     ''' removes the marker from a header in lstExt.
     ''' </summary>
-    Private Sub lstExtByJob_ColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub lstExtByJob_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles lstExtByJob.ColumnClick
         Try
             ' Get the new sorting column. 
             Dim new_sorting_column As ColumnHeader = lstExtByJob.Columns(e.Column)

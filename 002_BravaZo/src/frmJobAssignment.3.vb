@@ -13,7 +13,7 @@ Partial Public Class frmJobAssignment
         Return Replace(Replace(sValue, "\", "\\"), "'", "''")
     End Function
 
-    Private Sub lstByCode_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lstByCode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstByCode.SelectedIndexChanged
         Try
             ' FocusedItem is Nothing when no row has focus. The exception that follows is caught
             ' and shown below.
@@ -35,7 +35,7 @@ Partial Public Class frmJobAssignment
         End Try
     End Sub
 
-    Private Sub lstByCode_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub lstByCode_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstByCode.ColumnClick
         Try
             Dim new_sorting_column As ColumnHeader = lstByCode.Columns(e.Column)
             Dim sort_order As System.Windows.Forms.SortOrder
@@ -77,7 +77,7 @@ Partial Public Class frmJobAssignment
         End Try
     End Sub
 
-    Private Sub lstByLocation_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lstByLocation_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstByLocation.SelectedIndexChanged
         Try
             Dim iSelectedRw As Integer = lstByLocation.FocusedItem.Index
             lstByLocation.Items(iSelectedRw).Focused = True
@@ -96,7 +96,7 @@ Partial Public Class frmJobAssignment
         End Try
     End Sub
 
-    Private Sub lstByLocation_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub lstByLocation_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstByLocation.ColumnClick
         Try
             Dim new_sorting_column As ColumnHeader = lstByLocation.Columns(e.Column)
             Dim sort_order As System.Windows.Forms.SortOrder
@@ -146,11 +146,11 @@ Partial Public Class frmJobAssignment
         ReloadCallPath(lstCallPathDetail2, cboPagerByCode.Text)
     End Sub
 
-    Private Sub cboPagerByCode3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboPagerByCode3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPagerByCode3.SelectedIndexChanged
         ReloadCallPath(lstCallPathDetail3, cboPagerByCode3.Text)
     End Sub
 
-    Private Sub cboPagerByCode2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboPagerByCode2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPagerByCode2.SelectedIndexChanged
         ReloadCallPath(lstCallPathDetail4, cboPagerByCode2.Text)
     End Sub
 
@@ -425,7 +425,7 @@ Partial Public Class frmJobAssignment
 
     End Sub
 
-    Private Sub Button20_Click(sender As Object, e As EventArgs)
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
         Try
             Dim rsData As New Recordset
             Dim sSQL As String
@@ -524,7 +524,7 @@ Partial Public Class frmJobAssignment
 
     End Sub
 
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 
         ' Same close-and-reopen as Button12_Click, so the batch form starts fresh each time.
         If Application.OpenForms().OfType(Of FrmBatchByJobType).Any Then My.Forms.FrmBatchByJobType.Close()
@@ -563,7 +563,7 @@ Partial Public Class frmJobAssignment
         End Try
     End Sub
 
-    Private Sub lstPmsi_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lstPmsi_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstPmsi.SelectedIndexChanged
         Try
             Dim iSelectedRw As Integer = lstPmsi.FocusedItem.Index
             lstPmsi.Items(iSelectedRw).Focused = True
@@ -581,7 +581,7 @@ Partial Public Class frmJobAssignment
         End Try
     End Sub
 
-    Private Sub lstPmsi_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub lstPmsi_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstPmsi.ColumnClick
         Try
             Dim new_sorting_column As ColumnHeader = lstPmsi.Columns(e.Column)
             Dim sort_order As System.Windows.Forms.SortOrder

@@ -249,7 +249,7 @@ Partial Public Class frmJobAssignment
 
     End Sub
 
-    Private Sub TabPage7_Click(sender As Object, e As EventArgs)
+    Private Sub TabPage7_Click(sender As Object, e As EventArgs) Handles TabPage7.Click
 
     End Sub
 
