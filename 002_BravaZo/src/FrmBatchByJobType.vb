@@ -402,7 +402,7 @@ Public Class FrmBatchByJobType
                 ' room's first character, so 105 -> "A105". The end room's prefix is never used.
                 If IsNumeric(Me.cboStartRm.Text.Substring(0, 1)) Then
 
-                    If Len(Me.cboStartRm.Text) = Len(CStr(xRm)) Then
+                    If Len(Me.cboStartRm.Text) <= Len(CStr(xRm)) Then
                         xRoom = Trim(CStr(xRm))
                     ElseIf (Len(Me.cboStartRm.Text) - Len(CStr(xRm))) = 1 Then
                         xRoom = "0" & Trim(CStr(xRm))
@@ -436,7 +436,7 @@ Public Class FrmBatchByJobType
             DisplayMessage(CStr(xCntSuccess) & " Batch created by Jobtype+Room", "")
             Call ReloadJobCode()
             ' Refreshes the job assignment form so the new rows show there too.
-            Call My.Forms.frmJobAssignment.ReloadExtensionByJob("")
+            Call My.Forms.frmJobAssignment.ReloadExtension("")
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default

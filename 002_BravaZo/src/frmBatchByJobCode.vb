@@ -143,7 +143,7 @@ Public Class frmBatchByJobCode
                 ' Each number is left-padded with zeros to the length of the start-room text, so a
                 ' range from "0098" to "0105" yields "0098" through "0105". At most three zeros
                 ' are added.
-                If Len(cboStartRm.Text) = Len(CStr(i)) Then
+                If Len(cboStartRm.Text) <= Len(CStr(i)) Then
                     tmpRoom = Trim(CStr(i))
                 ElseIf Len(cboStartRm.Text) - Len(CStr(i)) = 1 Then
                     tmpRoom = "0" & Trim(CStr(i))

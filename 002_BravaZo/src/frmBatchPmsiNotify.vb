@@ -73,7 +73,7 @@ Public Class frmBatchPmsiNotify
             For i = s To z
                 ' Pads each number back to the width of the start room text, e.g. start "0101"
                 ' gives i = 101 and sRoom = "0101". The end room's width is not used.
-                If Len(cboStartRm.Text) = Len(CStr(i)) Then
+                If Len(cboStartRm.Text) <= Len(CStr(i)) Then
                     sRoom = Trim(CStr(i))
                 ElseIf (Len(cboStartRm.Text) - Len(CStr(i))) = 1 Then
                     sRoom = "0" & Trim(CStr(i))

@@ -166,7 +166,9 @@ Public Class frmBatchTimeByJobCode
             ' CInt throws on a non-numeric job type, which lands in the Catch so nothing is
             ' inserted. Only the first character of sJobCode is compared, so only single-digit job
             ' types can match.
-            sSQL = "select sJobCode,nExpireLevel,nExpireTimer from tbJobExpireByJob where LEFT(sJobCode,1) = '" & CInt(Me.cboJobType.Text) & "' AND nExpireLevel = " & CLng(Val(Me.cboLevel.Text)) & " order by sJobCode"
+            ' The codes of the type come from tbJobInput; those that already have a row at this
+            ' level are left out, so only the missing rows are created.
+            sSQL = "select distinct sJobCode from tbJobInput where LEFT(sJobCode,1) = '" & CInt(Me.cboJobType.Text) & "' AND sJobCode not in (select sJobCode from tbJobExpireByJob where nExpireLevel = " & CLng(Val(Me.cboLevel.Text)) & ") order by sJobCode"
             If Common.ExecRS(sSQL, rs) = True Then
                 If rs.EOF() = False Then
                     While rs.EOF = False
