@@ -165,9 +165,9 @@ Public Class frmConciergeStock
             If Not ExecQuery(ss, rr) Then DisplayMessage(Me.Name & " Add : " & ss, "Err")
             DisplayMessage("tbConciergeStock Added for: " & Trim(After(Trim(cboJobCode.Text), "~~")) & "-" & Trim(txtQty.Text) & "," & Trim(cboDir.Text), "")
             ' Uses the same item code as the insert above, so the stock update hits the item just
-            ' recorded.
+            ' recorded. A "Stock Out" takes the quantity off, as frmNewJob does for issued items.
             ss = "Update tbConcierge set " & _
-                "CurrentStock = CurrentStock + " & Trim(txtQty.Text) & " where sJobCode='" & Replace(After(Trim(cboJobCode.Text), "~~"), "'", "''") & "'"
+                "CurrentStock = CurrentStock " & If(Trim(cboDir.Text) = "Stock Out", "- ", "+ ") & Trim(txtQty.Text) & " where sJobCode='" & Replace(After(Trim(cboJobCode.Text), "~~"), "'", "''") & "'"
             If Not ExecQuery(ss, rr) Then DisplayMessage(Me.Name & " Add : " & ss, "Err")
             DisplayMessage("tbConcierge Update for: " & Trim(After(Trim(cboJobCode.Text), "~~")) & "-" & Trim(txtQty.Text) & "," & Trim(cboDir.Text), "")
 

@@ -273,6 +273,7 @@ Public Class frmUserLogin
             If ExecRS(sSql, oRs) Then
                 txtPassword.Text = Trim(oRs.Fields("sUserPassword").Value & "")
                 txtcpassword.Text = Trim(oRs.Fields("sUserPassword").Value & "")
+                txtPassword.Tag = txtPassword.Text
                 txtDeptCode.Text = Trim(oRs.Fields("sDept").Value & "")
 
                 If Trim(oRs.Fields("sShowAddedBy").Value) = "1" Then
@@ -454,7 +455,7 @@ Public Class frmUserLogin
                     Dim Item2 As Object
                     Dim i As Integer
                     For Each Item2 In Me.ListView1.CheckedItems
-                        sSql = "Insert into tbSecurityUserGroupFunction Values (" & iUserGroupId & "," & SqlNumber(Me.ListView1.CheckedItems(i).SubItems(0).Text) & ")"
+                        sSql = "Insert into tbSecurityUserGroupFunction Values (" & iUserGroupId & "," & SqlNumber(Me.ListView1.CheckedItems(i).SubItems(1).Text) & ")"
                         If Not ExecQuery(sSql, sErrmsg) Then
                             DisplayMessage("tbSecurityUserGroup Add function : " & sErrmsg)
                         End If
@@ -559,11 +560,6 @@ Public Class frmUserLogin
                     DisplayMessage("tbSecurityUser Delete function : " & sErrMsg)
                 End If
                 DisplayMessage("User Login deleted:" & strxsql)
-
-                strxsql = "Delete From tbSecurityUserGroupFunction where UserGroupId in " & sSelCodes
-                If Not ExecQuery(strxsql, sErrMsg) Then
-                    DisplayMessage("tbSecurityUser Delete function : " & sErrMsg)
-                End If
                 ReloadUserList()
             End If
         Catch ex As System.Exception
@@ -585,7 +581,7 @@ Public Class frmUserLogin
                 Dim Item2 As Object
                 Dim i As Integer
                 For Each Item2 In Me.ListView1.CheckedItems
-                    strxsql = "Insert into tbSecurityUserGroupFunction Values (" & SqlNumber(lblGroupCodeSelected.Text) & "," & SqlNumber(Me.ListView1.CheckedItems(i).SubItems(0).Text) & ")"
+                    strxsql = "Insert into tbSecurityUserGroupFunction Values (" & SqlNumber(lblGroupCodeSelected.Text) & "," & SqlNumber(Me.ListView1.CheckedItems(i).SubItems(1).Text) & ")"
                     If Not ExecQuery(strxsql, sErrmsg) Then
                         DisplayMessage("tbSecurityUserGroup Add function : " & sErrmsg)
                     End If
@@ -605,6 +601,8 @@ Public Class frmUserLogin
                 'iOldPassword 0 for plain pawword,1 for encrypted
                 If iOldPassword = 0 Then  'Plain password used
                     sPassword = txtPassword.Text.Trim
+                ElseIf txtPassword.Text = txtPassword.Tag Then ' unchanged: still the stored, encrypted text
+                    sPassword = txtPassword.Text
                 Else ' encrypted password used
                     sPassword = Crypto.Encrypt(txtPassword.Text, "vms123" & txtUserID.Text.ToLower)
                 End If
