@@ -292,7 +292,7 @@ Public Class frmNewJob
                         SQL = "insert into tbJobMasterSchedule (nJobID, dtAddedDate, sAddedBy, nStatus, sRoomNo, sExtNo, sGuestCode, sJobType, sGuestName, "
                         SQL = SQL & " nAssignType, sAssignToDept, sAssignToUser, sRemarks, nIsNew, sNotifyUsers, sAddedUserDept,sJobCode,sCourtesy,Duration,dtNextExpire,sMobileNo,sOther,sQty,nPicture,transID,sEmail,Amt) values ( "
                         SQL = SQL & NextCounter & ",'" & DTDate.Value.ToString("yyyy-MM-dd") & " " & DTTime.Value.ToString("HH:mm:ss") & ".000" & "','" & g_UserID & "', 8,'" &
-                            SqlText(txtRoomNo.Text) & "','" & SqlText(txtExtNo.Text) & "','" & SqlText(txtCustID.Text) & "','" & sQuantity & "',N'" & SqlText(txtCustName.Text) & "',"
+                            SqlText(txtRoomNo.Text.Trim) & "','" & SqlText(txtExtNo.Text) & "','" & SqlText(txtCustID.Text) & "','" & sQuantity & "',N'" & SqlText(txtCustName.Text) & "',"
                         If bPrintSlip = True Then
                             SQL = SQL & nStatus & ",'" & SqlText(sDeptList) & "','" & SqlText(sGuestCode) & "',N'" & SqlText(Trim(txtCustName.Text)) & "-" & SqlText(sRemarks.Replace(vbCrLf, "")) & "',1,'','" & g_UserDept & "','" & itm.SubItems(1).Text.Trim & "',0," & nExpireTimer & ",'" & DateAdd("n", nExpireTimer, DTDate.Value.ToString("yyyy-MM-dd") & " " & DTTime.Value.ToString("HH:mm:ss")).ToString("yyyy-MM-dd HH:mm:ss") & ".000" & "','" & SqlText(sAssignUser.Replace(vbCrLf, "")) & "','" & SqlText(itm.SubItems(5).Text.Trim) & "','" & SqlText(itm.SubItems(3).Text.Trim) & "',0,'','','')"
                         Else
@@ -302,7 +302,7 @@ Public Class frmNewJob
                         tmp = "insert into tbJobMasterScheduleLog (nJobID,dtAddedDate,sAddedBy,sRoomNo,sGuestName,"
                         tmp = tmp & "sAssignToUser, sRemarks,dtCreated,nAction) values ("
                         tmp = tmp & NextCounter & ",'" & DTDate.Value.ToString("yyyy-MM-dd") & " " & DTTime.Value.ToString("HH:mm:ss") & ".000" & "','" & g_UserID & "','"
-                        tmp = tmp & SqlText(txtRoomNo.Text) & "','"
+                        tmp = tmp & SqlText(txtRoomNo.Text.Trim) & "','"
                         tmp = tmp & SqlText(txtCustName.Text) & "','"
                         If bPrintSlip = True Then
                             tmp = tmp & SqlText(sGuestCode) & "',N'" & SqlText(Trim(txtCustName.Text)) & "-" & SqlText(sRemarks.Replace(vbCrLf, "")) & "','"
@@ -708,41 +708,6 @@ Public Class frmNewJob
         End If
 
     End Sub
-    Private Sub cboIndv_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboIndv.KeyPress
-
-        Dim nQty As Integer = 0
-        Dim i As Short
-        Try
-            If e.KeyChar = vbCr Then
-                i = 0
-                i = CShort(lstJobItems.Items.Count)
-                i = CShort(i + 1)
-                Dim itmx As ListViewItem
-                itmx = New System.Windows.Forms.ListViewItem(i.ToString)
-                itmx.SubItems.Add(sSelectedJobCode)
-                itmx.SubItems.Add(txtItemSelected.Text)
-                itmx.SubItems.Add(txtQuantity.Text)
-                itmx.SubItems.Add(cboIndv.Text)
-                itmx.SubItems.Add(txtOthers.Text)
-                itmx.SubItems.Add(lblLocationID.Text)
-                lstJobItems.Items.Add(itmx)
-                nQty = nQty + 1
-
-                txtSearch.Text = ""
-                txtSearch.Focus()
-                txtItemSelected.Text = ""
-                txtOthers.Text = ""
-                cboIndv.BackColor = Color.LightGreen
-                cboIndv.BackColor = Color.White
-                If chkSchedule.Checked = True Then
-                    chkSchedule.Enabled = False
-                End If
-            End If
-        Catch ex As Exception
-            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
-        End Try
-    End Sub
-
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
         For Each item As ListViewItem In lstJobItems.SelectedItems
@@ -1011,6 +976,7 @@ Public Class frmNewJob
         Dim rs As New ADODB.Recordset
         Dim SQL As String
         Try
+            cboRequest.DataSource = Nothing
             cboRequest.Items.Clear()
             If cboChooseProperty.Text = "*" Then
                 SQL = "select sPagerNo,sCallingNo,sPagingName from tbPagingGroup where sDepartment='" & SqlText(Trim(cboChooseDept.Text)) & "' order by sPagingName"
@@ -1128,7 +1094,7 @@ Public Class frmNewJob
                 SQL = "SELECT tbPagingGroup.sPagerNo, tbPagingGroup.sCallingNo, tbPagingGroup.sPagingName "
                 SQL = SQL & "FROM   (tbEscalationByJobcode INNER JOIN tbCallPath ON tbEscalationByJobcode.sPath=tbCallPath.sPath) INNER JOIN tbPagingGroup ON tbCallPath.sPagerNo=tbPagingGroup.sPagerNo "
                 SQL = SQL & "where tbCallPath.nLevel = 0 AND tbEscalationByJobcode.sJobCode = '" & SqlText(sJobCode) & "'"
-                SQL = SQL & " AND ('" & DTTime.Value.ToString("HHmmss") & "' BETWEEN tbCallPath.dtStartTime AND tbCallPath.dtEndTime) order by tbCallPath.dtStartTime"
+                SQL = SQL & " AND ('" & Now.ToString("HHmmss") & "' BETWEEN tbCallPath.dtStartTime AND tbCallPath.dtEndTime) order by tbCallPath.dtStartTime"
             End If
             If Common.ExecRS(SQL, rs) Then
                 If Not rs.EOF Then

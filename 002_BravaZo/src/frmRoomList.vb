@@ -18,7 +18,7 @@ Public Class frmRoomList
             frmNewJob.txtCustID.Text = ListView1.Items(i).SubItems(4).Text.Trim
             frmNewJob.txtCustName.Text = ListView1.Items(i).SubItems(5).Text.Trim
             frmNewJob.txtCIDate.Text = ListView1.Items(i).SubItems(6).Text.Trim
-            frmNewJob.txtCIDate.Text = ListView1.Items(i).SubItems(7).Text.Trim
+            frmNewJob.txtCODate.Text = ListView1.Items(i).SubItems(7).Text.Trim
             frmNewJob.txtVIP.Text = ListView1.Items(i).SubItems(8).Text.Trim
             frmNewJob.txtLang.Text = ListView1.Items(i).SubItems(9).Text.Trim
 
