@@ -290,7 +290,7 @@ Public Class frmDM
             sSQL = "select dept,items from tbDMCode order by dept,items"
             If Common.ExecRS(sSQL, oRs) Then
                 While Not oRs.EOF
-                    cboChooseCaseDept.Items.Add(oRs.Fields(0).Value)
+                    cboChooseCaseDept.Items.Add(oRs.Fields(0).Value & " - " & oRs.Fields(1).Value)
                     oRs.MoveNext()
                 End While
                 oRs = Nothing
@@ -324,12 +324,12 @@ Public Class frmDM
             Dim bFirst As Boolean = True
             If Not txtChooseRoom.Text = "" Then
                 If bFirst = True Then
-                    sSQL = " Room Like N'%" & SqlText(txtChooseRoom.Text) & "%' or sLocation Like N'%" & SqlText(txtChooseRoom.Text) & "%'"
+                    sSQL = " (Room Like N'%" & SqlText(txtChooseRoom.Text) & "%' or sLocation Like N'%" & SqlText(txtChooseRoom.Text) & "%')"
                     bFirst = False
-                    Common.sDMPrintResults = "{tbDMLog.Room} Like '*" & txtChooseRoom.Text & "*' OR {tbDMLog.sLocation} Like '*" & txtChooseRoom.Text & "*'"
+                    Common.sDMPrintResults = "({tbDMLog.Room} Like '*" & txtChooseRoom.Text & "*' OR {tbDMLog.sLocation} Like '*" & txtChooseRoom.Text & "*')"
                 Else
-                    sSQL = sSQL & " AND Room Like N'%" & SqlText(txtChooseRoom.Text) & "%' or sLocation Like N'%" & SqlText(txtChooseRoom.Text) & "%'"
-                    Common.sDMPrintResults = Common.sDMPrintResults & " AND {tbDMLog.Room} Like '*" & txtChooseRoom.Text & "*' OR {tbDMLog.sLocation} Like '*" & txtChooseRoom.Text & "*'"
+                    sSQL = sSQL & " AND (Room Like N'%" & SqlText(txtChooseRoom.Text) & "%' or sLocation Like N'%" & SqlText(txtChooseRoom.Text) & "%')"
+                    Common.sDMPrintResults = Common.sDMPrintResults & " AND ({tbDMLog.Room} Like '*" & txtChooseRoom.Text & "*' OR {tbDMLog.sLocation} Like '*" & txtChooseRoom.Text & "*')"
                 End If
             End If
 
@@ -457,7 +457,7 @@ Public Class frmDM
         Try
             Dim directories As New List(Of String)
             Dim request As FtpWebRequest
-            request = DirectCast(WebRequest.Create("ftp://" & Common.sServerUrl & "/DMLog/" & LogID), FtpWebRequest)
+            request = DirectCast(WebRequest.Create("ftp://" & Common.sServerIP & "/DMLog/" & LogID), FtpWebRequest)
             lstviewFile.Items.Clear()
             request.Method = WebRequestMethods.Ftp.ListDirectory
             request.Credentials = New NetworkCredential(Common.sFTP_Login, Common.sFTP_Password)
@@ -608,7 +608,7 @@ Public Class frmDM
                 Dim request As FtpWebRequest = CType(FtpWebRequest.Create("ftp://" & Common.sServerIP & "/DMLog/" & LogID.Text & "\" & CType(strItem, ListViewItem).SubItems(0).Text), FtpWebRequest)
                 request.Credentials = New NetworkCredential(Common.sFTP_Login, Common.sFTP_Password)
 
-                Dim requestD As FtpWebRequest = CType(FtpWebRequest.Create("ftp://" & Common.sServerUrl & "/DMLog/" & LogID.Text & "\" & CType(strItem, ListViewItem).SubItems(0).Text), FtpWebRequest)
+                Dim requestD As FtpWebRequest = CType(FtpWebRequest.Create("ftp://" & Common.sServerIP & "/DMLog/" & LogID.Text & "\" & CType(strItem, ListViewItem).SubItems(0).Text), FtpWebRequest)
                 requestD.Credentials = New NetworkCredential(Common.sFTP_Login, Common.sFTP_Password)
                 requestD.Method = WebRequestMethods.Ftp.DeleteFile
                 Dim responseD As FtpWebResponse = CType(requestD.GetResponse(), FtpWebResponse)
@@ -624,7 +624,7 @@ Public Class frmDM
     End Sub
 
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
-        Common.FtpFolderCreate("ftp://" & Common.sServerUrl & "/DMLog/" & "12", Common.sFTP_Login, Common.sFTP_Password)
+        Common.FtpFolderCreate("ftp://" & Common.sServerIP & "/DMLog/" & "12", Common.sFTP_Login, Common.sFTP_Password)
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
