@@ -1264,8 +1264,8 @@ Module Common
 
     End Sub
     ''' <summary>
-    ''' Posts form-encoded data to sServerUrl/php with no proxy. The response is never read, so True
-    ''' only means the body was written to the request stream.
+    ''' Posts form-encoded data to sServerUrl/php with no proxy. True when the server answered with
+    ''' success. The reply is closed, so the connection is free for the next post.
     ''' </summary>
     Public Function HttpPost(ByVal php As String, PostString As String) As Boolean
         Try
@@ -1287,8 +1287,11 @@ Module Common
             dataStream.Write(byteArray, 0, byteArray.Length)
             ' Close the Stream object.
             dataStream.Close()
-
+            request.GetResponse().Close()
             Return True
+        Catch ex As WebException
+            If ex.Response IsNot Nothing Then ex.Response.Close()
+            Return False
         Catch ex As Exception
             Return False
         End Try
