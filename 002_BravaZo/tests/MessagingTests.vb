@@ -1,7 +1,5 @@
 ' Ad-hoc messages, call-out, speed dial, divert, mobiles and groups (J22-J26, J30-J32, J34), through
 ' the forms' handlers, against the FTP and HTTP servers of stubs/start-servers.sh.
-Imports System.Net
-
 Friend Module MessagingSupport
     Public Const Www As String = "/var/tmp/bravazo-www/"
 
@@ -67,8 +65,10 @@ Friend Module MessagingSupport
         Return p
     End Function
 
+    ''' <summary>Closes the forms a test opened and drops the T10 files it put on the servers.</summary>
     Public Sub CloseForms()
         For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) Not TypeOf x Is frmMain).ToList() : f.Close() : Next
+        For Each p In IO.Directory.GetFiles(Www, "t10*", IO.SearchOption.AllDirectories) : IO.File.Delete(p) : Next
     End Sub
 End Module
 
@@ -86,7 +86,7 @@ Public Class MessagingTests
         CloseForms()
         Exec("delete from tbPagingGroup where sPagingName like 'T10 %'", "delete from tbPagingGroupDetail where sCallingNo like '91001%' or sGroupName='_T10Crew'",
              "delete from tbEmergency where code like 'T10%'", "delete from tbGroupPaging where sAddedBy='T10user'", "delete from tbGCMMessage where sAddedBy='T10user'",
-             "delete from tbJobInput where sJobCode='T10U'", "delete from tbCallOutMobile where code='T10E'", "delete from tbPagingGroupDivert where sPagerNo='T10Amy'",
+             "delete from tbJobInput where sJobCode='T10U'", "delete from tbMobilePhoto where sPath like 'uploads/message/%/t10%'", "delete from tbCallOutMobile where code='T10E'", "delete from tbPagingGroupDivert where sPagerNo='T10Amy'",
              "delete from tbCallPath where sPath='T10P'")
     End Sub
 
@@ -155,7 +155,7 @@ Public Class MessagingTests
         Assert.Equal("9100101,9100102,9100103", Values($"select userPaged from tbGCMMessage where JobID={id} order by 1"))
         Assert.Equal(3L, CLng(Scalar($"select count(*) from tbGCMMessage where JobID={id} and sMessage='T10 hello' and nPicture=1")))
         Assert.Equal($"uploads/message/{id}/t10b.jpg", Scalar($"select sPath from tbMobilePhoto where nJobID={id} and nPhotoType='Message'"))
-        Assert.Equal(IO.File.ReadAllBytes(p), New WebClient().DownloadData($"{sServerUrl}/uploads/message/{id}/t10b.jpg"))
+        Assert.Equal(IO.File.ReadAllBytes(p), New Net.WebClient().DownloadData($"{sServerUrl}/uploads/message/{id}/t10b.jpg"))
         Assert.Equal("From: T10user-->", f.txtMessage.Text)
         Assert.Equal(0, f.lstSelectedUser.Items.Count)
     End Sub
@@ -245,7 +245,7 @@ Public Class MessagingTests
     <Fact>
     Public Sub J31_MobilesAreSavedAndEachChangeIsPosted()
         Dim posts As New List(Of String)
-        Dim l As New HttpListener : l.Prefixes.Add("http://127.0.0.1:18710/") : l.Start()
+        Dim l As New Net.HttpListener : l.Prefixes.Add("http://127.0.0.1:18710/") : l.Start()
         Threading.Tasks.Task.Run(Sub()
                                      Try
                                          Do
