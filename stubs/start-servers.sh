@@ -6,7 +6,7 @@
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
 "$here/mariadb/start-db.sh"
-www=/var/tmp/bravazo-www; mkdir -p "$www/uploads"
+www=/var/tmp/bravazo-www; mkdir -p "$www/uploads/message" "$www/DMLog"
 dotnet build -v q -nologo "$here/velranex/velranex.vbproj" >/dev/null
 port_open() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
 port_open 2288 || setsid mono "$here/velranex/bin/Debug/net48/velranex.exe" >/var/tmp/velranex.log 2>&1 < /dev/null &
