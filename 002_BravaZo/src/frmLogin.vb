@@ -112,7 +112,10 @@ Public Class frmLogin
     End Sub
     Public Sub read(ByVal ar As IAsyncResult)
         Try
-            xUpdate(New StreamReader(client.GetStream()).ReadLine())
+            Dim sLine As String = New StreamReader(client.GetStream()).ReadLine()
+            ' ReadLine gives Nothing once the server has closed the connection.
+            If sLine Is Nothing Then Throw New IOException("Connection closed by server")
+            xUpdate(sLine)
 
             ' Threads that incept again to read
             client.GetStream().BeginRead(New [Byte](0) {}, 0, 0, AddressOf read, Nothing)
@@ -190,6 +193,7 @@ Public Class frmLogin
                 If Common.ExecRS(sSqlStmt, rs) Then
                     If Not rs.EOF Then
                         Common.g_UserID = txtUserID.Text
+                        Common.g_UserDept = rs.Fields("sDept").Value.trim
                         Common.DisplayMessage("Login As :" & Common.g_UserID, "")
                         params.Add(txtUserID.Text)
                         params.Add(Crypto.Encrypt(txtPassword.Text, "vms123" & txtUserID.Text.ToLower))

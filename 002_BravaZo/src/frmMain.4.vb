@@ -550,8 +550,8 @@ Partial Public Class frmMain
                 ReloadJob()
                 If bServerConnection = False Then
                     ' Only the first failed cycle writes the message, so its timestamp keeps the
-                    ' time the disconnect was first seen. bFirstTime starts False, so this text
-                    ' appears only after at least one connected cycle.
+                    ' time the disconnect was first seen. bFirstTime starts True, so a disconnect
+                    ' seen on the very first cycle is reported too.
                     If bFirstTime Then
                         ToolStripStatusLabel4.Text = "Disconnected from iConnect VELRANEX Server! At IP :" & sServerIP & ":2288" & " at " & Now
                     End If

@@ -214,9 +214,9 @@ Partial Public Class frmMain
             ' the list row while that row is still on screen.
             sSQL = "insert into tbJobMasterScheduleLog (nJobID,dtAddedDate,sAddedBy,sRoomNo,sGuestName,"
             sSQL = sSQL & "sAssignToUser, sRemarks,dtCreated,nAction) values ("
-            ' Column 7 must match "dd/MM/yyyy h:mm:ss tt" in the current culture or ParseExact
-            ' throws; a time of 2:07:09 PM is stored as 14:07:09.000.
-            sSQL = sSQL & nJobID & ",'" & Date.ParseExact(ListView1.Items(iIndex).SubItems(7).Text, "dd/MM/yyyy h:mm:ss tt", Nothing).ToString("yyyy-MM-dd HH:mm:ss.000") & "','" & Replace(g_UserID, "'", "''") & "','"
+            ' Column 7 holds the date as the list wrote it, in the current culture, so it is read
+            ' back in that culture; a time of 2:07:09 PM is stored as 14:07:09.000.
+            sSQL = sSQL & nJobID & ",'" & Date.Parse(ListView1.Items(iIndex).SubItems(7).Text).ToString("yyyy-MM-dd HH:mm:ss.000") & "','" & Replace(g_UserID, "'", "''") & "','"
             ' Column 4 holds room and guest as one text; the part before the dash goes to sRoomNo
             ' and the part after to sGuestName, both trimmed.
             sSQL = sSQL & Replace(Trim(Before(ListView1.Items(iIndex).SubItems(4).Text, "-")), "'", "''") & "','"
