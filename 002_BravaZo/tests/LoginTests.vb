@@ -41,7 +41,7 @@ Public Class LoginTests
 
     <Fact>
     Public Sub LoginChecksTheEncryptedPasswordSendsLoginAndSetsTheDept()
-        UseDatabase() : MakeUser("pw1") : iOldPassword = 1
+        UseDatabase() : MakeUser("pw1") : iOldPassword = 1 : g_UserDept = Nothing
         Dim l As TcpListener = Listen()
         Try
             Dim f As frmLogin = Forms.frmLogin
@@ -78,7 +78,7 @@ Public Class LoginTests
     ' rights (J4), title, refresh timer, and the update prompt that starts QuaneTra.exe.
     <Fact>
     Public Sub StartLogsInAppliesTheRightsAndStartsTheUpdater()
-        UseDatabase() : MakeUser("pw1")
+        UseDatabase() : MakeUser("pw1") : g_UserDept = Nothing
         Dim dir As String = Application.StartupPath, dat As String = Path.Combine(dir, "FirstRun.dat")
         Dim q As String = Path.Combine(dir, "QuaneTra.exe"), marker As String = Path.Combine(Path.GetTempPath(), "h4-quanetra-started")
         If Not File.Exists(dat) Then File.WriteAllText(dat, "")
