@@ -93,6 +93,7 @@ Public Class LoginTests
                                        f.txtUserID.Text = H4User : f.txtPassword.Text = "pw1" : f.Button1.PerformClick()
                                    Next
                                End Sub
+        Forms.frmMain = Nothing ' a new main window, as at the program's start
         Dim main As frmMain = Forms.frmMain
         Try
             login.Start()
