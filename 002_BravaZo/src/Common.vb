@@ -757,6 +757,17 @@ Module Common
     End Function
 
 
+    ''' <summary>Runs sSQL, each ? taking the next value; Nothing when it fails (the error is logged).</summary>
+    Public Function ExecCmd(ByVal sSQL As String, ByVal ParamArray values() As Object) As ADODB.Recordset
+        Try
+            Dim c As New ADODB.Command With {.ActiveConnection = g_Connection, .CommandText = sSQL}
+            Return c.Execute(, values)
+        Catch ex As Exception
+            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+            Return Nothing
+        End Try
+    End Function
+
     ''' <summary>
     ''' Opens its own MySQL connection to sServerIP for each statement and closes it afterwards.
     ''' </summary>

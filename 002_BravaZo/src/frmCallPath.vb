@@ -3,17 +3,6 @@
 ''' tbCallPath has no key column, so a level row is found by all five of its values.
 ''' </summary>
 Public Class frmCallPath
-    ''' <summary>Runs sSQL, each ? taking the next value; Nothing when it fails (the error is logged).</summary>
-    Private Function ExecCmd(ByVal sSQL As String, ByVal ParamArray values() As Object) As ADODB.Recordset
-        Try
-            Dim c As New ADODB.Command With {.ActiveConnection = g_Connection, .CommandText = sSQL}
-            Return c.Execute(, values)
-        Catch ex As Exception
-            DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
-            Return Nothing
-        End Try
-    End Function
-
     Private Sub frmCallPath_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim rs As New ADODB.Recordset
         Try
