@@ -74,11 +74,6 @@ Public Class JobTests
         End Try
     End Sub
 
-    Private Shared Sub Pick(lv As ListView, col As Integer, text As String)
-        Dim it As ListViewItem = lv.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(col).Text = text)
-        it.Focused = True : it.Selected = True
-    End Sub
-
     Private Shared Function OpenNewJob() As frmNewJob
         Dim f As frmNewJob = Forms.frmNewJob
         f.Show()
