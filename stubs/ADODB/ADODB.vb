@@ -3,7 +3,6 @@
 ' MariaDB server that stubs/mariadb/start-db.sh starts; the DSN is read from the registry keys
 ' that frmFirstRun writes, as the ODBC driver manager does. T-SQL that MariaDB (sql_mode MSSQL)
 ' cannot take is rewritten in Rewrite, and nowhere else.
-Imports System.Collections
 Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
 Imports Microsoft.Win32
