@@ -1,4 +1,4 @@
-﻿Imports System.Data.SqlClient
+Imports System.Data.SqlClient
 Imports System.Net
 Imports System.Text.RegularExpressions
 Module Common

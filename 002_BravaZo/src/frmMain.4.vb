@@ -1,4 +1,4 @@
-﻿Imports System.Runtime.InteropServices
+Imports System.Runtime.InteropServices
 Imports System.ComponentModel
 Imports System.Drawing.Imaging
 Imports CrystalDecisions
