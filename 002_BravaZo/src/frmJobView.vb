@@ -13,7 +13,7 @@ Public Class frmJobView
             ' The chosen statuses, departments and location filter as in frmMain.ReloadJob; an
             ' empty fragment adds no filter.
             st = GetJobStatus()
-            sDept = GetDeptCode()
+            sDept = frmMain.GetDeptCode({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
             If st <> "" Then Sql &= " AND (" & st & ")"
             If sDept <> "" Then Sql &= " AND " & sDept
             If chkRoom.Checked = True And chkCommonArea.Checked = False Then
@@ -55,21 +55,6 @@ Public Class frmJobView
         If sIn <> "" Then sStatus = "a.nStatus in (" & sIn.Substring(1) & ")"
         If chkStatus4.Checked Then sStatus &= If(sStatus = "", "", " OR ") & "(a.nTurnAroundTime > 0 AND a.dtSettledDate is null)"
         Return sStatus
-    End Function
-
-    ''' <summary>
-    ''' Each box stands for the job type at the start of its label ("001", or "001-Name" once Load has
-    ''' labelled it). All boxes or none means no department filter.
-    ''' </summary>
-    Private Function GetDeptCode() As String
-        Dim arDept() As CheckBox = {chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9}
-        Dim sDept As String = ""
-        If arDept.All(Function(c) c.Checked) Then Return ""
-        For Each c As CheckBox In arDept
-            If c.Checked Then sDept &= ",'" & Replace(c.Text.Split("-"c)(0), "'", "''") & "'"
-        Next
-        If sDept = "" Then Return ""
-        Return "a.sJobType in (" & sDept.Substring(1) & ")"
     End Function
 
     Private Sub frmJobView_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -244,7 +244,7 @@ Partial Public Class frmMain
             'status
             st = GetJobStatus()
             'dept
-            sDept = GetDeptCode()
+            sDept = GetDeptCode({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
 
             ' Both SELECTs of the UNION ALL must list the same columns in the same order; adding
             ' or moving a column in one half means the same change in the other.

@@ -417,14 +417,13 @@ Partial Public Class frmMain
     ''' Builds the department part of the WHERE clause. The nth box maps to job type "00n" by its
     ''' position, not by the label text set in LoadDeptCombo.
     ''' </summary>
-    Private Function GetDeptCode() As String
+    Friend Shared Function GetDeptCode(ByVal arDept() As CheckBox) As String
         Dim first As Boolean = True
         Dim value As Integer
         Dim count As Integer = 0
         Dim sDept As String = ""
         Try
             'dept
-            Dim arDept() As CheckBox = {chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9}
             For value = 0 To 8
                 If arDept(value).Checked Then
                     If first Then
