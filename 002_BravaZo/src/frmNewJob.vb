@@ -367,7 +367,7 @@ Public Class frmNewJob
                     If TabControl1.SelectedIndex = 0 Then
                         sMessage = Common.FormatSMS("New", CStr(NextCounter), txtRoomNo.Text, txtCustName.Text, txtVIP.Text, txtLang.Text, "", sRemarks.Replace(vbCrLf, ""), CStr(nExpireTimer))
                     Else
-                        sMessage = Common.FormatSMS("New", CStr(NextCounter), itm.SubItems(6).Text.Replace(vbCrLf, "") + "-" + txtLocationSelected.Text.Trim, cboRequest.Text.Trim, txtVIP.Text, txtLang.Text, "", sRemarks.Replace(vbCrLf, ""), CStr(nExpireTimer))
+                        sMessage = Common.FormatSMS("New", CStr(NextCounter), itm.SubItems(6).Text.Replace(vbCrLf, "") + "-" + txtLocationSelected.Text.Trim, If(txtRequest.Text = "", cboRequest.Text.Trim, txtRequest.Text.Trim), txtVIP.Text, txtLang.Text, "", sRemarks.Replace(vbCrLf, ""), CStr(nExpireTimer))
                     End If
 
                     If iVELRANEXServer = 0 Then
@@ -773,7 +773,9 @@ Public Class frmNewJob
             Else
                 txtLang.Text = rs.Fields("Language").Value
             End If
-            If Not String.IsNullOrEmpty(rs.Fields("VIPDesc").Value.ToString) Then
+            If String.IsNullOrEmpty(rs.Fields("VIPDesc").Value.ToString) Then
+                txtVIP.Text = " "
+            Else
                 txtVIP.Text = rs.Fields("VIPDesc").Value
             End If
             Dim sBlockNo As String = ""
@@ -784,7 +786,9 @@ Public Class frmNewJob
                 cboProperty.SelectedIndex = CInt(sBlockNo)
             End If
             If FieldExists(rs, "CheckOutDate") Then
-                If Not String.IsNullOrEmpty(rs.Fields("CheckOutDate").Value) Then
+                If String.IsNullOrEmpty(rs.Fields("CheckOutDate").Value) Then
+                    txtCODate.Text = " "
+                Else
                     txtCODate.Text = Trim(rs.Fields("CheckOutDate").Value)
                 End If
             End If

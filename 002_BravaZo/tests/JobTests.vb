@@ -5,7 +5,8 @@ Public Class JobData
     Public Sub New()
         UseDatabase()
         Dispose()
-        Run("insert into Room (RoomNo,ExtNo,GuestName,CustomerID,CheckInDate,CheckOutDate,Language,BlockNo,GroupID,Email) values ('H9T1','H9TE1','Mr Hnine Test','H9TC1','2024-06-01 14:00:00','2024-06-08 12:00:00','EN','1','Room','h9t@example.com'),('H9T2','H9TE2','Ms Hnine Test','H9TC2','2024-06-02 14:00:00','2024-06-09 12:00:00','ZH','1','Room',NULL)",
+        Run("insert into Room (RoomNo,ExtNo,GuestName,CustomerID,CheckInDate,CheckOutDate,Language,BlockNo,GroupID,Email,VIP) values ('H9T1','H9TE1','Mr Hnine Test','H9TC1','2024-06-01 14:00:00','2024-06-08 12:00:00','EN','1','Room','h9t@example.com','H9TV'),('H9T2','H9TE2','Ms Hnine Test','H9TC2','2024-06-02 14:00:00','2024-06-09 12:00:00','ZH','1','Room',NULL,NULL)",
+            "insert into tbVIP (VIP,VIPDesc) values ('H9TV','GoldVIP')",
             "insert into tbPagingGroup (sPagingName,sPagerNo,sCallingNo,sProperty,sDepartment) values ('H9T Runner','H9TP1','93921','Hotel','H9TDept'),('H9T Runner2','H9TP2','93922','Hotel','H9TDept')",
             "insert into tbJobInput (sJobGroup,JobDetail,sJobCode) values ('009','H9T Towel','9394')",
             "insert into tbEscalationByJobcode (sJobCode,sPath) values ('9394','H9TPath')",
@@ -23,11 +24,11 @@ Public Class JobData
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Const jobs As String = "(select nJobID from tbJobMaster where sRoomNo in ('H9T1','H9TL1'))"
+        Const jobs As String = "(select nJobID from tbJobMaster where sRoomNo in ('H9T1','H9T2','H9TL1'))"
         Run("delete from tbPrintSlipRequest where nJobID in " & jobs, "delete from tbJobFollowUp where nJobID in " & jobs,
             "delete from tbMaterial where nJobID in " & jobs, "delete from tbCourtesy where Agent='H9T Agent'",
             "delete from tbPrintSlipRequest where nJobID in (select nJobID from tbJobMasterSchedule where sRoomNo='H9T1')",
-            "delete from tbJobMaster where sRoomNo in ('H9T1','H9TL1')", "delete from tbJobMasterSchedule where sRoomNo='H9T1'",
+            "delete from tbJobMaster where sRoomNo in ('H9T1','H9T2','H9TL1')", "delete from tbVIP where VIP='H9TV'", "delete from tbJobMasterSchedule where sRoomNo='H9T1'",
             "delete from tbJobMasterScheduleLog where sRoomNo='H9T1'", "delete from tbJobSent where sJobcode='9394'",
             "delete from tbJobReminder where sPagingName in ('H9TP1','H9TP2')", "delete from tbGroupPaging where sPagingGroupNo='93921'",
             "delete from tbGCMMessage where userPaged in ('H9TP1','H9TP2','93921')", "delete from Room where RoomNo in ('H9T1','H9T2')",
@@ -138,17 +139,42 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub NewJobForACommonAreaGoesToTbGCMMessage()
+    Public Sub LookingUpARoomWithoutVIPBlanksTheLastRoomsVIP()
+        iVELRANEXServer = 0 : sFormatNewMessage = "#<JobID>#R<Room> <VIP>"
+        Dim f As frmNewJob = OpenNewJob()
+        f.txtRoomNo.Text = "H9T1" : Raise(f.txtRoomNo, "OnKeyDown", Enter)
+        Assert.Equal("GoldVIP", f.txtVIP.Text)
+        f.txtRoomNo.Text = "H9T2" : Raise(f.txtRoomNo, "OnKeyDown", Enter)
+        Assert.Equal("", f.txtVIP.Text.Trim())
+        AddItem(f, "1")
+        Send(f)
+        Dim id As Long = CLng(Scalar("select nJobID from tbJobMaster where sRoomNo='H9T2'"))
+        Assert.Equal("93921|#" & id & "#RH9T2", Gcm(id).Trim())
+    End Sub
+
+    Private Shared Function SendCommonAreaJob(typedRequester As String) As Long
         iVELRANEXServer = 1
         Dim f As frmNewJob = OpenNewJob()
         f.TabControl1.SelectedIndex = 1
         f.cboFloor.SelectedItem = "H9TF"
         Pick(f.lstLocation, 1, "H9TL1")
         f.cboChooseDept.SelectedIndex = f.cboChooseDept.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString() = "H9TDept")
-        f.cboRequest.SelectedItem = "H9T Runner2 93922"
+        f.cboRequest.SelectedItem = "H9T Runner2 93922" : f.txtRequest.Text = typedRequester
         AddItem(f, "4")
         Send(f)
-        Dim id As Long = CLng(Scalar("select nJobID from tbJobMaster where sRoomNo='H9TL1' and sGuestCode='CommonArea'"))
+        Return CLng(Scalar("select max(nJobID) from tbJobMaster where sRoomNo='H9TL1' and sGuestCode='CommonArea'"))
+    End Function
+
+    <Fact>
+    Public Sub CommonAreaJobWithATypedRequesterNamesHimInTheJobAndThePush()
+        Dim id As Long = SendCommonAreaJob("Lifeguard Tom")
+        Assert.Equal("Lifeguard Tom", Scalar("select sGuestName from tbJobMaster where nJobID=" & id))
+        Assert.Equal("#" & id & "#RH9TL1-H9T Lobby Lifeguard Tom 4 x H9T Towel  (25min)", Scalar("select sMessage from tbGCMMessage where userPaged='H9TP1' and JobID=" & id))
+    End Sub
+
+    <Fact>
+    Public Sub NewJobForACommonAreaGoesToTbGCMMessage()
+        Dim id As Long = SendCommonAreaJob("")
         Assert.Equal("H9TF|H9T Runner2 93922|H9TP1|25", Scalar("select concat(sExtNo,'|',sGuestName,'|',sAssignToUser,'|',Duration) from tbJobMaster where nJobID=" & id))
         Assert.Equal("#" & id & "#RH9TL1-H9T Lobby H9T Runner2 93922 4 x H9T Towel  (25min)", Scalar("select sMessage from tbGCMMessage where userPaged='H9TP1' and JobID=" & id))
         Assert.Equal("Job Expiry Level : 0", Scalar("select sRemarks from tbJobReminder where sPagingName='H9TP1' and nJobID=" & id))
