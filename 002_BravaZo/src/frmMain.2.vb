@@ -145,7 +145,7 @@ Partial Public Class frmMain
             If sBravaZoVersion <> "4.0.4" And sBravaZoVersion <> "" Then
                 MessageBox.Show("Please execute the QuaneTra to update application to the latest version!", "Alert", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 If My.Computer.FileSystem.FileExists(Application.StartupPath & "\QuaneTra.exe") Then
-                    System.Diagnostics.Process.Start(Application.StartupPath & "\QuaneTra.exe")
+                    System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "QuaneTra.exe"))
 
                 End If
             End If

@@ -83,8 +83,7 @@ Public Class LoginTests
         Dim q As String = Path.Combine(dir, "QuaneTra.exe"), marker As String = Path.Combine(Path.GetTempPath(), "h4-quanetra-started")
         If Not File.Exists(dat) Then File.WriteAllText(dat, "")
         File.Delete(marker)
-        File.WriteAllText(q, "#!/bin/sh" & vbLf & "touch " & marker & vbLf)
-        Process.Start("chmod", "+x " & q).WaitForExit()
+        File.Delete(q) : MakeUpdater(dir, marker)
         ExecQuery("update tbCCSsetting set setting_value = '4.0.5' where setting_name = 'BravaZo_version'", "")
         Dim l As TcpListener = Listen()
         Dim login As New Timer With {.Interval = 200}
@@ -108,8 +107,8 @@ Public Class LoginTests
             Assert.True(main.NewJobToolStripMenuItem.Available AndAlso main.ToolStripButton1.Available AndAlso main.UserLoginToolStripMenuItem.Available)
             Assert.False(main.PrintReportToolStripMenuItem.Available OrElse main.ToolStripButton4.Available OrElse main.DMLogToolStripMenuItem.Available)
             Assert.True(main.ChangePasswordToolStripMenuItem.Enabled)
-            Pump(Function() File.Exists(marker))
-            Assert.True(File.Exists(marker))
+            Pump(Function() File.Exists(marker) AndAlso File.ReadAllText(marker) <> "")
+            Assert.Equal(dir, File.ReadAllText(marker).TrimEnd("/"c))
         Finally
             login.Dispose()
             ExecQuery("update tbCCSsetting set setting_value = '4.0.4' where setting_name = 'BravaZo_version'", "")
@@ -160,6 +159,22 @@ Friend Module H4
         Loop
         Return s
     End Function
+
+    ''' <summary>Saves dir/QuaneTra.exe, a program that writes the folder it runs from into marker.</summary>
+    Public Sub MakeUpdater(dir As String, marker As String)
+        Dim ab = AppDomain.CurrentDomain.DefineDynamicAssembly(New Reflection.AssemblyName("QuaneTra"), Reflection.Emit.AssemblyBuilderAccess.Save, dir)
+        Dim tb = ab.DefineDynamicModule("QuaneTra", "QuaneTra.exe").DefineType("Updater")
+        Dim main = tb.DefineMethod("Main", Reflection.MethodAttributes.Public Or Reflection.MethodAttributes.Static)
+        Dim il = main.GetILGenerator()
+        il.Emit(Reflection.Emit.OpCodes.Ldstr, marker)
+        il.Emit(Reflection.Emit.OpCodes.Call, GetType(AppDomain).GetProperty("CurrentDomain").GetGetMethod())
+        il.Emit(Reflection.Emit.OpCodes.Callvirt, GetType(AppDomain).GetProperty("BaseDirectory").GetGetMethod())
+        il.Emit(Reflection.Emit.OpCodes.Call, GetType(File).GetMethod("WriteAllText", {GetType(String), GetType(String)}))
+        il.Emit(Reflection.Emit.OpCodes.Ret)
+        tb.CreateType()
+        ab.SetEntryPoint(main)
+        ab.Save("QuaneTra.exe")
+    End Sub
 
     ''' <summary>Lets the form's events run until cond holds (at most 5 s).</summary>
     Public Sub Pump(cond As Func(Of Boolean))
