@@ -244,20 +244,8 @@ Public Class MessagingTests
 
     <Fact>
     Public Sub J31_MobilesAreSavedAndEachChangeIsPosted()
-        Dim posts As New List(Of String)
-        Dim l As New Net.HttpListener : l.Prefixes.Add("http://127.0.0.1:18710/") : l.Start()
-        Threading.Tasks.Task.Run(Sub()
-                                     Try
-                                         Do
-                                             Dim c = l.GetContext()
-                                             SyncLock posts : posts.Add(c.Request.Url.AbsolutePath & "?" & New IO.StreamReader(c.Request.InputStream).ReadToEnd()) : End SyncLock
-                                             c.Response.Close()
-                                         Loop
-                                     Catch
-                                     End Try
-                                 End Sub)
-        sServerUrl = "http://127.0.0.1:18710"
-        Try
+        Using r As New IO.StreamReader(New IO.FileStream("/var/tmp/http.log", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite))
+            r.BaseStream.Seek(0, IO.SeekOrigin.End) ' what the mobile server stand-in logs from here on
             Dim f = Forms.frmMobile : f.Show()
             Assert.Equal({"Please input the PagerNo !!"}, CloseDialogs(Sub() Click(f.Button1)))
             f.txtPagerNo.Text = "T10Dan" : f.txtPagingNumber.Text = "9100104" : f.txtDescription.Text = "T10 Dan"
@@ -275,11 +263,9 @@ Public Class MessagingTests
             Assert.Null(Scalar("select id from tbPagingGroup where sPagerNo='T10Dave'"))
             Click(f.Button4)
             Assert.Equal("PagingGroup.rpt", sReportName)
-            Assert.Equal({"/BravaZo.php?maid_id=9100104&action=add", "/BravaZo.php?maid_id=9100105&old_maid_id=9100104&action=update",
-                          "/BravaZo.php?maid_id=9100105&action=delete"}, posts)
-        Finally
-            l.Stop()
-        End Try
+            Assert.Equal({"BravaZo.php action=add maid_id=9100104", "BravaZo.php action=update maid_id=9100105 old_maid_id=9100104",
+                          "BravaZo.php action=delete maid_id=9100105"}, r.ReadToEnd().Split({vbLf}, StringSplitOptions.None).Where(Function(x) x.StartsWith("BravaZo.php")))
+        End Using
     End Sub
 
     <Fact>
