@@ -786,7 +786,7 @@ Public Class frmNewJob
                 cboProperty.SelectedIndex = CInt(sBlockNo)
             End If
             If FieldExists(rs, "CheckOutDate") Then
-                If String.IsNullOrEmpty(rs.Fields("CheckOutDate").Value) Then
+                If String.IsNullOrEmpty(rs.Fields("CheckOutDate").Value.ToString) Then
                     txtCODate.Text = " "
                 Else
                     txtCODate.Text = Trim(rs.Fields("CheckOutDate").Value)

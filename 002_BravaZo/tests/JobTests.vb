@@ -5,7 +5,7 @@ Public Class JobData
     Public Sub New()
         UseDatabase()
         Dispose()
-        Run("insert into Room (RoomNo,ExtNo,GuestName,CustomerID,CheckInDate,CheckOutDate,Language,BlockNo,GroupID,Email,VIP) values ('H9T1','H9TE1','Mr Hnine Test','H9TC1','2024-06-01 14:00:00','2024-06-08 12:00:00','EN','1','Room','h9t@example.com','H9TV'),('H9T2','H9TE2','Ms Hnine Test','H9TC2','2024-06-02 14:00:00','2024-06-09 12:00:00','ZH','1','Room',NULL,NULL)",
+        Run("insert into Room (RoomNo,ExtNo,GuestName,CustomerID,CheckInDate,CheckOutDate,Language,BlockNo,GroupID,Email,VIP) values ('H9T1','H9TE1','Mr Hnine Test','H9TC1','2024-06-01 14:00:00','2024-06-08 12:00:00','EN','1','Room','h9t@example.com','H9TV'),('H9T2','H9TE2','Ms Hnine Test','H9TC2','2024-06-02 14:00:00','2024-06-09 12:00:00','ZH','1','Room',NULL,NULL),('H9T3','H9TE3','Mr Hthree Test','H9TC3','2024-06-03 14:00:00',NULL,'EN','1','Room',NULL,NULL)",
             "insert into tbVIP (VIP,VIPDesc) values ('H9TV','GoldVIP')",
             "insert into tbPagingGroup (sPagingName,sPagerNo,sCallingNo,sProperty,sDepartment) values ('H9T Runner','H9TP1','93921','Hotel','H9TDept'),('H9T Runner2','H9TP2','93922','Hotel','H9TDept')",
             "insert into tbJobInput (sJobGroup,JobDetail,sJobCode) values ('009','H9T Towel','9394')",
@@ -24,14 +24,14 @@ Public Class JobData
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Const jobs As String = "(select nJobID from tbJobMaster where sRoomNo in ('H9T1','H9T2','H9TL1'))"
+        Const jobs As String = "(select nJobID from tbJobMaster where sRoomNo in ('H9T1','H9T3','H9TL1'))"
         Run("delete from tbPrintSlipRequest where nJobID in " & jobs, "delete from tbJobFollowUp where nJobID in " & jobs,
             "delete from tbMaterial where nJobID in " & jobs, "delete from tbCourtesy where Agent='H9T Agent'",
             "delete from tbPrintSlipRequest where nJobID in (select nJobID from tbJobMasterSchedule where sRoomNo='H9T1')",
-            "delete from tbJobMaster where sRoomNo in ('H9T1','H9T2','H9TL1')", "delete from tbVIP where VIP='H9TV'", "delete from tbJobMasterSchedule where sRoomNo='H9T1'",
+            "delete from tbJobMaster where sRoomNo in ('H9T1','H9T3','H9TL1')", "delete from tbVIP where VIP='H9TV'", "delete from tbJobMasterSchedule where sRoomNo='H9T1'",
             "delete from tbJobMasterScheduleLog where sRoomNo='H9T1'", "delete from tbJobSent where sJobcode='9394'",
             "delete from tbJobReminder where sPagingName in ('H9TP1','H9TP2')", "delete from tbGroupPaging where sPagingGroupNo='93921'",
-            "delete from tbGCMMessage where userPaged in ('H9TP1','H9TP2','93921')", "delete from Room where RoomNo in ('H9T1','H9T2')",
+            "delete from tbGCMMessage where userPaged in ('H9TP1','H9TP2','93921')", "delete from Room where RoomNo in ('H9T1','H9T2','H9T3')",
             "delete from tbPagingGroup where sDepartment='H9TDept'", "delete from tbJobInput where sJobCode in ('9394','9395')",
             "delete from tbEscalationByJobcode where sJobCode='9394'", "delete from tbCallPath where sPath='H9TPath'",
             "delete from tbLocation where LocationID='H9TL1'", "delete from tbJobExpireLocation where sFloor='H9TF'",
@@ -139,17 +139,17 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub LookingUpARoomWithoutVIPBlanksTheLastRoomsVIP()
+    Public Sub LookingUpARoomWithoutVIPOrCheckOutBlanksTheLastRooms()
         iVELRANEXServer = 0 : sFormatNewMessage = "#<JobID>#R<Room> <VIP>"
         Dim f As frmNewJob = OpenNewJob()
         f.txtRoomNo.Text = "H9T1" : Raise(f.txtRoomNo, "OnKeyDown", Enter)
         Assert.Equal("GoldVIP", f.txtVIP.Text)
-        f.txtRoomNo.Text = "H9T2" : Raise(f.txtRoomNo, "OnKeyDown", Enter)
-        Assert.Equal("", f.txtVIP.Text.Trim())
+        f.txtRoomNo.Text = "H9T3" : Raise(f.txtRoomNo, "OnKeyDown", Enter)
+        Assert.Equal("|", f.txtVIP.Text.Trim() & "|" & f.txtCODate.Text.Trim())
         AddItem(f, "1")
         Send(f)
-        Dim id As Long = CLng(Scalar("select nJobID from tbJobMaster where sRoomNo='H9T2'"))
-        Assert.Equal("93921|#" & id & "#RH9T2", Gcm(id).Trim())
+        Dim id As Long = CLng(Scalar("select nJobID from tbJobMaster where sRoomNo='H9T3'"))
+        Assert.Equal("93921|#" & id & "#RH9T3", Gcm(id).Trim())
     End Sub
 
     Private Shared Function SendCommonAreaJob(typedRequester As String) As Long
