@@ -12,7 +12,7 @@ Public Class frmJobView
             Sql = "Select a.sAddedBy,a.nStatus,a.nJobID,a.sRoomNo,a.sGuestName,a.sAssignToUser,a.sAssignToDept,a.sRemarks,a.dtAddedDate,a.nCount,a.sMobileNo,a.Duration,a.dtNextExpire,a.nIsNew,a.sCourtesy,b.Description,a.sExtNo,a.nPicture,a.nAssignType,a.dtSettledDate FROM tbJobMaster As a, tbJobDetail As b where a.sJobType=b.sJobType And a.dtAddedDate between '" & DTStartDate.Value.ToString("yyyy-MM-dd") & " 00:00:00.000' and '" & DTEndDate.Value.ToString("yyyy-MM-dd") & " 23:59:59.000'"
             ' The chosen statuses, departments and location filter as in frmMain.ReloadJob; an
             ' empty fragment adds no filter.
-            st = GetJobStatus()
+            st = frmMain.GetJobStatus({chkStatus0, chkStatus1, chkStatus2, chkStatus3, chkStatus4, chkStatus5})
             sDept = frmMain.GetDeptCode({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
             If st <> "" Then Sql &= " AND (" & st & ")"
             If sDept <> "" Then Sql &= " AND " & sDept
@@ -41,33 +41,8 @@ Public Class frmJobView
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Boxes 0-3 are those nStatus codes, TimeOut is code 7 and Extended is a job with a turnaround
-    ''' time not yet settled, as in frmMain.GetJobStatus. All boxes or none means no status filter.
-    ''' </summary>
-    Private Function GetJobStatus() As String
-        Dim ar() As CheckBox = {chkStatus0, chkStatus1, chkStatus2, chkStatus3, chkStatus4, chkStatus5}
-        Dim sIn As String = "", sStatus As String = ""
-        If ar.All(Function(c) c.Checked) Then Return ""
-        For i As Integer = 0 To 5
-            If ar(i).Checked And i <> 4 Then sIn &= "," & If(i = 5, 7, i)
-        Next
-        If sIn <> "" Then sStatus = "a.nStatus in (" & sIn.Substring(1) & ")"
-        If chkStatus4.Checked Then sStatus &= If(sStatus = "", "", " OR ") & "(a.nTurnAroundTime > 0 AND a.dtSettledDate is null)"
-        Return sStatus
-    End Function
-
     Private Sub frmJobView_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim rs As New ADODB.Recordset
-        Dim arDept() As CheckBox = {chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9}
-        ' Labels the department boxes from tbJobDetail as frmMain.LoadDeptCombo does.
-        If ExecRS("select sJobType, Description from tbJobDetail order by sJobType", rs) Then
-            For i As Integer = 0 To 8
-                If rs.EOF Then Exit For
-                arDept(i).Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
-                rs.MoveNext()
-            Next
-        End If
+        frmMain.LoadDeptCombo({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
         ReloadJob()
     End Sub
 

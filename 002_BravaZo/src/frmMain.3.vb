@@ -242,7 +242,7 @@ Partial Public Class frmMain
             Me.Cursor = Cursors.WaitCursor
 
             'status
-            st = GetJobStatus()
+            st = GetJobStatus({chkStatus0, chkStatus1, chkStatus2, chkStatus3, chkStatus4, chkStatus5, chkStatus6})
             'dept
             sDept = GetDeptCode({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
 

@@ -13,7 +13,7 @@ Partial Public Class frmMain
     ''' order. Rows after the ninth are ignored. With fewer rows, the remaining boxes keep their
     ''' current text.
     ''' </summary>
-    Private Sub LoadDeptCombo()
+    Friend Shared Sub LoadDeptCombo(ByVal arDept() As CheckBox)
         Try
             Dim sql As String
             Dim rs As ADODB.Recordset
@@ -25,27 +25,9 @@ Partial Public Class frmMain
                 If Not rs.EOF Then
                     iCount = 1
                     Do While Not rs.EOF
-                        If iCount = 1 Then
-                            ' The ampersand is doubled so the label shows it literally instead of
-                            ' treating it as a mnemonic marker.
-                            chkDept1.Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
-                        ElseIf iCount = 2 Then
-                            chkDept2.Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
-                        ElseIf iCount = 3 Then
-                            chkDept3.Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
-                        ElseIf iCount = 4 Then
-                            chkDept4.Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
-                        ElseIf iCount = 5 Then
-                            chkDept5.Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
-                        ElseIf iCount = 6 Then
-                            chkDept6.Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
-                        ElseIf iCount = 7 Then
-                            chkDept7.Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
-                        ElseIf iCount = 8 Then
-                            chkDept8.Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
-                        ElseIf iCount = 9 Then
-                            chkDept9.Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
-                        End If
+                        ' The ampersand is doubled so the label shows it literally instead of
+                        ' treating it as a mnemonic marker.
+                        If iCount <= 9 Then arDept(iCount - 1).Text = rs.Fields(0).Value & "-" & Replace(rs.Fields(1).Value, "&", "&&")
                         iCount = iCount + 1
                         rs.MoveNext()
                     Loop
@@ -337,14 +319,13 @@ Partial Public Class frmMain
     ''' Builds the job-status part of the WHERE clause from the seven status boxes; an empty result
     ''' means no status filter.
     ''' </summary>
-    Private Function GetJobStatus() As String
+    Friend Shared Function GetJobStatus(ByVal ar() As CheckBox) As String
         Dim first As Boolean = True
         Dim value As Integer
         Dim count As Integer = 0
         Dim sStatus As String = ""
         Try
             'message Status
-            Dim ar() As CheckBox = {chkStatus0, chkStatus1, chkStatus2, chkStatus3, chkStatus4, chkStatus5, chkStatus6}
             For value = 0 To 3
                 If ar(value).Checked Then
                     If first Then
@@ -388,7 +369,7 @@ Partial Public Class frmMain
             End If
             ' Box 6 is the settled counterpart of box 4, so ticking both matches every job with a
             ' positive turnaround time.
-            If ar(6).Checked = True Then
+            If ar.Length > 6 AndAlso ar(6).Checked = True Then
                 If first Then
                     sStatus = "(a.nTurnAroundTime > 0 AND NOT(a.dtSettledDate is null)) "
                     count += 1
@@ -399,9 +380,9 @@ Partial Public Class frmMain
                 End If
             End If
 
-            ' Ticking all seven boxes is treated the same as ticking none, and no status condition
+            ' Ticking all the boxes is treated the same as ticking none, and no status condition
             ' is returned.
-            If count = 7 Or count = 0 Then
+            If count = ar.Length Or count = 0 Then
                 Return ""
             Else
                 Return sStatus
