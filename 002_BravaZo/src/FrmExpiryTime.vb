@@ -33,10 +33,10 @@ Public Class frmExpiryTime
                 Button2.Text = "更新"
                 Button3.Text = "删除"
                 Button4.Text = "打印"
-                lstExpireByJob.Columns.Item(1).Text = "任务代码"
-                lstExpireByJob.Columns.Item(2).Text = "任务描述"
-                lstExpireByJob.Columns.Item(3).Text = "层级"
-                lstExpireByJob.Columns.Item(4).Text = "时间（分钟）"
+                lstExpireByJob.Columns.Item(2).Text = "任务代码"
+                lstExpireByJob.Columns.Item(3).Text = "任务描述"
+                lstExpireByJob.Columns.Item(4).Text = "层级"
+                lstExpireByJob.Columns.Item(5).Text = "时间（分钟）"
                 Button8.Text = "添加"
                 Button7.Text = "更新"
                 Button6.Text = "删除"
@@ -63,10 +63,10 @@ Public Class frmExpiryTime
                 Button2.Text = "更新"
                 Button3.Text = "刪除"
                 Button4.Text = "列印"
-                lstExpireByJob.Columns.Item(1).Text = "工作編號"
-                lstExpireByJob.Columns.Item(2).Text = "工作描述"
-                lstExpireByJob.Columns.Item(3).Text = "層級"
-                lstExpireByJob.Columns.Item(4).Text = "時間（分鐘）"
+                lstExpireByJob.Columns.Item(2).Text = "工作編號"
+                lstExpireByJob.Columns.Item(3).Text = "工作描述"
+                lstExpireByJob.Columns.Item(4).Text = "層級"
+                lstExpireByJob.Columns.Item(5).Text = "時間（分鐘）"
                 Button8.Text = "新增"
                 Button7.Text = "更新"
                 Button6.Text = "刪除"
@@ -114,6 +114,7 @@ Public Class frmExpiryTime
                         rs.MoveNext()
                     End While
                 End If
+                rs.Close()
                 rs = Nothing
             End If
 
@@ -129,6 +130,7 @@ Public Class frmExpiryTime
                         rs.MoveNext()
                     End While
                 End If
+                rs.Close()
                 rs = Nothing
             End If
 
@@ -148,6 +150,7 @@ Public Class frmExpiryTime
                         rs.MoveNext()
                     End While
                 End If
+                rs.Close()
                 rs = Nothing
             End If
 
@@ -423,6 +426,7 @@ Public Class frmExpiryTime
                 sSql = sSql & CInt(Me.txtExpireJob.Text) & ")"
                 If Not Common.ExecQuery(sSql, sErrChk) Then
                     Common.DisplayMessage(Me.Name + " Add : " + sSql, "Err")
+                    Exit Sub
                 End If
             End If
 
@@ -452,11 +456,13 @@ Public Class frmExpiryTime
                 End If
                 i += 1
             Next
+            If i = 0 Then Exit Sub
             sId = sId & ")"
 
             sSql = "delete from tbJobExpireByJob where ID in " & sId
             If Not Common.ExecQuery(sSql, sErrChk) Then
                 Common.DisplayMessage("tbJobExpireByJob Delete function : " & sErrChk, "")
+                Exit Sub
             End If
 
             Common.DisplayMessage("tbJobExpireByJob Deleted " & sSql, "")
@@ -487,6 +493,7 @@ Public Class frmExpiryTime
                 i += 1
             Next
 
+            If i = 0 Then Exit Sub
             sSql = "delete from tbJobExpireAction where  " & sId
             If Not Common.ExecQuery(sSql, sErrChk) Then
                 Common.DisplayMessage("tbJobExpireAction Delete function : " & sErrChk, "")
