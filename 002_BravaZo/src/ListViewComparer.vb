@@ -32,7 +32,7 @@ Class ListViewComparer
                 ' comes before "10", whereas text order puts "10" first. Otherwise dates are
                 ' tried, then plain text.
                 If IsNumeric(string_x) And IsNumeric(string_y) Then
-                    Return CDbl(Val(string_x)).CompareTo(Val(string_y))
+                    Return CDbl(string_x).CompareTo(CDbl(string_y))
                 ElseIf IsDate(string_x) And IsDate(string_y) Then
                     Return Date.Parse(string_x).CompareTo(Date.Parse(string_y))
                 Else
@@ -41,7 +41,7 @@ Class ListViewComparer
             Else
                 ' Descending order swaps the operands rather than negating the result.
                 If IsNumeric(string_x) And IsNumeric(string_y) Then
-                    Return CDbl(Val(string_y)).CompareTo(Val(string_x))
+                    Return CDbl(string_y).CompareTo(CDbl(string_x))
                 ElseIf IsDate(string_x) And IsDate(string_y) Then
                     Return Date.Parse(string_y).CompareTo(Date.Parse(string_x))
                 Else
