@@ -367,8 +367,7 @@ Public Class frmAdhoc
 
             If Search = "" Then
 
-                sSql = "select tbGroupPaging.AdhocID,tbGroupPaging.dtAddedDate,tbGroupPaging.sAddedBy,tbGroupPaging.sRemarks,tbGroupPaging.sPagingGroupNo,tbPagingGroup.sPagerNo,tbGroupPaging.dtReadDate,tbGroupPaging.nPicture "
-                sSql = sSql & "from tbGroupPaging  LEFT OUTER JOIN tbPagingGroup ON tbGroupPaging.sPagingGroupNo=tbPagingGroup.sCallingNo where right(tbPagingGroup.sPagerNo,3) <> 'Grp' AND dtAddeddate between '" & DTStartDate.Value.ToString("yyyy-MM-dd") & " 00:00:00' AND '" & DTEndDate.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+                sSql = "select * from tbEmergency where code=''"
             Else
                 sSql = "select * from tbEmergency where code='" & Search.Replace("'", "''") & "'"
 
@@ -495,6 +494,12 @@ Public Class frmAdhoc
             If System.IO.File.Exists(AppDomain.CurrentDomain.BaseDirectory & sPic3) Then
                 My.Computer.FileSystem.DeleteFile(AppDomain.CurrentDomain.BaseDirectory & sPic3)
             End If
+            PictureBox1.Image = Nothing
+            PictureBox2.Image = Nothing
+            PictureBox3.Image = Nothing
+            sPic1 = ""
+            sPic2 = ""
+            sPic3 = ""
         Catch ex As Exception
             DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
 
@@ -567,6 +572,7 @@ Public Class frmAdhoc
                         rs.MoveNext()
                     Loop
                 End If
+                rs.Close()
             End If
 
 
