@@ -52,8 +52,8 @@ Public Class frmAdhocSpeedDial
                         Me.cboProperty.Items.Add(adoTemp.Fields(1).Value)
                         adoTemp.MoveNext()
                     Loop
-                    adoTemp.Close()
                 End If
+                adoTemp.Close()
                 adoTemp = Nothing
             End If
             cboProperty.SelectedIndex = 0
@@ -62,6 +62,8 @@ Public Class frmAdhocSpeedDial
             cboPager.SelectedIndex = 0
         Catch ex As Exception
             Common.DisplayMessage(System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod.Name & " :" & ex.Message, "Err")
+        Finally
+            If adoTemp IsNot Nothing AndAlso adoTemp.State = ADODB.ObjectStateEnum.adStateOpen Then adoTemp.Close()
         End Try
     End Sub
 
@@ -182,6 +184,7 @@ Public Class frmAdhocSpeedDial
             Sql = Sql & "','" & Replace(Microsoft.VisualBasic.Trim(cboPager.Text), "'", "''") & "')"
             If Common.ExecQuery(Sql, Database) = False Then
                 Common.DisplayMessage(Me.Name & " Add : " & Sql, "Err")
+                Exit Sub
             End If
             Common.DisplayMessage("Adhoc Speed Dial added for " & Microsoft.VisualBasic.Trim(txtCode.Text) & "-" & Replace(Microsoft.VisualBasic.Trim(txtMessage.Text), "'", "''"), "")
             ReloadAdhoc()
@@ -198,6 +201,7 @@ Public Class frmAdhocSpeedDial
             Sql = Sql & "' Where id = " & lblID.Text
             If Common.ExecQuery(Sql, Database) = False Then
                 Common.DisplayMessage(Me.Name & " Add : " & Sql, "Err")
+                Exit Sub
             End If
             Common.DisplayMessage("Adhoc Speed Dial updated for " & Microsoft.VisualBasic.Trim(txtCode.Text) & "-" & Replace(Microsoft.VisualBasic.Trim(txtMessage.Text), "'", "''"), "")
             ReloadAdhoc()
@@ -220,6 +224,7 @@ Public Class frmAdhocSpeedDial
                 End If
                 counter = counter + 1
             Next
+            If counter = 0 Then Exit Sub
             sData = sData + ")"
             SQL = "delete from tbEmergency where id in " & sData
             If Common.ExecQuery(SQL, Database) = False Then
