@@ -102,13 +102,14 @@ Public Class frmAssignJob
             If ExecRS(strSql, rs) Then
                 If Not rs.EOF Then
                     While Not rs.EOF
-                        If Not String.IsNullOrEmpty(rs(0).Value) Then
+                        If Not IsDBNull(rs(0).Value) AndAlso Not String.IsNullOrEmpty(rs(0).Value) Then
                             Me.cboDept.Items.Add(rs(0).Value)
                         End If
 
                         rs.MoveNext()
                     End While
                 End If
+                rs.Close()
             End If
             rs = Nothing
             ' This raises SelectedIndexChanged, which reloads the runner list unfiltered.
@@ -210,6 +211,7 @@ Public Class frmAssignJob
                     GetJobParameters.Add("{tbJobFollowUp.nJobID} = " & strJobID)
 
                 End If
+                rs.Close()
                 rs = Nothing
             End If
         Catch ex As Exception
@@ -243,7 +245,7 @@ Public Class frmAssignJob
             strSql = strSql & "'" & Replace(g_UserID, "'", "''") & "','"
             ' A fixed 24-hour pattern keeps the stored local time independent of the machine's
             ' culture settings.
-            strSql = strSql & Now.ToString("yyyy-MM-dd HH:mm:ss") & "',"
+            strSql = strSql & Now.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "',"
             strSql = strSql & "1,"
             strSql = strSql & "'ReAssign Job " & strJobID & " By:" & Replace(g_UserID, "'", "''") & " From : " & Replace(lblAssignTo.Text, "'", "''") & " To : " & Replace(strDept, "'", "''") & "',"
             strSql = strSql & "0)"
