@@ -64,8 +64,8 @@ Public Class frmAssignRoom
                         cboAssignRoomProperty.Items.Add(oRsTmp(1).Value)
                         oRsTmp.MoveNext()
                     Loop
-                    oRsTmp.Close()
                 End If
+                oRsTmp.Close()
                 oRsTmp = Nothing
             End If
             cboAssignRoomProperty.SelectedIndex = 0
@@ -73,6 +73,8 @@ Public Class frmAssignRoom
             ReloadAssignRoom("")
         Catch ex As Exception
             DisplayMessage(System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodInfo.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+        Finally
+            If oRsTmp IsNot Nothing AndAlso oRsTmp.State <> ADODB.ObjectStateEnum.adStateClosed Then oRsTmp.Close()
         End Try
     End Sub
     Private Sub LoadPager()
@@ -89,12 +91,14 @@ Public Class frmAssignRoom
                         cboAssignTo.Items.Add(oRsTmp(0).Value)
                         oRsTmp.MoveNext()
                     Loop
-                    oRsTmp.Close()
                 End If
+                oRsTmp.Close()
                 oRsTmp = Nothing
             End If
         Catch ex As Exception
             DisplayMessage(System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodInfo.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+        Finally
+            If oRsTmp IsNot Nothing AndAlso oRsTmp.State <> ADODB.ObjectStateEnum.adStateClosed Then oRsTmp.Close()
         End Try
     End Sub
     Private Sub ReloadAssignRoom(Optional ByVal key As String = "")
@@ -194,16 +198,20 @@ Public Class frmAssignRoom
                 Next
                 j = 0
                 i = i + 1
-                If k = 0 Then
-                    ' The first checked row opens the list with "(" and later rows add ",id"; k
-                    ' tells the first row apart from the rest.
+                If lstAssignRoom.CheckedItems.Item(ksub).SubItems(1).Text = "" Then
+                    ' A room without an assignment row has no id to delete.
+                ElseIf k = 0 Then
+                    ' The first checked row with an id opens the list with "(" and later rows add
+                    ' ",id"; k tells the first such row apart from the rest.
                     SearchID = "(" & lstAssignRoom.CheckedItems.Item(ksub).SubItems(1).Text
+                    k = k + 1
                 Else
                     SearchID = SearchID & "," & lstAssignRoom.CheckedItems.Item(ksub).SubItems(1).Text
+                    k = k + 1
                 End If
-                k = k + 1
                 ksub = ksub + 1
             Next
+            If k = 0 Then Exit Sub
             SearchID = SearchID & ")"
             ' With ids 12 and 15 checked, SearchID is "(12,15)" and the statement becomes "delete
             ' from tbAssignRoom where id in (12,15)"; ids are joined unquoted.
