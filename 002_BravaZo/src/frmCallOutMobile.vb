@@ -170,7 +170,7 @@ Public Class frmCallOutMobile
 
             ' A duplicate means the same property, code and mobile; the voice file is not
             ' compared.
-            If RecExist("code", "tbCallOutMobile", "sProperty='" & SqlText(cboProperty.Text) & "' AND code='" & SqlText(cboCode.Text) & "' AND sMobile='" & SqlText(cboMobile.Text) & "'") Then
+            If RecExist("code", "tbCallOutMobile", "sProperty='" & SqlText(Trim(cboProperty.Text)) & "' AND code='" & SqlText(cboCode.Text.Trim()) & "' AND sMobile='" & SqlText(Trim(cboMobile.Text)) & "'") Then
                 MessageBox.Show("Record Already Exist", "Duplicate", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
@@ -181,6 +181,7 @@ Public Class frmCallOutMobile
             sSql = sSql & "'" & SqlText(Trim(cboMobile.Text)) & "','" & SqlText(txtVoiceFile.Text.Trim()) & "')"
             If Not ExecQuery(sSql, sData) Then
                 DisplayMessage(Me.Name & " Add : " & sSql, "Err")
+                Exit Sub
             End If
             DisplayMessage(" Callout Mobile added :" & Trim(cboMobile.Text) & "-" & txtVoiceFile.Text.Trim(), "")
             LoadCallOutMobile()
@@ -204,6 +205,7 @@ Public Class frmCallOutMobile
 
             If Not ExecQuery(sSql, sData) Then
                 DisplayMessage(Me.Name & " Add : " & sSql, "Err")
+                Exit Sub
             End If
             DisplayMessage(" Callout Mobile updated :" & Trim(cboMobile.Text) & "-" & txtVoiceFile.Text.Trim(), "")
             LoadCallOutMobile()
@@ -256,6 +258,7 @@ Public Class frmCallOutMobile
             sSql = "delete from tbCallOutMobile where ID in " & sVal
             If Not ExecQuery(sSql, sData) Then
                 DisplayMessage("tbCallOutMobile Delete function : " & sData, "Err")
+                Exit Sub
             End If
             DisplayMessage("tbCallOutMobile Deleted " & sSql, "")
             LoadCallOutMobile()
