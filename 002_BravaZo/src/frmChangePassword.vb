@@ -73,7 +73,9 @@ Public Class frmChangePassword
                 CheckPassword = False
             End If
         Catch ex As Exception
-            CheckPassword = False
+            Throw
+        Finally
+            If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
     End Function
 
