@@ -17,10 +17,10 @@ Public Class frmCodeTemplate
                 GroupBox2.Text = "明细"
                 Label1.Text = "关键字"
                 Button1.Text = "查找"
-                lstMessage.Columns(1).Text = "代码"
-                lstMessage.Columns(2).Text = "消息"
-                lstMessage.Columns(3).Text = "物业"
-                lstMessage.Columns(4).Text = "群组"
+                lstMessage.Columns(2).Text = "代码"
+                lstMessage.Columns(3).Text = "消息"
+                lstMessage.Columns(4).Text = "物业"
+                lstMessage.Columns(5).Text = "群组"
 
             ElseIf iLanguage = 3 Then
                 Me.Text = "尋找緊急編號"
@@ -28,10 +28,10 @@ Public Class frmCodeTemplate
                 GroupBox2.Text = "詳細資料"
                 Label1.Text = "關鍵字"
                 Button1.Text = "尋找"
-                lstMessage.Columns(1).Text = "編號"
-                lstMessage.Columns(2).Text = "訊息"
-                lstMessage.Columns(3).Text = "物業"
-                lstMessage.Columns(4).Text = "群組"
+                lstMessage.Columns(2).Text = "編號"
+                lstMessage.Columns(3).Text = "訊息"
+                lstMessage.Columns(4).Text = "物業"
+                lstMessage.Columns(5).Text = "群組"
             End If
         Catch ex As Exception
             DisplayMessage(System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodInfo.GetCurrentMethod().Name & " :" & ex.Message, "Err")
