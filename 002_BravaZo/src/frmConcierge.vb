@@ -27,10 +27,10 @@ Public Class frmConcierge
       sSQL &= "'" & SqlText(Trim(txtGroup.Text)) & "',"
       sSQL &= "'" & SqlText(Trim(cboCategory.Text)) & "',"
       sSQL &= "'" & SqlText(Trim(cboJobCode.Text)) & "',"
-      sSQL &= Trim(txtAptCharge.Text) & ","
+      sSQL &= CDec(Trim(txtAptCharge.Text)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
       ' New jobs always start with CurrentStock and ReserveStock at 0, and neither field is edited
       ' on this screen.
-      sSQL &= Trim(txtGuestCharge.Text) & ",0,0,"
+      sSQL &= CDec(Trim(txtGuestCharge.Text)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",0,0,"
       ' Only the text before the dash is stored, so "1-Available" saves as '1'. The selection
       ' handler relies on this code being the item's index.
       sSQL &= "'" & SqlText(Common.Before(Trim(cboAvailability.Text), "-")) & "')"
@@ -66,6 +66,7 @@ Public Class frmConcierge
           cboJobCode2.Items.Add(rec.Fields(0).Value.trim)
           rec.MoveNext()
         End While
+        rec.Close()
         rec = Nothing
       End If
       cboLang.Items.Clear()
@@ -77,6 +78,7 @@ Public Class frmConcierge
           cboLang.Items.Add(rec.Fields(0).Value.trim)
           rec.MoveNext()
         End While
+        rec.Close()
         rec = Nothing
       End If
 
@@ -87,6 +89,7 @@ Public Class frmConcierge
           cboLang2.Items.Add(rec.Fields(0).Value.trim)
           rec.MoveNext()
         End While
+        rec.Close()
         rec = Nothing
       End If
 
@@ -112,6 +115,7 @@ Public Class frmConcierge
           cboCategory.Items.Add(rec.Fields(0).Value.trim)
           rec.MoveNext()
         End While
+        rec.Close()
         rec = Nothing
       End If
       Cursor = Cursors.Default
@@ -259,6 +263,7 @@ Public Class frmConcierge
           c += 1
           rec.MoveNext()
         End While
+        rec.Close()
         rec = Nothing
       End If
 
@@ -429,8 +434,8 @@ Public Class frmConcierge
       sSQL &= "ConciergeGroup='" & SqlText(Trim(txtGroup.Text)) & "',"
       sSQL &= "category='" & SqlText(Trim(cboCategory.Text)) & "',"
       sSQL &= "sJobCode='" & SqlText(Trim(cboJobCode.Text)) & "',"
-      sSQL &= "AptCharge=" & Trim(txtAptCharge.Text) & ","
-      sSQL &= "GuestCharge=" & Trim(txtGuestCharge.Text) & ","
+      sSQL &= "AptCharge=" & CDec(Trim(txtAptCharge.Text)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+      sSQL &= "GuestCharge=" & CDec(Trim(txtGuestCharge.Text)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
       sSQL &= "Availability='" & SqlText(Common.Before(Trim(cboAvailability.Text), "-")) & "'"
       ' lblID holds a row ID only after a row in lstJob has been selected. Until then it holds its
       ' designer text, "lblID".
@@ -508,7 +513,7 @@ Public Class frmConcierge
       sSQL = "insert into tbConciergeCategory (Language,CategoryItem,Description) VALUES ("
       sSQL &= "'" & SqlText(Trim(cboLang.Text)) & "',"
       sSQL &= "'" & SqlText(Trim(txtCatItem.Text)) & "',"
-      sSQL &= "'" & SqlText(Trim(txtCatDesc.Text)) & "')"
+      sSQL &= "N'" & SqlText(Trim(txtCatDesc.Text)) & "')"
       If Not Common.ExecQuery(sSQL, xErrMsg) Then
         Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
       End If
