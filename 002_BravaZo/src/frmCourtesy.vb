@@ -237,10 +237,11 @@ Public Class frmCourtesy
             ' trimmed, but the agent name is not.
             strSQLQuery = strSQLQuery & Status & ",N'" & Replace(txtAgent.Text, "'", "''") & "',N'" & Replace(Trim(txtComment.Text), "'", "''") & "')"
 
-            ' A failed insert is reported and then execution continues, so the update and the
-            ' success message below still run.
+            ' A failed insert is reported and the save stops, so the job is not flagged and the
+            ' form stays open with the answer.
             If ExecQuery(strSQLQuery, strConn) = False Then
                 DisplayMessage(Me.Name & " Add : " & strSQLQuery, "Err")
+                Exit Sub
             End If
 
             strSQLQuery = "update tbJobMaster set sCourtesy = 1 where nJobID = " & m_strJobID
