@@ -89,6 +89,7 @@ Public Class frmDMCodeInput
    
     Private Sub lstCode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstCode.SelectedIndexChanged
         Try
+            If lstCode.FocusedItem Is Nothing Then Exit Sub
             Dim selectedIndex = lstCode.FocusedItem.Index
             lstCode.Items(selectedIndex).Focused = True
 
@@ -192,7 +193,7 @@ Public Class frmDMCodeInput
         Try
             ' Duplicates are judged on ServiceCode alone, so the same code cannot be added again
             ' under another department.
-            If RecExist("ServiceCode", "tbDMCode", "ServiceCode='" & Replace(txtServiceCode.Text, "'", "''") & "'") Then
+            If RecExist("ServiceCode", "tbDMCode", "ServiceCode=N'" & Replace(Trim(txtServiceCode.Text), "'", "''") & "'") Then
                 MessageBox.Show("Record Already Exist", "Duplicate", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
@@ -201,8 +202,11 @@ Public Class frmDMCodeInput
             ' Each field is trimmed and its single quotes doubled. The N prefix keeps Chinese text
             ' intact in the stored values.
             strsql = strsql & "N'" & Replace(Trim(txtServiceCode.Text), "'", "''") & "',N'" & Replace(Trim(txtDept.Text), "'", "''") & "',N'" & Replace(Trim(txtItems.Text), "'", "''") & "')"
-            If ExecQuery(strsql, errstr) = False Then DisplayMessage(Me.Name & " Add : " & strsql, "Err")
-            DisplayMessage("DM  code Added for ID: " & Trim(txtServiceCode.Text) & "-" & Trim(txtDept.Text) & "," & Trim(txtItems.Text), "")
+            If ExecQuery(strsql, errstr) = False Then
+                DisplayMessage(Me.Name & " Add : " & strsql, "Err")
+            Else
+                DisplayMessage("DM  code Added for ID: " & Trim(txtServiceCode.Text) & "-" & Trim(txtDept.Text) & "," & Trim(txtItems.Text), "")
+            End If
 
             ReloadCode()
         Catch ex As Exception
@@ -218,8 +222,11 @@ Public Class frmDMCodeInput
             ' The row is chosen by the hidden lblID from the last selected list row. All three
             ' fields are overwritten with the current text boxes.
             strsql = "Update tbDMCode Set ServiceCode = N'" & Replace(Trim(txtServiceCode.Text), "'", "''") & "',dept= N'" & Replace(Trim(txtDept.Text), "'", "''") & "',items=N'" & Replace(Trim(txtItems.Text), "'", "''") & "' where id = " & lblID.Text
-            If ExecQuery(strsql, errstr) = False Then DisplayMessage(Me.Name & " Update : " & strsql, "Err")
-            DisplayMessage("DM  code updated for ID: " & Trim(txtServiceCode.Text) & "-" & Trim(txtDept.Text) & "," & Trim(txtItems.Text), "")
+            If ExecQuery(strsql, errstr) = False Then
+                DisplayMessage(Me.Name & " Update : " & strsql, "Err")
+            Else
+                DisplayMessage("DM  code updated for ID: " & Trim(txtServiceCode.Text) & "-" & Trim(txtDept.Text) & "," & Trim(txtItems.Text), "")
+            End If
 
             ReloadCode()
 
@@ -249,8 +256,11 @@ Public Class frmDMCodeInput
             Next
             id = id & ")"
             strsql = "delete from tbDMCode where id in " & id
-            If Not ExecQuery(strsql, errstr) Then DisplayMessage("tbDMCode Delete function : " & errstr, "")
-            DisplayMessage("tbDMCode Deleted " & strsql, "")
+            If Not ExecQuery(strsql, errstr) Then
+                DisplayMessage("tbDMCode Delete function : " & errstr, "")
+            Else
+                DisplayMessage("tbDMCode Deleted " & strsql, "")
+            End If
             ReloadCode()
             txtServiceCode.Text = ""
             txtItems.Text = ""
