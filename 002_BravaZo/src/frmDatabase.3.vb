@@ -199,6 +199,7 @@ Partial Public Class frmDatabase
             Dim str As String
             Dim errorMsg As String = ""
 
+            If lblSlipID.Text.Trim = "" Then Exit Sub
             str = "Update tbPrintSlip Set sJobGroup = '" & txtJobGroup.Text.Replace("'", "''") & "',sPrintServer='" & cboPrinters.Text.Replace("'", "''") & "',"
             ' The row is chosen by lblSlipID, which the list's selection handler fills, so a row
             ' must have been picked before Update is pressed.
@@ -206,10 +207,10 @@ Partial Public Class frmDatabase
             If Not ExecQuery(str, errorMsg) Then
                 DisplayMessage(Me.Name & " Update : " & str, "Err")
             Else
+                DisplayMessage("SlipPrinter Setting updated:" & txtJobGroup.Text & "," & cboPrinters.Text & "," & txtHeader.Text.Trim, "")
                 txtJobGroup.Text = ""
                 txtHeader.Text = ""
             End If
-            DisplayMessage("SlipPrinter Setting updated:" & txtJobGroup.Text & "," & cboPrinters.Text & "," & txtHeader.Text.Trim, "")
             ReloadSlipPrinter("")
         Catch ex As Exception
             DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
