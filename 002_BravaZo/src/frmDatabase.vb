@@ -158,11 +158,12 @@ Partial Public Class frmDatabase
                 RS = Nothing
             End If
 
-            ' This throws if BlockNo returned no rows or the query failed, because the combo is
-            ' empty. The Catch then skips everything below, so the lists, printers, setting names
-            ' and SMTP fields stay unloaded.
-            cboProperty.SelectedIndex = 0
-            cboProperty2.SelectedIndex = 0
+            ' If BlockNo returned no rows or the query failed, the combos are empty and are left
+            ' with no selection, and the rest of the form still loads.
+            If cboProperty.Items.Count > 0 Then
+                cboProperty.SelectedIndex = 0
+                cboProperty2.SelectedIndex = 0
+            End If
             Call ReloadJobType()
             Call ReloadDept()
             Call ReloadRoom()
@@ -221,11 +222,13 @@ Partial Public Class frmDatabase
                     While Not RS.EOF = True
 
                         If Trim(RS.Fields(1).Value) = "smtp_ssl" Then
-                            ' The stored text is converted implicitly to an index. Unlike the
-                            ' fields below, there is no empty check. An empty, non-numeric or
-                            ' out-of-range value (anything but 0 to 2) throws. The Catch then ends
-                            ' the loop, so smtp_ rows with a higher setting_id are not read.
-                            cboConnectionType.SelectedIndex = Trim(RS.Fields(2).Value)
+                            ' The stored text is converted to an index. An empty, non-numeric or
+                            ' out-of-range value (anything but 0 to 2) leaves the selection as it
+                            ' was, and the loop goes on to read the remaining smtp_ rows.
+                            Dim sSSL As String = Trim(RS.Fields(2).Value & "")
+                            If IsNumeric(sSSL) AndAlso CInt(sSSL) >= 0 AndAlso CInt(sSSL) < cboConnectionType.Items.Count Then
+                                cboConnectionType.SelectedIndex = CInt(sSSL)
+                            End If
                         End If
 
                         If Trim(RS.Fields(1).Value) = "smtp_server" Then
@@ -280,6 +283,7 @@ Partial Public Class frmDatabase
                 Else
 
                 End If
+                RS.Close()
                 RS = Nothing
             End If
 
@@ -439,8 +443,9 @@ Partial Public Class frmDatabase
     Private Sub lstJobType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstJobType.SelectedIndexChanged
         Dim i As Integer
         Try
-            ' The row is taken from FocusedItem, not SelectedItems. If no item has focus, this
-            ' throws and the Catch reports it.
+            ' The row is taken from FocusedItem, not SelectedItems. If no item has focus, for
+            ' example after the list is reloaded, there is nothing to show.
+            If lstJobType.FocusedItem Is Nothing Then Exit Sub
             i = lstJobType.FocusedItem.Index
             lstJobType.Items(i).Focused = True
             ' SubItems 1 and 2 match the columns labelled job type and description in
@@ -513,6 +518,7 @@ Partial Public Class frmDatabase
 
             If ExecQuery(sSql, sConString) = False Then
                 Call DisplayMessage(Me.Name & " Add : " & sSql, "Err")
+                Exit Sub
             End If
             Call DisplayMessage("Database Jobtype added:" & txtJobType.Text & "," & txtJobDescription.Text)
             Call ReloadJobType()
@@ -536,6 +542,7 @@ Partial Public Class frmDatabase
                     "Where sJobType = '" & txtJobType.Text.Replace("'", "''") & "'"
             If ExecQuery(sSql, sConString) = False Then
                 Call DisplayMessage(Me.Name & " Update : " & sSql, "Err")
+                Exit Sub
             End If
             Call DisplayMessage("Database Jobtype updated:" & txtJobType.Text & "," & txtJobDescription.Text)
             Call ReloadJobType()
@@ -556,6 +563,7 @@ Partial Public Class frmDatabase
             sConnectionString = ""
             lb = 0
 
+            If lstJobType.SelectedItems.Count = 0 Then Exit Sub
             For Each LI In lstJobType.SelectedItems
                 If lb = 0 Then
                     ' Builds one bracketed OR list over all selected rows. For example, selecting
@@ -568,13 +576,14 @@ Partial Public Class frmDatabase
                 lb = lb + 1
             Next LI
 
-            ' With nothing selected, the loop adds nothing, so the whole criteria is just ")".
+            ' Closes the bracket opened for the first selected row.
             sCriteria = sCriteria & ")"
 
             ' The delete covers every selected job type in a single statement.
             sSql = "delete from tbJobDetail where " & sCriteria
             If ExecQuery(sSql, sConnectionString) = False Then
                 Call DisplayMessage("tbRoomEscalationDetail Delete function : " & sConnectionString, "")
+                Exit Sub
             End If
             Call DisplayMessage("Datasbase Jobtype Deleted " & sSql)
             Call ReloadJobType()
