@@ -135,6 +135,7 @@ Public Class frmDivert
                 Else
                     lstDivert.Items.Clear()
                 End If
+                If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
                 rsTemp = Nothing
             End If
         Catch ex As Exception
@@ -181,6 +182,7 @@ Public Class frmDivert
 
                 If rsTemp.EOF = False Then
                     GetPagerNumber = CStr(rsTemp.Fields(0).Value)
+                    rsTemp.Close()
                     Exit Function
                 End If
                 rsTemp = Nothing
@@ -206,6 +208,7 @@ Public Class frmDivert
 
                 If rsTemp.EOF = False Then
                     GetPagerName = CStr(rsTemp.Fields(0).Value)
+                    rsTemp.Close()
                     Exit Function
                 End If
                 rsTemp = Nothing
@@ -235,7 +238,7 @@ Public Class frmDivert
 
             ' Only one divert is allowed per source name. The check looks at sPagerNo in
             ' tbPagingGroupDivert and ignores the target.
-            If RecExist("sPagerNo", "tbPagingGroupDivert", "sPagerNo='" & SqlQuote(cboPagerName.Text) & "'") = True Then
+            If RecExist("sPagerNo", "tbPagingGroupDivert", "sPagerNo='" & SqlQuote(Trim(cboPagerName.Text)) & "'") = True Then
                 MessageBox.Show("Record Already Exist", "Duplicate", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
@@ -249,6 +252,7 @@ Public Class frmDivert
             sSQL = sSQL & SqlQuote(Trim(cboDivertPagerNumber.Text)) & "','" & Now.ToString("yyyy-MM-dd HH:mm:ss") & "')"
             If ExecQuery(sSQL, Message) = False Then
                 DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                Exit Sub
             End If
             DisplayMessage("Divert Added: " & Trim(cboPagerName.Text) & " to " & Trim(cboDivertPagerName.Text), "")
 
@@ -280,7 +284,8 @@ Public Class frmDivert
             sSQL = sSQL & " where ID = " & CLng(ID.Text)
 
             If ExecQuery(sSQL, Message) = False Then
-                DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                DisplayMessage(Me.Name & " Update : " & sSQL, "Err")
+                Exit Sub
             End If
             DisplayMessage("Divert updated: " & Trim(cboPagerName.Text) & " to " & Trim(cboDivertPagerName.Text), "")
 
@@ -309,12 +314,14 @@ Public Class frmDivert
                 End If
                 i += 1S
             Next
+            If i = 0 Then Exit Sub
             ID += ")"
 
             sSQL = "delete from tbPagingGroupDivert where ID in " & ID
 
             If ExecQuery(sSQL, Message) = False Then
                 DisplayMessage("tbDivert Delete function : " & Message, "")
+                Exit Sub
             End If
             DisplayMessage("Divert Deleted " & sSQL, "")
 
