@@ -10,6 +10,10 @@ Public Class frmEditJob
     ''' column click strips it with Substring(2), so the prefix must stay exactly two characters.
     ''' </summary>
     Private m_SortingColumn As ColumnHeader
+    ''' <summary>
+    ''' The job code of the row last selected in lstJob, as loaded into txtCode.
+    ''' </summary>
+    Private m_SelectedCode As String = ""
     Private Sub ApplyLanguage()
         Try
             ' Only values 2 and 3 relabel the form. Any other value keeps the English designer
@@ -132,6 +136,7 @@ Public Class frmEditJob
 
             Me.lblID.Text = Me.lstJob.Items(intSelected).SubItems(1).Text
             Me.txtCode.Text = Me.lstJob.Items(intSelected).SubItems(2).Text
+            m_SelectedCode = Me.txtCode.Text
             Me.txtGroup.Text = Me.lstJob.Items(intSelected).SubItems(3).Text
             Me.txtDesc.Text = Me.lstJob.Items(intSelected).SubItems(4).Text
 
@@ -252,7 +257,7 @@ Public Class frmEditJob
             End If
 
             ' A code that already exists stops the add before any insert.
-            If RecExist("sJobCode", "tbJobInput", "sJobCode='" + Replace(txtCode.Text, "'", "''") + "'") Then
+            If RecExist("sJobCode", "tbJobInput", "sJobCode='" + Replace(Trim(txtCode.Text), "'", "''") + "'") Then
                 MessageBox.Show("Record Already Exist", "Duplicate", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
@@ -263,6 +268,7 @@ Public Class frmEditJob
 
             If Not ExecQuery(sSQL, RecAffected) Then
                 Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                Exit Sub
             Else
                 Common.DisplayMessage("Edit Job Added for: " & Trim(txtGroup.Text) & "-" & Replace(Trim(txtDesc.Text), "'", "''") & "," & Trim(txtCode.Text), "")
             End If
@@ -341,13 +347,15 @@ Public Class frmEditJob
             sSQL = "update tbJobInput set "
             sSQL += "JobDetail = N'" & Replace(Trim(txtDesc.Text), "'", "''") & "'"
             ' Only the description is saved to tbJobInput. Edits to code or group in the boxes are
-            ' not stored here, yet txtCode still keys the timer delete and re-insert below. With
-            ' nothing selected, lblID holds its designer text "lblID", so CLng throws and the
-            ' Catch reports it before any SQL runs.
+            ' not stored here, and txtCode is reset to the selected code before it keys the timer
+            ' delete and re-insert below. With nothing selected, lblID holds its designer text
+            ' "lblID", so CLng throws and the Catch reports it before any SQL runs.
             sSQL += " where ID = " & CLng(Me.lblID.Text)
+            txtCode.Text = m_SelectedCode
 
             If Not ExecQuery(sSQL, fdbString) Then
                 Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                Exit Sub
             End If
 
             ' Existing timers are removed before UpdateTimerTable re-inserts them. This way a box
@@ -378,6 +386,7 @@ Public Class frmEditJob
             ' the concierge tables. As with Update, a missing selection makes CLng throw before
             ' any delete runs.
             sSQL = "delete from tbJobInput where ID =" & CLng(lblID.Text)
+            txtCode.Text = m_SelectedCode
 
             If Not ExecQuery(sSQL, fdbString) Then
                 Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
