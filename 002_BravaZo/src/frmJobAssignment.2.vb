@@ -288,6 +288,7 @@ Partial Public Class frmJobAssignment
                         rs.MoveNext()
                     End While
                 End If
+                rs.Close()
                 rs = Nothing
             End If
 
@@ -304,6 +305,7 @@ Partial Public Class frmJobAssignment
                         rs.MoveNext()
                     End While
                 End If
+                rs.Close()
                 rs = Nothing
             End If
 
@@ -318,6 +320,7 @@ Partial Public Class frmJobAssignment
                         rs.MoveNext()
                     End While
                 End If
+                rs.Close()
                 rs = Nothing
             End If
 
@@ -332,6 +335,7 @@ Partial Public Class frmJobAssignment
                         rs.MoveNext()
                     End While
                 End If
+                rs.Close()
                 rs = Nothing
             End If
             ' This throws if BlockNo returned no rows or the query failed. The Catch then skips
@@ -350,6 +354,7 @@ Partial Public Class frmJobAssignment
                         rs.MoveNext()
                     End While
                 End If
+                rs.Close()
                 rs = Nothing
             End If
 
@@ -380,6 +385,7 @@ Partial Public Class frmJobAssignment
                         rs.MoveNext()
                     End While
                 End If
+                rs.Close()
                 rs = Nothing
             End If
         Catch ex As Exception
