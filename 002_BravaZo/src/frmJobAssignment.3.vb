@@ -318,6 +318,7 @@ Partial Public Class frmJobAssignment
                 iCnt = iCnt + 1
             Next
             chklist = chklist & ")"
+            If iCnt = 0 Then Exit Sub
 
             ' One statement removes every selected row together.
             sSQL = "delete from tbRoomEscalationDetailByJob where ID in " & chklist
@@ -376,6 +377,10 @@ Partial Public Class frmJobAssignment
 
             ' Both path and site are written from the combos, with trimmed text, against the row
             ' in lblIDCodeOnly.
+            If RecExist("sJobCode", "tbEscalationByJobcode", "sJobCode='" & SqlText(cboJobCodeByCode3.Text) & "' AND sSite='" & SqlText(cboProperty.Text.Trim) & "' AND ID <> " & lblIDCodeOnly.Text) = True Then
+                MessageBox.Show("Record Already Exist", "Duplicate", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
             sSQL = "Update tbEscalationByJobcode Set sPath = '" & SqlText(Trim(cboPagerByCode3.Text)) & "',sSite='" & SqlText(cboProperty.Text.Trim) & "' Where ID = " & lblIDCodeOnly.Text
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Update : " & sSQL, "Err")
@@ -628,7 +633,11 @@ Partial Public Class frmJobAssignment
             sError = ""
 
             ' Room, type, VIP and path are all rewritten for the row in lblIDPmsi.
-            sSQL = "Update tbPmsiNotify Set sCallPath = '" & SqlText(Trim(cboPager3.Text)) & "',sPmsType='" & SqlText(cboPmsiType.Text) & "',sRoom='" & SqlText(cboRoomPmsi.Text) & "',sVIP='" & SqlText(txtVIP.Text) & "' Where ID = " & lblIDPmsi.Text
+            If RecExist("sRoom", "tbPmsiNotify", "sRoom='" & SqlText(cboRoomPmsi.Text) & "' AND sPmsType='" & SqlText(cboPmsiType.Text) & "' and sVIP='" & SqlText(txtVIP.Text.Trim) & "' AND ID <> " & lblIDPmsi.Text) = True Then
+                MessageBox.Show("Record Already Exist", "Duplicate", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+            sSQL = "Update tbPmsiNotify Set sCallPath = '" & SqlText(Trim(cboPager3.Text)) & "',sPmsType='" & SqlText(cboPmsiType.Text) & "',sRoom='" & SqlText(cboRoomPmsi.Text) & "',sVIP='" & SqlText(txtVIP.Text.Trim) & "' Where ID = " & lblIDPmsi.Text
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Update : " & sSQL, "Err")
             End If
