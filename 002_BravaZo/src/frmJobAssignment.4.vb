@@ -14,6 +14,7 @@ Partial Public Class frmJobAssignment
         sErr = ""
         sCriteria = ""
         Try
+            If lstPmsi.SelectedItems.Count = 0 Then Exit Sub
             For Each Item As ListViewItem In lstPmsi.SelectedItems
                 If j = 0 Then
                     ' j walks SelectedItems in step with the loop. Selected IDs 3, 7 and 9 build
@@ -165,9 +166,9 @@ Partial Public Class frmJobAssignment
 
                 If Not ExecQuery(sql, sError) Then
                     DisplayMessage(Me.Name & " Add : " & sql, "Err")
+                Else
+                    DisplayMessage("JobAssign ByLocation Jobtype added:" & cboFloor2.Text & "," & cboJobTypeLocation.Text & "," & cboPager4.Text, "")
                 End If
-
-                DisplayMessage("JobAssign ByLocation Jobtype added:" & cboFloor2.Text & "," & cboJobTypeLocation.Text & "," & cboPager4.Text, "")
                 ReloadLocationByJobType("")
 
             End If
@@ -213,6 +214,7 @@ Partial Public Class frmJobAssignment
         sErr = ""
         sCriteria = ""
         Try
+            If lstByLocationJobType.SelectedItems.Count = 0 Then Exit Sub
             For Each Item As ListViewItem In lstByLocationJobType.SelectedItems
                 If j = 0 Then
                     sCriteria = "(" & lstByLocationJobType.SelectedItems.Item(j).SubItems(1).Text
