@@ -131,6 +131,7 @@ Public Class frmLinenItem
             If ExecQuery(sSQL, Err_desc) = False Then
 
                 DisplayMessage(Name & " Add : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("Linen Item added:" & txtItemDescription.Text, "")
@@ -152,7 +153,8 @@ Public Class frmLinenItem
             sSQL = sSQL & " where itemID = " & CLng(lblID.Text)
             If ExecQuery(sSQL, Err_desc) = False Then
 
-                DisplayMessage(Name & " Add : " & sSQL, "Err")
+                DisplayMessage(Name & " Update : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("Linen Item updated:" & txtItemDescription.Text, "")
@@ -180,6 +182,7 @@ Public Class frmLinenItem
                 End If
                 J = J + 1
             Next
+            If J = 0 Then Exit Sub
             sdocID = sdocID & ")"
 
             sSQL = "delete from tbLinenItem where itemId in " & sdocID
