@@ -21,7 +21,7 @@ Public Class frmLog
             mySQL = "Select distinct sUser from Log where dtDateTime between '" + DTStartDate.Value.ToString("yyyy-MM-dd") & " 00:00:00" & "' AND '" + DTEndDate.Value.ToString("yyyy-MM-dd") & " 23:59:59" + "' order by sUser"
             If ExecRS(mySQL, rs) = True Then
                 While rs.EOF = False
-                    If rs.Fields(0).Value.trim <> "" Then cboUserID.Items.Add(rs.Fields(0).Value)
+                    If Convert.ToString(rs.Fields(0).Value).Trim <> "" Then cboUserID.Items.Add(rs.Fields(0).Value)
                     rs.MoveNext()
                 End While
             End If
@@ -124,6 +124,7 @@ Public Class frmLog
 
     Private Sub lstAuditTrail_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstAuditTrail.SelectedIndexChanged
         Try
+            If lstAuditTrail.FocusedItem Is Nothing Then Exit Sub
             Dim lngCount As Integer = lstAuditTrail.FocusedItem.Index
             lstAuditTrail.Items.Item(lngCount).Focused = True
             TextBox1.Text = ""
