@@ -15,6 +15,7 @@ Partial Public Class frmMain
             If AlreadyRunning() Then
                 MessageBox.Show("Another instance is already running.", "Already Running", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Me.Close()
+                Exit Sub
             End If
             Me.WindowState = FormWindowState.Maximized
             ' The End statement stops the whole process right after the first-run dialog closes,
@@ -498,13 +499,13 @@ Partial Public Class frmMain
             ' The values are read by position: Fields(1) must be the setting name and Fields(2)
             ' its value. With duplicate names, the row with the highest setting_id wins because it
             ' is read last.
-            sSQL = "SELECT * from tbCCSsetting where left(setting_name,5) ='smtp_' order by setting_id"
+            sSQL = "SELECT setting_id, setting_name, COALESCE(setting_value,'') AS setting_value from tbCCSsetting where left(setting_name,5) ='smtp_' order by setting_id"
 
             If ExecRS(sSQL, RS) Then
                 If Not RS.EOF Then
                     While Not RS.EOF
-                        ' A Null value cannot be converted by Trim and throws. The Catch then ends
-                        ' the loop, so the settings after that row are left unchanged.
+                        ' A Null value is read as an empty string, so the empty-value defaults
+                        ' below apply to it.
                         If Trim(RS.Fields(1).Value) = "smtp_ssl" Then
                             ' "0" means neither SSL nor TLS and "1" means SSL. Any other value,
                             ' including empty, selects TLS. Ssl and Tls are never both 1.
@@ -585,6 +586,7 @@ Partial Public Class frmMain
                     End While
 
                 End If
+                If RS.State <> ADODB.ObjectStateEnum.adStateClosed Then RS.Close()
                 RS = Nothing
             End If
 
@@ -592,6 +594,8 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             DisplayMessage(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+        Finally
+            If RS IsNot Nothing AndAlso RS.State <> ADODB.ObjectStateEnum.adStateClosed Then RS.Close()
         End Try
     End Sub
 End Class
