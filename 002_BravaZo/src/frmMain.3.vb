@@ -282,7 +282,7 @@ Partial Public Class frmMain
             sSQL1 &= " FROM tbJobMasterSchedule AS a, tbJobDetail AS b where a.sJobType=b.sJobType"
             ' The '^' on each side of the user ID keeps one ID from matching inside a longer one,
             ' provided sNotifyUsers stores its IDs wrapped that way.
-            sSQL1 &= " and (a.sAssignToUser = '" & SqlText(g_UserID) & "' or a.sAssignToDept = '" & SqlText(g_UserDept) & "' or a.sAddedBy = '" & SqlText(g_UserID) & "' or a.sAddedUserDept = '" & SqlText(g_UserDept) & "' or sNotifyUsers like '*^" & SqlText(g_UserID) & "^*' )"
+            sSQL1 &= " and (a.sAssignToUser = '" & SqlText(g_UserID) & "' or a.sAssignToDept = '" & SqlText(g_UserDept) & "' or a.sAddedBy = '" & SqlText(g_UserID) & "' or a.sAddedUserDept = '" & SqlText(g_UserDept) & "' or sNotifyUsers like '%^" & SqlText(g_UserID) & "^%' )"
 
             If strShowAddedBy = "1" Then
                 sSQL1 &= " And (a.sAddedBy = '" & SqlText(g_UserID) & "' OR a.sAddedBy='[System]')"
