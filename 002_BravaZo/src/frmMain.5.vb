@@ -227,6 +227,7 @@ Partial Public Class frmMain
             sSQL = sSQL & Format(Now, "yyyy-MM-dd HH:mm:ss.000") & "',1)"
             If ExecQuery(sSQL, sErrDesc) = False Then
                 DisplayMessage("Insert tbJobMasterScheduleLog", "Err")
+                Exit Sub
             End If
 
             sSQL = "Delete from tbJobMasterSchedule where nJobID=" & nJobID
