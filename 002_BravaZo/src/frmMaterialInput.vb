@@ -129,8 +129,9 @@ Public Class frmMaterialInput
             strSQL = "Insert into tbMaterial (nJobID,sItemId,sItemQty,sLastUpdate,PostBy) VALUES (" + ToSqlInteger(m_strJobID) + ",'" + Replace(strItemID, "'", "''") + "','" + Replace(txtQty.Text, "'", "''") + "','" + strLastUpdate + "','" + Replace(g_UserID, "'", "''") + "')"
             If Not ExecQuery(strSQL, strErrMsg) Then
                 DisplayMessage(Me.Name + " Add : " + strSQL, "Err")
+            Else
+                DisplayMessage("Material Item added:" + m_strJobID + "-" + strItemID, "")
             End If
-            DisplayMessage("Material Item added:" + m_strJobID + "-" + strItemID, "")
             Call RefreshMaterial()
         Catch ex As Exception
             DisplayMessage(MethodBase.GetCurrentMethod().DeclaringType.Name + "-" + MethodBase.GetCurrentMethod().Name + " :" + ex.Message, "Err")
@@ -155,13 +156,15 @@ Public Class frmMaterialInput
                 End If
                 i += 1
             Next
+            If i = 0 Then Exit Sub
             strIndex = strIndex + ")"
             ' Two selected keys 12 and 15 give "delete from tbMaterial where idx in (12,15)".
             strSQL = "delete from tbMaterial where idx in " + strIndex
             If Not ExecQuery(strSQL, strErrMsg) Then
                 DisplayMessage("tbMaterial Delete function : " + strErrMsg, "")
+            Else
+                DisplayMessage("tbMaterial Deleted " + strSQL, "")
             End If
-            DisplayMessage("tbMaterial Deleted " + strSQL, "")
             Call RefreshMaterial()
         Catch ex As Exception
             DisplayMessage(MethodBase.GetCurrentMethod().DeclaringType.Name + "-" + MethodBase.GetCurrentMethod().Name + " :" + ex.Message, "Err")
