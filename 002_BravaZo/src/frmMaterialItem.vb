@@ -70,6 +70,7 @@ Public Class frmMaterialItem
     Private Sub lstMaterial_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstMaterial.SelectedIndexChanged
         Try
             Dim index As Integer
+            If lstMaterial.FocusedItem Is Nothing Then Exit Sub
             index = lstMaterial.FocusedItem.Index
             lstMaterial.Items(index).Focused = True
             ' Columns are Idx, ID, Description, so SubItems(1) is the item ID and SubItems(2) its
@@ -131,6 +132,7 @@ Public Class frmMaterialItem
             sSQL = sSQL & "N'" & Replace(Trim(txtItemDescription.Text), "'", "''") & "')"
             If Not ExecQuery(sSQL, sList) Then
                 Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                Exit Sub
             End If
             Common.DisplayMessage("Material Item added:" & txtItemDescription.Text, "")
             ' Reloading shows the new row with its ID.
@@ -152,6 +154,7 @@ Public Class frmMaterialItem
             sSQL = sSQL & " where itemID = " & CLng(lblID.Text)
             If Not ExecQuery(sSQL, sList) Then
                 Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                Exit Sub
             End If
             Common.DisplayMessage("Material Item updated:" & txtItemDescription.Text, "")
             ReloadMaterial()
@@ -196,6 +199,7 @@ Public Class frmMaterialItem
         Try
             ' Builds a list from the ID column of each selected row, e.g. three rows give
             ' "(3,7,12)".
+            If lstMaterial.SelectedItems.Count = 0 Then Exit Sub
             For Each itm As ListViewItem In lstMaterial.SelectedItems
                 If idx = 0 Then
                     sAssignList = "(" & lstMaterial.SelectedItems(idx).SubItems(1).Text
@@ -210,6 +214,7 @@ Public Class frmMaterialItem
             sSQL = "delete from tbMaterialItem where itemId in " & sAssignList
             If Not ExecQuery(sSQL, sList) Then
                 Common.DisplayMessage("tbMaterialItem Delete function : " & sList, "")
+                Exit Sub
             End If
             Common.DisplayMessage("tbMaterialItem Deleted " & sSQL, "")
             ReloadMaterial()
