@@ -392,11 +392,6 @@ Public Class frmMobile
                 Exit Sub
             End If
 
-            ' The endpoint is told about the change before any table is updated, with old_maid_id
-            ' taken from the calling number at selection time. It is posted whether or not the
-            ' updates below succeed.
-            HttpPost("BravaZo.php", "maid_id=" & Trim(txtPagingNumber.Text) & "&old_maid_id=" & oldmaidid.Text & "&action=update")
-
             sSQL = "Update tbPagingGroup Set sPagerNo = N'" & SqlSafe(Trim(txtPagerNo.Text)) & "', "
             sSQL = sSQL & "sCallingNo = '" & SqlSafe(Trim(txtPagingNumber.Text)) & "',"
             sSQL = sSQL & "sPagingName = N'" & SqlSafe(Trim(txtDescription.Text)) & "',"
@@ -407,18 +402,22 @@ Public Class frmMobile
 
             If ExecQuery(sSQL, sErrorDesc) = False Then
                 DisplayMessage(Me.Name + " Add : " & sSQL, "Err")
+            Else
+                ' The endpoint is told about the change once tbPagingGroup is updated, with
+                ' old_maid_id taken from the calling number at selection time.
+                HttpPost("BravaZo.php", "maid_id=" & Trim(txtPagingNumber.Text) & "&old_maid_id=" & oldmaidid.Text & "&action=update")
             End If
 
             ' Linked group rows and call paths are found by the old pager number, so a renamed
             ' pager number carries across all three tables. Each statement runs on its own with no
             ' transaction, and a failure in one does not stop the next.
-            sSQL = "Update tbPagingGroupDetail Set sCallingNo = '" & SqlSafe(Trim(txtPagingNumber.Text)) & "',sPagerNo=N'" & SqlSafe(Trim(txtPagerNo.Text)) & "' Where sPagerNo = '" & SqlSafe(oldPagerNo.Text) & "'"
+            sSQL = "Update tbPagingGroupDetail Set sCallingNo = '" & SqlSafe(Trim(txtPagingNumber.Text)) & "',sPagerNo=N'" & SqlSafe(Trim(txtPagerNo.Text)) & "' Where sPagerNo = N'" & SqlSafe(oldPagerNo.Text) & "'"
 
             If ExecQuery(sSQL, sErrorDesc) = False Then
                 DisplayMessage(Me.Name + " Add : " & sSQL, "Err")
             End If
 
-            sSQL = "Update tbCallPath Set sPagerNo = '" & SqlSafe(Trim(txtPagerNo.Text)) & "' Where sPagerNo = '" & SqlSafe(oldPagerNo.Text) & "'"
+            sSQL = "Update tbCallPath Set sPagerNo = N'" & SqlSafe(Trim(txtPagerNo.Text)) & "' Where sPagerNo = N'" & SqlSafe(oldPagerNo.Text) & "'"
 
             If ExecQuery(sSQL, sErrorDesc) = False Then
                 DisplayMessage(Me.Name + " Add : " & sSQL, "Err")
@@ -468,21 +467,20 @@ Public Class frmMobile
 
         Dim lItm As ListViewItem
         Dim itmCtr As Short
+        Dim sCallingNos As New List(Of String)
 
         itmCtr = 0
         Try
             For Each lItm In lstMobile.SelectedItems
                 If itmCtr = 0 Then
-                    sWhere = "(" & lstMobile.SelectedItems(itmCtr).SubItems(1).Text
+                    sWhere = "(" & lItm.SubItems(1).Text
                 Else
-                    sWhere = sWhere & "," & lstMobile.SelectedItems(itmCtr).SubItems(1).Text
+                    sWhere = sWhere & "," & lItm.SubItems(1).Text
                 End If
 
                 ' One delete post is sent per selected row, using its calling number from subitem
-                ' 3, before the table delete runs.
-                HttpPost("BravaZo.php", "maid_id=" & lstMobile.SelectedItems(itmCtr).SubItems(3).Text & "&action=delete")
-                ' Lets the window repaint between posts when many rows are selected.
-                Application.DoEvents()
+                ' 3, after the table delete succeeds.
+                sCallingNos.Add(lItm.SubItems(3).Text)
                 itmCtr = itmCtr + 1
             Next
             sWhere = sWhere + ")"
@@ -490,6 +488,12 @@ Public Class frmMobile
             sSQL = "delete from tbPagingGroup where ID in " + sWhere
             If ExecQuery(sSQL, sErrMsg) = False Then
                 DisplayMessage("frmMobile Delete function : " + sErrMsg, "")
+            Else
+                For Each sCallingNo As String In sCallingNos
+                    HttpPost("BravaZo.php", "maid_id=" & sCallingNo & "&action=delete")
+                    ' Lets the window repaint between posts when many rows are selected.
+                    Application.DoEvents()
+                Next
             End If
 
             DisplayMessage("Mobile Deleted " + sSQL, "")
