@@ -57,6 +57,7 @@ Public Class frmPmsiOption
             cboCONotification.Items.Add("DutyRoster")
             strSQL = "select * from tbCCSsetting"
             If ExecRS(strSQL, rs) Then
+                Try
                 If Not rs.EOF Then
                     Do While Not rs.EOF
                         ' Columns are read by position: the second holds the setting name and the
@@ -73,8 +74,10 @@ Public Class frmPmsiOption
                         rs.MoveNext()
 
                     Loop
-                    rs.Close()
                 End If
+                Finally
+                    rs.Close()
+                End Try
                 rs = Nothing
             End If
         Catch ex As Exception
