@@ -112,6 +112,7 @@ Public Class frmRADatabase
     Private Sub lstRA_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstRA.SelectedIndexChanged
         Dim nIdx As Integer
         Try
+            If lstRA.FocusedItem Is Nothing Then Exit Sub
             nIdx = lstRA.FocusedItem.Index
             lstRA.Items.Item(nIdx).Focused = True
             lblID.Text = lstRA.Items.Item(nIdx).SubItems(1).Text
@@ -186,8 +187,9 @@ Public Class frmRADatabase
             End If
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+            Else
+                DisplayMessage("RA Database added" & ":" & Trim(cboProperty.Text) & "-" & Trim(cboRA.Text), "")
             End If
-            DisplayMessage("RA Database added" & ":" & Trim(cboProperty.Text) & "-" & Trim(cboRA.Text), "")
             ReloadRA()
         Catch ex As Exception
             DisplayMessage(Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
@@ -199,6 +201,7 @@ Public Class frmRADatabase
         Dim sError As String = ""
         Dim cn As Short = 0
         Try
+            If lstRA.SelectedItems.Count = 0 Then Exit Sub
             For Each lvi As ListViewItem In lstRA.SelectedItems
                 If cn = 0 Then
                     sWhere = "(" & lstRA.SelectedItems(cn).SubItems(1).Text
@@ -211,9 +214,9 @@ Public Class frmRADatabase
             sSQL = "delete from tbDutyRosterRA where ID in " & sWhere
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage("tbMaterialItem Delete function : " & sError, "")
+            Else
+                DisplayMessage("RaDatabase Deleted " & sSQL, "")
             End If
-
-            DisplayMessage("RaDatabase Deleted " & sSQL, "")
             ReloadRA()
         Catch ex As Exception
             DisplayMessage(Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
@@ -227,14 +230,15 @@ Public Class frmRADatabase
                 txtCredit.Text = "0"
             End If
             If cboSupervisor.Text = "True" Then
-                sSQL = "Update tbDutyRosterRA Set bSupervisor = 1,Property='" & Replace(cboProperty.Text, "'", "''") & "',RA='" & Replace(cboRA.Text, "'", "''") & "',credit=" & CStr(Val(txtCredit.Text)) & " where ID = " & lblID.Text
+                sSQL = "Update tbDutyRosterRA Set bSupervisor = 1,Property=N'" & Replace(cboProperty.Text, "'", "''") & "',RA='" & Replace(cboRA.Text, "'", "''") & "',credit=" & CStr(Val(txtCredit.Text)) & " where ID = " & lblID.Text
             Else
-                sSQL = "Update tbDutyRosterRA Set bSupervisor = 0,Property='" & Replace(cboProperty.Text, "'", "''") & "',RA='" & Replace(cboRA.Text, "'", "''") & "',credit=" & CStr(Val(txtCredit.Text)) & " where ID = " & lblID.Text
+                sSQL = "Update tbDutyRosterRA Set bSupervisor = 0,Property=N'" & Replace(cboProperty.Text, "'", "''") & "',RA='" & Replace(cboRA.Text, "'", "''") & "',credit=" & CStr(Val(txtCredit.Text)) & " where ID = " & lblID.Text
             End If
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+            Else
+                DisplayMessage("RA Database updated" & ":" & Trim(cboProperty.Text) & "-" & Trim(cboRA.Text), "")
             End If
-            DisplayMessage("RA Database updated" & ":" & Trim(cboProperty.Text) & "-" & Trim(cboRA.Text), "")
             ReloadRA()
         Catch ex As Exception
             DisplayMessage(Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name & "-" & Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
