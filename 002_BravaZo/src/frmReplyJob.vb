@@ -246,7 +246,7 @@ Public Class frmReplyJob
 
                             Call DisplayMessage("Sending Mail in ProcessConciergeJob " & m_strJobID & " to " & strMaillist, "")
 
-                            sTitle = "Harbourview Residence Mobile App Order Delivered Notification 手機訂單完成通知"
+                            sTitle = "Harbourview Residence Mobile App Order Cancelled Notification 手機訂單取消通知"
                             sPayload = sPayload & "Your order has been Cancelled,  :" & vbCrLf & vbCrLf & vbCrLf
                             sPayload = sPayload & "Ordering Reference :" & m_strJobID & vbCrLf
                             sPayload = sPayload & "Description        :" & strDescription & vbCrLf & vbCrLf & vbCrLf
@@ -291,6 +291,7 @@ Public Class frmReplyJob
                     sSQLstmt = "update tbJobMaster set nStatus = " & CStr(cboStatus.SelectedIndex) & ", nIsNew = 0,nTurnAroundTime =" & CStr(iTime + lSLA) & ",Duration=" & objRSch(2).Value + iTime & _
                       ",dtNextExpire = '" & DateAdd(Microsoft.VisualBasic.DateInterval.Minute, iTime, dtelapsed).ToString("yyyy-MM-dd HH:mm:ss.000") & "'" & _
                        " where nJobID = " & sJobID & " AND nStatus <> 7"
+                    If objRSch.State = ADODB.ObjectStateEnum.adStateOpen Then objRSch.Close()
                     If Not ExecQuery(sSQLstmt, strConnection) Then
                         Call DisplayMessage(Me.Name & " Reply Job : " & sSQLstmt, "Err")
                     End If
@@ -361,6 +362,7 @@ Public Class frmReplyJob
                 Else
                     GetGuestEmailAddress = ""
                 End If
+                objRS.Close()
                 objRS = Nothing
                 GetGuestEmailAddress = GetGuestEmailAddress
                 Exit Function
@@ -371,6 +373,8 @@ Public Class frmReplyJob
 
         Catch ex As Exception
             DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, CStr("Err"))
+        Finally
+            If objRS IsNot Nothing AndAlso objRS.State = ADODB.ObjectStateEnum.adStateOpen Then objRS.Close()
         End Try
     End Function
 
