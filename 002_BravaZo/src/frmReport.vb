@@ -27,8 +27,10 @@ Public Class frmReport
                         strKeyValue = GetParameters(0)
                     End If
 
-                    ' Fewer than two entries throws here, and the catch returns an empty formula.
-                    strReportTitle = GetParameters(1)
+                    ' The title is taken only when a second entry is given.
+                    If GetParameters.Count > 1 Then
+                        strReportTitle = GetParameters(1)
+                    End If
                 Case Else
                     If GetParameters.Count > 0 Then
                         strKeyValue = GetParameters(0)
@@ -147,9 +149,22 @@ Public Class frmReport
             CrystalReportViewer2.Refresh()
 
         Catch ex As Exception
+            If CrystalReportViewer2.ReportSource IsNot oRpt Then
+                oRpt.Close()
+                oRpt.Dispose()
+            End If
             DisplayMessage(Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name + "-" + Reflection.MethodBase.GetCurrentMethod().Name + " :" + ex.Message, "Err")
         End Try
 
 
+    End Sub
+
+    Private Sub frmReport_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Dim oRpt As ReportDocument = TryCast(CrystalReportViewer2.ReportSource, ReportDocument)
+        If oRpt IsNot Nothing Then
+            CrystalReportViewer2.ReportSource = Nothing
+            oRpt.Close()
+            oRpt.Dispose()
+        End If
     End Sub
 End Class

@@ -94,6 +94,16 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End If
             Return s
         End Function
+
+        ''' <summary>Unloads the report: its file, formula, parameters and subreports are dropped.</summary>
+        Public Sub Close()
+            _FileName = "" : _Name = "" : RecordSelectionFormula = ""
+            DataDefinition.ParameterFields.Clear() : Subreports.Clear()
+        End Sub
+
+        Public Sub Dispose()
+            Close()
+        End Sub
     End Class
 End Namespace
 
