@@ -574,6 +574,7 @@ Public Class frmRoomAssignment
                 RS = Nothing
             End If
             Call ReloadRoom()
+            Credit = 0
 
             Call GetCredit()
             ' The total shown is the assigned credit plus whatever is still checked in the left
@@ -830,7 +831,7 @@ Public Class frmRoomAssignment
                 strSQL = "Update tbDutyRoster set maid='' where workdate='" + DTDate.Value.ToString("yyyy-MM-dd 00:00:00") & ".000' AND maid='" & SqlText(cboAssignTo.Text) & "' AND maidInTime is null"
             End If
 
-            If ExecQuery(strSQL, sUser) = False Then
+            If strSQL <> "" AndAlso ExecQuery(strSQL, sUser) = False Then
                 DisplayMessage(Me.Name & " Add : " & strSQL, "Err")
             End If
 
