@@ -139,6 +139,7 @@ Public Class frmScheduleJob
                         myRs.MoveNext()
                     Loop
                 End If
+                myRs.Close()
                 myRs = Nothing
             End If
 
@@ -153,6 +154,7 @@ Public Class frmScheduleJob
                         myRs.MoveNext()
                     Loop
                 End If
+                myRs.Close()
                 myRs = Nothing
             End If
         Catch ex As Exception
@@ -350,6 +352,7 @@ Public Class frmScheduleJob
             If ExecRS(Sql, myRs) Then
                 If myRs.EOF <> True Then
                     GetJobDetail = myRs(0).Value
+                    myRs.Close()
                     Exit Function
                 End If
                 myRs = Nothing
@@ -371,6 +374,7 @@ Public Class frmScheduleJob
             If ExecRS(Sql, myRs) Then
                 If myRs.EOF <> True Then
                     GetLocation = myRs(0).Value
+                    myRs.Close()
                     Exit Function
                 End If
                 myRs = Nothing
@@ -460,8 +464,9 @@ Public Class frmScheduleJob
             Sql &= "','" & DTExpireDate.Value.ToString("yyyy-MM-dd") & " " & DTExpireTime.Value.ToString("HH:mm:ss") & "')"
             If ExecQuery(Sql, sWarmMsg) = False Then
                 DisplayMessage(Me.Name & " Add : " & Sql, "Err")
+            Else
+                DisplayMessage("Schedule Job added:" & Trim(cboJobCode.Text) & "-" & Trim(cboLocation.Text), "")
             End If
-            DisplayMessage("Schedule Job added:" & Trim(cboJobCode.Text) & "-" & Trim(cboLocation.Text), "")
 
             ReloadSchedule()
             LoadComboBox()
@@ -492,8 +497,9 @@ Public Class frmScheduleJob
             Sql &= "',Location='" & SqlText(cboLocation.Text) & "',Intervaltype=" & cboIntervalType.Text.Substring(0, 1) & ",Interval='" & SqlText(cboInterval.Text) & "',Expire='" & DTExpireDate.Value.ToString("yyyy-MM-dd") & " " & DTExpireTime.Value.ToString("HH:mm:ss") & "' where ID = " & ID.Text
             If ExecQuery(Sql, sWarmMsg) = False Then
                 DisplayMessage(Me.Name & " Add : " & Sql, "Err")
+            Else
+                DisplayMessage("Schedule Job updated:" & Trim(cboJobCode.Text) & "-" & Trim(cboLocation.Text), "")
             End If
-            DisplayMessage("Schedule Job updated:" & Trim(cboJobCode.Text) & "-" & Trim(cboLocation.Text), "")
 
             ReloadSchedule()
             LoadComboBox()
