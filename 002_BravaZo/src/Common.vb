@@ -371,8 +371,9 @@ Module Common
                 ExecRS = True
                 If rs.EOF Then
                     ExecRS = False
-                    ' An open but empty recordset is reported as False and released, so every
-                    ' caller treats "no rows" and "failed" the same way.
+                    ' An open but empty recordset is reported as False, closed and released, so
+                    ' every caller treats "no rows" and "failed" the same way.
+                    rs.Close()
                     rs = Nothing
                 End If
             End If
