@@ -497,6 +497,7 @@ Public Class frmExpiryTime
             sSql = "delete from tbJobExpireAction where  " & sId
             If Not Common.ExecQuery(sSql, sErrChk) Then
                 Common.DisplayMessage("tbJobExpireAction Delete function : " & sErrChk, "")
+                Exit Sub
             End If
 
             Common.DisplayMessage("tbJobExpireAction Deleted " & sSql, "")
@@ -551,6 +552,7 @@ Public Class frmExpiryTime
             sSql = sSql & " nExpireLevel = " & CInt(Me.cboLevel3.Text)
             If Not Common.ExecQuery(sSql, sErrChk) Then
                 Common.DisplayMessage(Me.Name + " Update : " + sSql, "Err")
+                Exit Sub
             End If
 
             Common.DisplayMessage("ExpiryTime updated for: " & Me.cboJobType3.Text & "-" & CInt(Me.cboLevel3.Text) & "," & Me.txtExpireTime.Text, "")
@@ -574,6 +576,7 @@ Public Class frmExpiryTime
             sSql = "Update tbJobExpireByJob Set nExpireTimer = " & CInt(Me.txtExpireJob.Text) & " Where ID = " & Me.lblIDByJob.Text
             If Not Common.ExecQuery(sSql, sErrChk) Then
                 Common.DisplayMessage(Me.Name + " Update : " + sSql, "Err")
+                Exit Sub
             End If
             Common.DisplayMessage("ExpiryTime by Job Added for: " & Me.lblIDByJob.Text & "," & Me.txtExpireJob.Text, "")
             Me.ReloadExpireByJob()

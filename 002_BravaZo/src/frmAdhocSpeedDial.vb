@@ -229,6 +229,7 @@ Public Class frmAdhocSpeedDial
             SQL = "delete from tbEmergency where id in " & sData
             If Common.ExecQuery(SQL, Database) = False Then
                 Common.DisplayMessage("AdhocSpeedDial Delete function : " & Database, "")
+                Exit Sub
             End If
             Common.DisplayMessage("AdhocSpeedDial Delete " & SQL, "")
             ReloadAdhoc()

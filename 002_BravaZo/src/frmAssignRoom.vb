@@ -218,6 +218,7 @@ Public Class frmAssignRoom
             sSQL = "delete from tbAssignRoom where id in " & SearchID
             If Not ExecQuery(sSQL, sTrans) Then
                 DisplayMessage(Me.Name & " VM On function : " & sTrans, "")
+                Exit Sub
             End If
             DisplayMessage("Room Assignment Deleted", "")
             ReloadAssignRoom()
@@ -240,6 +241,7 @@ Public Class frmAssignRoom
             End If
             If Not ExecQuery(sSQL, sTrans) Then
                 DisplayMessage(Me.Name & " VM On function : " & sTrans, "")
+                Exit Sub
             End If
             DisplayMessage("Room Assignment Deleted ALL", "")
             Call ReloadAssignRoom()

@@ -209,6 +209,7 @@ Public Class frmBatchByJobCode
             SQLstring = "Update tbRoomEscalationDetailByJob Set sPath = '" & Replace(Trim(cboPager1.Text), "'", "''") & "' Where ID in " & FilterString
             If Not ExecQuery(SQLstring, Admin) Then
                 DisplayMessage(Me.Name & " Add : " & SQLstring, "Err")
+                Exit Sub
             End If
             DisplayMessage(CStr(tempCnt) & " Batch updated by Job+Room", "")
             ReloadJobCode()

@@ -139,6 +139,7 @@ Public Class frmBatchPmsiNotify
             sSql = "Update tbPmsiNotify Set sCallPath = '" & SqlText(Trim(cboPager1.Text)) & "'" & " Where ID in " & sIn
             If Not ExecQuery(sSql, sComments) Then
                 DisplayMessage(Me.Name & " Add : " & sSql, "Err")
+                Exit Sub
             End If
 
             DisplayMessage(CStr(z) & " Batch updated for PMS notification", "")

@@ -36,6 +36,7 @@ Public Class frmConcierge
       sSQL &= "'" & SqlText(Common.Before(Trim(cboAvailability.Text), "-")) & "')"
       If Not Common.ExecQuery(sSQL, xErrMsg) Then
         Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+        Exit Sub
       End If
       Common.DisplayMessage("tbConcierge Job Added for: " & Trim(txtGroup.Text) & "-" & Trim(cboCategory.Text) & "," & Trim(cboJobCode.Text), "")
       ReloadJob()
@@ -442,6 +443,7 @@ Public Class frmConcierge
       sSQL &= " where ID= " & lblID.Text
       If Not Common.ExecQuery(sSQL, xErrMsg) Then
         Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+        Exit Sub
       End If
       Common.DisplayMessage("tbConcierge Job Updated for: " & Trim(txtGroup.Text) & "-" & Trim(cboCategory.Text) & "," & Trim(cboJobCode.Text), "")
       ReloadJob()
@@ -465,6 +467,7 @@ Public Class frmConcierge
       sSQL = "delete from tbConcierge where ID in " & sItems
       If Not Common.ExecQuery(sSQL, xErrMsg) Then
         Common.DisplayMessage("tbConcierge Delete function : " & xErrMsg, "")
+        Exit Sub
       End If
       Common.DisplayMessage("tbConcierge Deleted " & sSQL, "")
       ReloadJob()
@@ -492,6 +495,7 @@ Public Class frmConcierge
       sSQL &= "N'" & SqlText(Trim(txtJobDesc.Text)) & "')"
       If Not Common.ExecQuery(sSQL, xErrMsg) Then
         Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+        Exit Sub
       End If
       Common.DisplayMessage("tbConciergeJobCode Job Added for: " & Trim(cboLang2.Text) & "-" & Trim(cboJobCode2.Text) & ",N" & Trim(txtJobDesc.Text) & "'", "")
       ReloadJobCode()
@@ -516,6 +520,7 @@ Public Class frmConcierge
       sSQL &= "N'" & SqlText(Trim(txtCatDesc.Text)) & "')"
       If Not Common.ExecQuery(sSQL, xErrMsg) Then
         Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+        Exit Sub
       End If
       Common.DisplayMessage("tbConciergeCategory Job Added for: " & Trim(cboLang.Text) & "-" & Trim(txtCatItem.Text) & ",N" & Trim(txtCatDesc.Text) & "'", "")
       ' The category combo on the Concierge tab is filled from tbConciergeCategory. It is reloaded
@@ -541,6 +546,7 @@ Public Class frmConcierge
       sSQL &= " where ID= " & lblCatID.Text
       If Not Common.ExecQuery(sSQL, xErrMsg) Then
         Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+        Exit Sub
       End If
       Common.DisplayMessage("tbConciergeCategory Updated for: " & Trim(cboLang.Text) & "-" & Trim(txtCatItem.Text) & ",N'" & Trim(txtCatDesc.Text) & "'", "")
       ReloadCategory()
@@ -565,6 +571,7 @@ Public Class frmConcierge
       sSQL = "delete from tbConciergeCategory where ID in " & sItems
       If Not Common.ExecQuery(sSQL, xErrMsg) Then
         Common.DisplayMessage("tbConciergeCategory Delete function : " & xErrMsg, "")
+        Exit Sub
       End If
       Common.DisplayMessage("tbConciergeCategory Deleted " & sSQL, "")
       ReloadCategory()
@@ -588,6 +595,7 @@ Public Class frmConcierge
       sSQL &= " where ID= " & lblJobID.Text
       If Not Common.ExecQuery(sSQL, xErrMsg) Then
         Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+        Exit Sub
       End If
       Common.DisplayMessage("tbConciergeJobCode Updated for: " & Trim(cboLang2.Text) & "-" & Trim(cboJobCode2.Text) & ",N'" & Trim(txtJobDesc.Text) & "'", "")
       ReloadJobCode()
@@ -611,6 +619,7 @@ Public Class frmConcierge
       sSQL = "delete from tbConciergeJobCode where ID in " & sItems
       If Not Common.ExecQuery(sSQL, xErrMsg) Then
         Common.DisplayMessage("tbConciergeJobCode Delete function : " & xErrMsg, "")
+        Exit Sub
       End If
       Common.DisplayMessage("tbConciergeJobCode Deleted " & sSQL, "")
       ReloadJobCode()

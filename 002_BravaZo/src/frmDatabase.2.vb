@@ -311,6 +311,7 @@ Partial Public Class frmDatabase
             sqlstr = "delete from tbDivision where " & strWhere
             If Not ExecQuery(sqlstr, strErr) Then
                 DisplayMessage("tbDivision Delete function : " & strErr, "")
+                Exit Sub
             End If
             DisplayMessage("Datasbed Department Delete " & sqlstr, "")
 
@@ -404,6 +405,7 @@ Partial Public Class frmDatabase
             sqlstr = "delete from Room where " & strWhere
             If Not ExecQuery(sqlstr, strErr) Then
                 DisplayMessage("Room Delete function : " & strErr, "")
+                Exit Sub
             End If
             DisplayMessage("Database Room Deleted " & sqlstr, "")
 
@@ -528,6 +530,7 @@ Partial Public Class frmDatabase
             sqlstr = "delete from room where " & strWhere2
             If Not ExecQuery(sqlstr, strErr) Then
                 DisplayMessage("Datasbase location Deleted  : " & strErr, "")
+                Exit Sub
             End If
             DisplayMessage("Datasbase location Deleted " & sqlstr, "")
 

@@ -556,6 +556,7 @@ Partial Public Class frmJobAssignment
             ' The SQL text is shown on failure so the exact statement can be checked.
             If ExecQuery(sSql, sErr) = False Then
                 DisplayMessage(Me.Name & " Add : " & sSql, "Err")
+                Exit Sub
             End If
             DisplayMessage("JobAssign Jobtype+Room added:" & cboRoom.Text & "," & cboJobType.Text & "," & cboPager.Text, "")
             ' The list is reloaded from the database so it shows the new row together with its ID.
@@ -584,6 +585,7 @@ Partial Public Class frmJobAssignment
 
             If ExecQuery(sSql, sErr) = False Then
                 DisplayMessage(Me.Name & " Update : " & sSql, "Err")
+                Exit Sub
             End If
             DisplayMessage("JobAssign Jobtype+Room updated:" & cboRoom.Text & "," & cboJobType.Text & "," & cboPager.Text, "")
             ReloadExtension("")

@@ -259,6 +259,7 @@ Partial Public Class frmJobAssignment
 
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("JobAssign Jobcode+Room added:" & cboRoomByCode.Text & "," & cboJobCodeByCode.Text & "," & cboPagerByCode.Text, "")
@@ -283,6 +284,7 @@ Partial Public Class frmJobAssignment
             sSQL = "Update tbRoomEscalationDetailByJob Set sPath = '" & SqlText(Trim(cboPagerByCode.Text)) & "' Where ID = " & lblIDExtByCode.Text
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Update : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("JobAssign Jobcode+Room updated:" & cboPagerByCode.Text, "")
@@ -355,6 +357,7 @@ Partial Public Class frmJobAssignment
 
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("JobAssign ByJobCode only added:" & cboJobCodeByCode3.Text & "," & cboPagerByCode3.Text & "," & cboProperty.Text, "")
@@ -384,6 +387,7 @@ Partial Public Class frmJobAssignment
             sSQL = "Update tbEscalationByJobcode Set sPath = '" & SqlText(Trim(cboPagerByCode3.Text)) & "',sSite='" & SqlText(cboProperty.Text.Trim) & "' Where ID = " & lblIDCodeOnly.Text
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Update : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("JobAssign ByJobCode only updated:" & cboPagerByCode3.Text & "," & cboProperty.Text, "")
@@ -450,6 +454,7 @@ Partial Public Class frmJobAssignment
 
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("JobAssign ByLocation added:" & cboFloor.Text & "," & cboJobCodeByCode2.Text & "," & cboPagerByCode2.Text, "")
@@ -474,6 +479,7 @@ Partial Public Class frmJobAssignment
             sSQL = "Update tbJobExpireLocationByRoom Set sPath = '" & SqlText(Trim(cboPagerByCode2.Text)) & "' Where ID = " & lblIDByLocation.Text
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Update : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("JobAssign ByLocation updated:" & cboPagerByCode2.Text, "")
@@ -557,6 +563,7 @@ Partial Public Class frmJobAssignment
 
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("JobAssign pmsi Notify added:" & cboRoomPmsi.Text & "," & cboPager3.Text, "")
@@ -640,6 +647,7 @@ Partial Public Class frmJobAssignment
             sSQL = "Update tbPmsiNotify Set sCallPath = '" & SqlText(Trim(cboPager3.Text)) & "',sPmsType='" & SqlText(cboPmsiType.Text) & "',sRoom='" & SqlText(cboRoomPmsi.Text) & "',sVIP='" & SqlText(txtVIP.Text.Trim) & "' Where ID = " & lblIDPmsi.Text
             If Not ExecQuery(sSQL, sError) Then
                 DisplayMessage(Me.Name & " Update : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("JobAssign pmsi Notify updated:" & cboRoomPmsi.Text & "," & cboPager3.Text, "")

@@ -31,6 +31,7 @@ Partial Public Class frmJobAssignment
             ' A failure is reported here, but the confirmation and reload below still run.
             If Not ExecQuery(sql, sErr) Then
                 DisplayMessage("tbPmsiNotify Delete function : " & sErr, "")
+                Exit Sub
             End If
 
             DisplayMessage("tbPmsiNotify Deleted " & sql, "")
@@ -195,6 +196,7 @@ Partial Public Class frmJobAssignment
 
             If Not ExecQuery(sql, sError) Then
                 DisplayMessage(Me.Name & " Update : " & sql, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("JobAssign ByLocation Jobtype updated:" & lblIDByLocationJobType.Text & "," & cboPager4.Text, "")
@@ -228,6 +230,7 @@ Partial Public Class frmJobAssignment
 
             If Not ExecQuery(sql, sErr) Then
                 DisplayMessage("ReloadLocationByJobType Delete function : " & sErr, "")
+                Exit Sub
             End If
 
             DisplayMessage("ReloadLocationByJobType Deleted " & sql, "")

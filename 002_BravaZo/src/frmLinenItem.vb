@@ -190,6 +190,7 @@ Public Class frmLinenItem
             If ExecQuery(sSQL, Err_desc) = False Then
 
                 DisplayMessage("tbLinen Delete function : " & Err_desc, "")
+                Exit Sub
             End If
             DisplayMessage("tbLinen Deleted " & sSQL, "")
             ReloadLinen()

@@ -680,6 +680,7 @@ Public Class frmMobile
             sSQL = sSQL & SqlSafe(Trim(txtGroupName.Text)) & "','" & SqlSafe(Trim(txtPagingNo.Text)) & "',N'" & SqlSafe(Trim(txtPagerNo1.Text)) & "')"
             If ExecQuery(sSQL, sErrorDesc) = False Then
                 DisplayMessage(Me.Name + " Add : " & sSQL, "Err")
+                Exit Sub
             End If
 
             DisplayMessage("Mobile Group added:" & txtGroupName.Text & "-" & Trim(txtPagingNo.Text) & "," & Trim(txtPagerNo1.Text), "")
@@ -710,6 +711,7 @@ Public Class frmMobile
             sSQL = "Update tbPagingGroupDetail Set sCallingNo = '" & SqlSafe(Trim(txtPagingNo.Text)) & "',sPagerNo=N'" & SqlSafe(Trim(txtPagerNo1.Text)) & "'  where ID = " & ID1.Text
             If ExecQuery(sSQL, sErrorDesc) = False Then
                 DisplayMessage(Me.Name + " Add : " & sSQL, "Err")
+                Exit Sub
             End If
             DisplayMessage("Mobile Group updated:" & txtGroupName.Text & "-" & Trim(txtPagingNo.Text) & "," & Trim(txtPagerNo1.Text), "")
             ' The list is reloaded for the group currently chosen. An empty choice lists every
@@ -749,6 +751,7 @@ Public Class frmMobile
             sSQL = "delete from tbPagingGroupDetail where ID in " + sWhere
             If ExecQuery(sSQL, sErrMsg) = False Then
                 DisplayMessage("frmMobile Delete function : " + sErrMsg, "")
+                Exit Sub
             End If
 
             DisplayMessage("Mobile Group Deleted " + sSQL, "")

@@ -503,6 +503,7 @@ Public Class frmUserLogin
                 sSql = sSql & "1,'" & Now.ToString("dd/MM/yyyy") & "','" & Now.ToString("dd/MM/yyyy") & "',1,1,1,1,1,1," & SqlNumber(txtRefreshTimer.Text.Trim()) & ")"
                 If Not ExecQuery(sSql, sErrmsg) Then
                     DisplayMessage("frmSecurity Add usergroup : " & sErrmsg, "Err")
+                    Exit Sub
                 End If
 
                 DisplayMessage("User Login added:" & Trim(txtUserID.Text) & "-" & Trim(txtName.Text) & "," & Before(cboUserGroup.Text, "||").Trim)
@@ -558,6 +559,7 @@ Public Class frmUserLogin
 
                 If Not ExecQuery(strxsql, sErrMsg) Then
                     DisplayMessage("tbSecurityUser Delete function : " & sErrMsg)
+                    Exit Sub
                 End If
                 DisplayMessage("User Login deleted:" & strxsql)
                 ReloadUserList()
@@ -622,6 +624,7 @@ Public Class frmUserLogin
                 strxsql = strxsql & " where sUserId = '" & SqlText(lblID.Text) & "'"
                 If Not ExecQuery(strxsql, sErrmsg) Then
                     DisplayMessage("tbSecurityUserGroup Add function : " & sErrmsg)
+                    Exit Sub
                 End If
                 DisplayMessage("User Login updated:" & Trim(txtUserID.Text) & "-" & Trim(txtName.Text) & "," & Before(cboUserGroup.Text, "||").Trim)
                 ReloadUserList()
