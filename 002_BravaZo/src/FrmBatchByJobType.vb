@@ -242,8 +242,8 @@ Public Class FrmBatchByJobType
     Private Sub lstJobCode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstJobCode.SelectedIndexChanged
         Dim index As Integer
         Try
-            ' With no focused row, FocusedItem is Nothing. The exception goes to the Catch and the
-            ' call path list is not refreshed.
+            ' With no focused row, FocusedItem is Nothing and the call path list is not refreshed.
+            If Me.lstJobCode.FocusedItem Is Nothing Then Exit Sub
             index = Me.lstJobCode.FocusedItem.Index
 
             Me.lstJobCode.Items(index).Focused = True
@@ -310,7 +310,8 @@ Public Class FrmBatchByJobType
         Dim index As Integer
         Try
             ' A job row must have focus before the Update tab's call path detail reloads. Without
-            ' one, this throws and the list keeps its old rows.
+            ' one, the list keeps its old rows.
+            If Me.lstJobCode.FocusedItem Is Nothing Then Exit Sub
             index = Me.lstJobCode.FocusedItem.Index
             Me.lstJobCode.Items(index).Focused = True
 

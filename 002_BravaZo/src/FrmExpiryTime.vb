@@ -229,6 +229,7 @@ Public Class frmExpiryTime
         Dim index As Int32
 
         Try
+            If lstExpireTiming.FocusedItem Is Nothing Then Exit Sub
             index = lstExpireTiming.FocusedItem.Index
             Me.lstExpireTiming.Items(index).Focused = True
             ' Sub-items 1 to 3 follow the select order sJobType, nExpireLevel, nExpireTimer, with
@@ -291,6 +292,7 @@ Public Class frmExpiryTime
         Dim index As Int32
 
         Try
+            If lstExpireByJob.FocusedItem Is Nothing Then Exit Sub
             index = lstExpireByJob.FocusedItem.Index
             Me.lstExpireByJob.Items(index).Focused = True
             ' Sub-item 1 is the ID column, kept at zero width in the designer. It is held in the

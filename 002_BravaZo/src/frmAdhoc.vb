@@ -418,6 +418,7 @@ Public Class frmAdhoc
     Private Sub lstAdhocMsg_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstAdhocMsg.SelectedIndexChanged
         Dim ind As Int32
         Try
+            If lstAdhocMsg.FocusedItem Is Nothing Then Exit Sub
             ind = lstAdhocMsg.FocusedItem.Index
             lstAdhocMsg.Items(ind).Focused = True
 

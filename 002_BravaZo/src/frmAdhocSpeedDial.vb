@@ -110,6 +110,7 @@ Public Class frmAdhocSpeedDial
     Private Sub lstAdhoc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstAdhoc.SelectedIndexChanged
         Try
             Dim i As Integer
+            If lstAdhoc.FocusedItem Is Nothing Then Exit Sub
             i = lstAdhoc.FocusedItem.Index
             lstAdhoc.Items(i).Focused = True
             lblID.Text = lstAdhoc.Items(i).SubItems(1).Text

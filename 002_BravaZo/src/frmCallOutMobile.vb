@@ -103,6 +103,7 @@ Public Class frmCallOutMobile
         Try
             ' Fields are filled from the focused row, so with several rows selected only the
             ' focused one is shown.
+            If lstCallOut.FocusedItem Is Nothing Then Exit Sub
             i = lstCallOut.FocusedItem.Index
             lstCallOut.Items(i).Focused = True
             ' The hidden label keeps the row's ID for the update's where clause.

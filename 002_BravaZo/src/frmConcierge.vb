@@ -225,7 +225,8 @@ Public Class frmConcierge
   Private Sub lstJob_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstJob.SelectedIndexChanged
     Try
       ' SelectedIndexChanged also fires when the selection is cleared. FocusedItem can then be
-      ' Nothing, and the resulting exception ends up in the Catch.
+      ' Nothing, and there is nothing to show.
+      If lstJob.FocusedItem Is Nothing Then Exit Sub
       Dim iRow As Integer = lstJob.FocusedItem.Index
       Dim sSQL As String
       Dim rec As Recordset
@@ -321,6 +322,7 @@ Public Class frmConcierge
 
   Private Sub lstCategory_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstCategory.SelectedIndexChanged
     Try
+      If lstCategory.FocusedItem Is Nothing Then Exit Sub
       Dim iRow As Integer = lstCategory.FocusedItem.Index
       lstCategory.Items(iRow).Focused = True
       lblCatID.Text = lstCategory.Items(iRow).SubItems(1).Text
@@ -333,6 +335,7 @@ Public Class frmConcierge
   End Sub
   Private Sub lstJobCode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstJobCode.SelectedIndexChanged
     Try
+      If lstJobCode.FocusedItem Is Nothing Then Exit Sub
       Dim iRow As Integer = lstJobCode.FocusedItem.Index
       lstJobCode.Items(iRow).Focused = True
       lblJobID.Text = lstJobCode.Items(iRow).SubItems(1).Text

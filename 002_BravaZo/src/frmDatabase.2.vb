@@ -31,8 +31,8 @@ Partial Public Class frmDatabase
     Private Sub lstDept_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstDept.SelectedIndexChanged
         Try
             Dim i As Integer
-            ' If nothing is focused, FocusedItem is Nothing. The exception is then reported
-            ' through the Catch, and the fields keep their values.
+            ' If nothing is focused, FocusedItem is Nothing and the fields keep their values.
+            If lstDept.FocusedItem Is Nothing Then Exit Sub
             i = lstDept.FocusedItem.Index
             lstDept.Items(i).Focused = True
             txtDeptCode.Text = lstDept.Items(i).SubItems(1).Text
@@ -100,6 +100,7 @@ Partial Public Class frmDatabase
     Private Sub lstRoom_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstRoom.SelectedIndexChanged
         Try
             Dim i As Integer
+            If lstRoom.FocusedItem Is Nothing Then Exit Sub
             i = lstRoom.FocusedItem.Index
             lstRoom.Items(i).Focused = True
             txtRoom.Text = lstRoom.Items(i).SubItems(1).Text
@@ -168,6 +169,7 @@ Partial Public Class frmDatabase
     Private Sub lstLocation_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstLocation.SelectedIndexChanged
         Try
             Dim i As Integer
+            If lstLocation.FocusedItem Is Nothing Then Exit Sub
             i = lstLocation.FocusedItem.Index
             lstLocation.Items(i).Focused = True
 
@@ -547,6 +549,7 @@ Partial Public Class frmDatabase
     Private Sub lstSetting_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstSetting.SelectedIndexChanged
         Try
             Dim i As Integer
+            If lstSetting.FocusedItem Is Nothing Then Exit Sub
             i = lstSetting.FocusedItem.Index
             lstSetting.Items(i).Focused = True
             lblSettingID.Text = lstSetting.Items(i).SubItems(1).Text

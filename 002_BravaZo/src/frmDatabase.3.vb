@@ -101,6 +101,7 @@ Partial Public Class frmDatabase
         Try
             ' Uses the focused row rather than SelectedItems, so with several rows selected the
             ' editor shows only the one with focus.
+            If lstSlipPrinter.FocusedItem Is Nothing Then Exit Sub
             i = lstSlipPrinter.FocusedItem.Index
             lstSlipPrinter.Items(i).Focused = True
             lblSlipID.Text = lstSlipPrinter.Items(i).SubItems(1).Text

@@ -146,6 +146,7 @@ Public Class frmDivert
     Private Sub lstDivert_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstDivert.SelectedIndexChanged
         Try
             Dim k As Integer
+            If lstDivert.FocusedItem Is Nothing Then Exit Sub
             k = lstDivert.FocusedItem.Index
             lstDivert.Items(k).Focused = True
 

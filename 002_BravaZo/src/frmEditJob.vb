@@ -130,6 +130,7 @@ Public Class frmEditJob
             Dim RS As ADODB.Recordset
             RS = New ADODB.Recordset
 
+            If Me.lstJob.FocusedItem Is Nothing Then Exit Sub
             Dim intSelected As Integer = Me.lstJob.FocusedItem.Index
 
             Me.lstJob.Items.Item(intSelected).Focused = True

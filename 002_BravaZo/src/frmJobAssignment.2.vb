@@ -402,6 +402,7 @@ Partial Public Class frmJobAssignment
         Try
             Dim n As Integer
 
+            If lstExt.FocusedItem Is Nothing Then Exit Sub
             n = lstExt.FocusedItem.Index
             lstExt.Items(n).Focused = True
 
@@ -664,6 +665,7 @@ Partial Public Class frmJobAssignment
         Try
             Dim n As Integer
 
+            If lstExtByJob.FocusedItem Is Nothing Then Exit Sub
             n = lstExtByJob.FocusedItem.Index
             lstExtByJob.Items(n).Focused = True
 

@@ -15,8 +15,8 @@ Partial Public Class frmJobAssignment
 
     Private Sub lstByCode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstByCode.SelectedIndexChanged
         Try
-            ' FocusedItem is Nothing when no row has focus. The exception that follows is caught
-            ' and shown below.
+            ' FocusedItem is Nothing when no row has focus, and then nothing is shown.
+            If lstByCode.FocusedItem Is Nothing Then Exit Sub
             Dim iSelectedRw As Integer = lstByCode.FocusedItem.Index
             lstByCode.Items(iSelectedRw).Focused = True
 
@@ -79,6 +79,7 @@ Partial Public Class frmJobAssignment
 
     Private Sub lstByLocation_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstByLocation.SelectedIndexChanged
         Try
+            If lstByLocation.FocusedItem Is Nothing Then Exit Sub
             Dim iSelectedRw As Integer = lstByLocation.FocusedItem.Index
             lstByLocation.Items(iSelectedRw).Focused = True
 
@@ -577,6 +578,7 @@ Partial Public Class frmJobAssignment
 
     Private Sub lstPmsi_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstPmsi.SelectedIndexChanged
         Try
+            If lstPmsi.FocusedItem Is Nothing Then Exit Sub
             Dim iSelectedRw As Integer = lstPmsi.FocusedItem.Index
             lstPmsi.Items(iSelectedRw).Focused = True
 

@@ -54,7 +54,8 @@ Partial Public Class frmJobAssignment
     ''' </summary>
     Private Sub lstByLocationJobType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstByLocationJobType.SelectedIndexChanged
         Try
-            ' If no item has focus, this throws and the Catch reports it.
+            ' If no item has focus, there is nothing to show.
+            If lstByLocationJobType.FocusedItem Is Nothing Then Exit Sub
             Dim i As Integer = lstByLocationJobType.FocusedItem.Index
             lstByLocationJobType.Items(i).Focused = True
             If lstByLocationJobType.SelectedItems.Count = 1 Then

@@ -68,6 +68,7 @@ Public Class frmLinenItem
     Private Sub lstLinen_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstLinen.SelectedIndexChanged
         Dim i As Integer
         Try
+            If lstLinen.FocusedItem Is Nothing Then Exit Sub
             i = lstLinen.FocusedItem.Index
 
             lstLinen.Items(i).Focused = True

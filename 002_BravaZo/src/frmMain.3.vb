@@ -327,6 +327,7 @@ Partial Public Class frmMain
 
             ' Columns 3 and 2 are read as job ID and status, so these indexes must follow the
             ' list's column order.
+            If ListView1.FocusedItem Is Nothing Then Exit Sub
             i = ListView1.FocusedItem.Index
             ListView1.Items(i).Focused = True
             lblJobID.Text = ListView1.Items(i).SubItems(3).Text

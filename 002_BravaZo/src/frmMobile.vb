@@ -205,6 +205,7 @@ Public Class frmMobile
         Try
             Dim lstIndex As Integer
 
+            If lstMobile.FocusedItem Is Nothing Then Exit Sub
             lstIndex = lstMobile.FocusedItem.Index
             lstMobile.Items.Item(lstIndex).Focused = True
             ID.Text = lstMobile.Items.Item(lstIndex).SubItems.Item(1).Text
@@ -552,6 +553,7 @@ Public Class frmMobile
         Try
             Dim lstIndex As Integer
 
+            If lstPagerNo.FocusedItem Is Nothing Then Exit Sub
             lstIndex = lstPagerNo.FocusedItem.Index
             lstPagerNo.Items.Item(lstIndex).Focused = True
             txtPagingNo.Text = lstPagerNo.Items.Item(lstIndex).SubItems.Item(2).Text
@@ -597,6 +599,7 @@ Public Class frmMobile
         Try
             Dim lstIndex As Integer
 
+            If lstPageGroup.FocusedItem Is Nothing Then Exit Sub
             lstIndex = lstPageGroup.FocusedItem.Index
             lstPageGroup.Items.Item(lstIndex).Focused = True
             ID1.Text = lstPageGroup.Items.Item(lstIndex).SubItems.Item(1).Text

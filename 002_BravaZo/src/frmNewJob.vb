@@ -958,6 +958,7 @@ Public Class frmNewJob
 
     Private Sub lstLocation_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstLocation.SelectedIndexChanged
         Try
+            If lstLocation.FocusedItem Is Nothing Then Exit Sub
             Dim i As Integer = lstLocation.FocusedItem.Index
             lstLocation.Items.Item(i).Focused = True
             txtLocationSelected.Text = lstLocation.Items.Item(i).SubItems(3).Text.Trim

@@ -219,6 +219,7 @@ Public Class frmScheduleJob
         Dim itmx As Integer
 
         Try
+            If lstSchedule.FocusedItem Is Nothing Then Exit Sub
             itmx = lstSchedule.FocusedItem.Index
             lstSchedule.Items(itmx).Focused = True
             ' Subitem indices match the listing headers: 1 ID, 2 Category, 3 JobCode, 4

@@ -105,6 +105,7 @@ Public Class frmSearchItems
     Private Sub lstJob_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstJob.SelectedIndexChanged
         Try
             Dim x As Integer
+            If lstJob.FocusedItem Is Nothing Then Exit Sub
             x = lstJob.FocusedItem.Index
             lstJob.Items.Item(x).Focused = True
             ' Sub-items 1 and 2 hold code and description, matching the Code and Description

@@ -185,6 +185,7 @@ Public Class frmUserLogin
         End Try
     End Function
     Private Sub lstUserGroup_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstUserGroup.SelectedIndexChanged
+        If Me.lstUserGroup.FocusedItem Is Nothing Then Exit Sub
         Dim iItemIndex As Integer = Me.lstUserGroup.FocusedItem.Index
         Dim sSql As String
         Dim oRs As New ADODB.Recordset
@@ -261,6 +262,7 @@ Public Class frmUserLogin
         End Try
     End Sub
     Private Sub ListView2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView2.SelectedIndexChanged
+        If ListView2.FocusedItem Is Nothing Then Exit Sub
         Dim iItemIndex As Integer = ListView2.FocusedItem.Index
         Dim sSql As String
         Dim oRs As New ADODB.Recordset
