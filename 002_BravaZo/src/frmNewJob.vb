@@ -40,18 +40,18 @@ Public Class frmNewJob
                 lblDivert.Text = "转发"   ' Diverted to vs Assigned To
 
                 ' ListView column headers (lstJob)
-                lstJob.Columns(0).Text = "部门"
-                lstJob.Columns(1).Text = "群组"
-                lstJob.Columns(2).Text = "描述"
-                lstJob.Columns(3).Text = "代码"
+                lstJob.Columns(1).Text = "部门"
+                lstJob.Columns(2).Text = "群组"
+                lstJob.Columns(3).Text = "描述"
+                lstJob.Columns(4).Text = "代码"
 
                 ' ListView column headers (lstJobItems)
-                lstJobItems.Columns(0).Text = "代码"
-                lstJobItems.Columns(1).Text = "描述"
-                lstJobItems.Columns(2).Text = "数量"
-                lstJobItems.Columns(3).Text = "发送对象"
-                lstJobItems.Columns(4).Text = "其他"
-                lstJobItems.Columns(5).Text = "位置ID"
+                lstJobItems.Columns(1).Text = "代码"
+                lstJobItems.Columns(2).Text = "描述"
+                lstJobItems.Columns(3).Text = "数量"
+                lstJobItems.Columns(4).Text = "发送对象"
+                lstJobItems.Columns(5).Text = "其他"
+                lstJobItems.Columns(6).Text = "位置ID"
 
                 ' Buttons
                 Button1.Text = "现在发送"
@@ -66,7 +66,7 @@ Public Class frmNewJob
                 Label21.Text = "要求者"
 
                 ' Location ListView headers
-                lstLocation.Columns(0).Text = "位置"
+                lstLocation.Columns(3).Text = "位置"
 
                 ' CheckBox
                 chkSchedule.Text = "计划任务"
@@ -105,18 +105,18 @@ Public Class frmNewJob
                 lblDivert.Text = "轉寄"     ' Diverted to vs Assigned To
 
                 ' ListView column headers (lstJob)
-                lstJob.Columns(0).Text = "部門"
-                lstJob.Columns(1).Text = "群組"
-                lstJob.Columns(2).Text = "描述"
-                lstJob.Columns(3).Text = "編號"
+                lstJob.Columns(1).Text = "部門"
+                lstJob.Columns(2).Text = "群組"
+                lstJob.Columns(3).Text = "描述"
+                lstJob.Columns(4).Text = "編號"
 
                 ' ListView column headers (lstJobItems)
-                lstJobItems.Columns(0).Text = "編號"
-                lstJobItems.Columns(1).Text = "描述"
-                lstJobItems.Columns(2).Text = "數量"
-                lstJobItems.Columns(3).Text = "傳送對象"
-                lstJobItems.Columns(4).Text = "其他"
-                lstJobItems.Columns(5).Text = "位置ID"
+                lstJobItems.Columns(1).Text = "編號"
+                lstJobItems.Columns(2).Text = "描述"
+                lstJobItems.Columns(3).Text = "數量"
+                lstJobItems.Columns(4).Text = "傳送對象"
+                lstJobItems.Columns(5).Text = "其他"
+                lstJobItems.Columns(6).Text = "位置ID"
 
                 ' Buttons
                 Button1.Text = "現在傳送"
@@ -131,7 +131,7 @@ Public Class frmNewJob
                 Label21.Text = "要求者"
 
                 ' Location ListView headers
-                lstLocation.Columns(0).Text = "位置"
+                lstLocation.Columns(3).Text = "位置"
 
                 ' Checkbox
                 chkSchedule.Text = "工作排程"
