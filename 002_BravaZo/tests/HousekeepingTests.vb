@@ -57,6 +57,7 @@ Public Class HousekeepingTests
         f.Button1.PerformClick()
         Assert.Equal("H11TMaid|late", Scalar("select concat(AssignTo,'|',Remarks) from tbAssignRoom where Room='H11R1'"))
         Row(f.lstAssignRoom, 3, "H11R1").Checked = True
+        Row(f.lstAssignRoom, 3, "H11R2").Checked = True
         f.Button2.PerformClick()
         Assert.Null(Scalar("select id from tbAssignRoom where Room='H11R1'"))
         f.Button4.PerformClick()
@@ -83,6 +84,8 @@ Public Class HousekeepingTests
         Assert.Equal("H11T Umbrella", f.lblEng.Text)
         f.txtGuestCharge.Text = "20" : f.Button2.PerformClick()
         Assert.Equal(20D, CDec(Scalar("select GuestCharge from tbConcierge where sJobCode='H11T'")))
+        f.txtGuestCharge.Text = "1,200" : f.Button2.PerformClick()
+        Assert.Equal(1200D, CDec(Scalar("select GuestCharge from tbConcierge where sJobCode='H11T'")))
         Pick(Row(f.lstJob, 4, "H11T")) : f.Button3.PerformClick()
         f.TabControl1.SelectedIndex = 1 : Pick(Row(f.lstCategory, 3, "H11TCat")) : f.Button6.PerformClick()
         f.TabControl1.SelectedIndex = 2 : Pick(Row(f.lstJobCode, 3, "H11T")) : f.Button7.PerformClick()
@@ -111,7 +114,7 @@ Public Class HousekeepingTests
     <Fact>
     Public Sub RoomAssignmentKeepsToTheRACreditAndSavesPriorities()
         Clean() : Rooms()
-        Q("insert into tbDutyRosterRA (Property,RA,bSupervisor,credit) values ('Hotel','H11TMaid',0,9)")
+        Q("insert into tbDutyRosterRA (Property,RA,bSupervisor,credit) values ('Hotel','H11TMaid',0,9),('Hotel','H11TMaid2',0,9)")
         Menu(Function(m) m.RAAssignmentToolStripMenuItem)
         Dim f = Forms.frmRoomAssignment
         f.DTDate.Value = New Date(2031, 1, 5)
@@ -119,6 +122,10 @@ Public Class HousekeepingTests
         Assert.Equal("9", f.lblRACredit.Text)
         Row(f.lstRoom, 1, "H11R1").Checked = True : Row(f.lstRoom, 1, "H11R2").Checked = True
         Assert.Equal("8", f.lblTotalCredit.Text)
+        f.cboAssignTo.SelectedItem = "H11TMaid2"
+        Assert.Equal("0", f.lblTotalCredit.Text)
+        f.cboAssignTo.SelectedItem = "H11TMaid"
+        Row(f.lstRoom, 1, "H11R1").Checked = True : Row(f.lstRoom, 1, "H11R2").Checked = True
         Dim exceeded = {"Credit Exceeded! Please remove some of the assignment"}
         Assert.Equal(exceeded, CloseDialogs(Sub() Row(f.lstRoom, 1, "H11R3").Checked = True))
         Assert.Equal("12", f.lblTotalCredit.Text)

@@ -35,7 +35,7 @@ Public Class JobData
             "delete from tbPagingGroup where sDepartment='H9TDept'", "delete from tbJobInput where sJobCode in ('9394','9395')",
             "delete from tbEscalationByJobcode where sJobCode='9394'", "delete from tbCallPath where sPath='H9TPath'",
             "delete from tbLocation where LocationID='H9TL1'", "delete from tbJobExpireLocation where sFloor='H9TF'",
-            "delete from tbJobExpireByJob where sJobCode in ('9394','9395')", "delete from tbMaterialItem where itemDesc='H9T Bulb'",
+            "delete from tbJobExpireByJob where sJobCode in ('9394','9395','9396')", "delete from tbMaterialItem where itemDesc='H9T Bulb'",
             "delete from tbPM where JobCode='9394'", "delete from ScheduleReport where Users='H9TDept'")
         sServerIP = "127.0.0.1"
         ExecQueryGCM("delete from gcm_message where user in ('93921','93922')")
@@ -269,9 +269,10 @@ Public Class JobTests
         e.txtFilter.Text = "H9T Pillow" : Raise(e.txtFilter, "OnKeyDown", Enter)
         Pick(e.lstJob, 2, "9395")
         Assert.Equal("30", e.txtTimer6.Text)
-        e.txtTimer2.Text = "" : e.txtDesc.Text = "H9T Pillow case"
+        e.txtTimer2.Text = "" : e.txtDesc.Text = "H9T Pillow case" : e.txtCode.Text = "9396"
         e.Button2.PerformClick()
         Assert.Equal("H9T Pillow case|5", Scalar("select concat(JobDetail,'|',(select count(*) from tbJobExpireByJob where sJobCode='9395')) from tbJobInput where sJobCode='9395'"))
+        Assert.Null(Scalar("select 1 from tbJobExpireByJob where sJobCode='9396'"))
         Pick(e.lstJob, 2, "9395")
         CloseDialogs(Sub() e.Button3.PerformClick())
         Assert.Null(Scalar("select 1 from tbJobInput where sJobCode='9395' union select 1 from tbJobExpireByJob where sJobCode='9395'"))

@@ -57,6 +57,9 @@ Public Class MainWindowTests
         Assert.Equal("9400003,9400001", Ids(main))
         Raise(main.Timer1, "OnTick", EventArgs.Empty)
         Assert.Equal("9400003", Ids(main))
+        ExecQuery("update tbJobMasterSchedule set sAddedBy = 'h4other', sAddedUserDept = 'H4OTHER', sNotifyUsers = '^" & H4User & "^' where nJobID = 9400003", "")
+        main.RefreshToolStripMenuItem.PerformClick()
+        Assert.Equal("9400003", Ids(main))
         ClearJobs()
     End Sub
 
