@@ -1,4 +1,4 @@
-/* Stand-in for the two Windows kernel32 INI calls that 002_BravaZo/src/INI.vb declares:
+/* Stand-in for the two Windows kernel32 INI calls that BravaZo/src/INI.vb declares:
    GetPrivateProfileString (Declare Auto) and WritePrivateProfileStringA. Built as libkernel32.so
    beside the exe; Mono calls the undecorated names with UTF-8 strings. The deleting forms (NULL
    key or value) are not implemented. */

@@ -1,12 +1,12 @@
 #!/bin/bash
 # Stands in for the SQL Server CallCenter database and the MySQL gcm server: starts a private
 # MariaDB on 127.0.0.1:3306 (own data folder, lower_case_table_names=1), creates the accounts the
-# code names, loads 002_BravaZo/sql (a fresh database each run), and creates the Windows ODBC base
+# code names, loads BravaZo/sql (a fresh database each run), and creates the Windows ODBC base
 # registry key in Mono's registry files so First Run can write the DSN.
 # Usage: stubs/mariadb/start-db.sh   (DB_DIR overrides the data folder, default /var/tmp/bravazo-db)
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
-sql=$here/../../002_BravaZo/sql
+sql=$here/../../BravaZo/sql
 dir=${DB_DIR:-/var/tmp/bravazo-db}
 cnf=$dir/my.cnf
 mkdir -p "$dir"
