@@ -960,7 +960,7 @@ Module Common
     ''' </summary>
     Public Function CheckJobStatus(ByVal sString As String) As String
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Select Case Trim(sString)
                     Case 0
                         Return "Completed"
@@ -979,7 +979,7 @@ Module Common
                     Case Else
                         Return sString
                 End Select
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Select Case Trim(sString)
                     Case 0
                         Return "Completed"

@@ -4,7 +4,7 @@ Public Class FrmBatchByJobType
             ' Language 2 and 3 replace the designer's English texts. Any other value keeps the
             ' English. The "idx" columns and lstJobCode's ID column are not renamed. Column
             ' indices must match the designer's order.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "按任务类型+房间批量创建/更新"
                 Me.TabPage1.Text = "创建"
                 Me.TabPage2.Text = "更新"
@@ -31,7 +31,7 @@ Public Class FrmBatchByJobType
                 Me.lstCallPathDetail2.Columns(4).Text = "接收者"
                 Me.Button2.Text = "更新"
 
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
 
                 Me.Text = "依工作類型+房間批次建立/更新"
                 Me.TabPage1.Text = "建立"

@@ -12,7 +12,7 @@ Public Class frmExpiryTime
         Try
             ' 2 and 3 pick the Simplified and Traditional Chinese texts. Any other value keeps the
             ' English text from the designer. Column 0, idx, is left untranslated.
-            If Common.iLanguage = 2 Then
+            If Common.iLanguage = language.Chinese Then
                 Me.Text = "任务升级时间"
                 TabPage1.Text = "按任务类型"
                 TabPage2.Text = "按任务代码"
@@ -42,7 +42,7 @@ Public Class frmExpiryTime
                 Button6.Text = "删除"
                 Button5.Text = "打印"
                 Button9.Text = "批量创建/更新"
-            ElseIf Common.iLanguage = 3 Then
+            ElseIf Common.iLanguage = language.ChineseTraditional Then
                 Me.Text = "工作升級時間"
                 TabPage1.Text = "依工作類型"
                 TabPage2.Text = "依工作編號"

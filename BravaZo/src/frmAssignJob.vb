@@ -9,7 +9,7 @@ Public Class frmAssignJob
         Try
             ' Language 2 gets Simplified and 3 Traditional Chinese labels; any other value keeps
             ' the designer's English text.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "重新分配任务"
                 Me.GroupBox2.Text = "重新分配到"
                 Me.GroupBox5.Text = "信息"
@@ -27,7 +27,7 @@ Public Class frmAssignJob
                 Me.Label11.Text = "接收者"
                 Me.Label12.Text = "部门"
                 Me.Button1.Text = "更新"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "重新分配工作"
                 Me.GroupBox2.Text = "重新分配到"
                 Me.GroupBox5.Text = "資訊"

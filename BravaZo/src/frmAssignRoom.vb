@@ -5,7 +5,7 @@ Public Class frmAssignRoom
 #Region "Apply Language"
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "分配已退房房间给房务员"
                 GroupBox1.Text = "房间分配"
                 GroupBox2.Text = "房间列表"
@@ -23,7 +23,7 @@ Public Class frmAssignRoom
                 Button2.Text = "取消分配"
                 Button3.Text = "全部取消分配"
                 Button4.Text = "打印"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "分配已退房房間給房務員"
                 GroupBox1.Text = "房間分配"
                 GroupBox2.Text = "房間列表"

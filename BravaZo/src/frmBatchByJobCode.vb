@@ -6,7 +6,7 @@ Public Class frmBatchByJobCode
     ''' </summary>
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "按任务代码+房间批量创建/更新"        'By JobCode + Room Create/Update
                 TabPage1.Text = "批量创建"  ' Batch Create
                 TabPage2.Text = "批量更新"  ' Batch Update
@@ -24,7 +24,7 @@ Public Class frmBatchByJobCode
                 lstJobCode.Columns.Item(2).Text = "房间"      'Room
                 lstJobCode.Columns.Item(3).Text = "任务代码"            'JobCode
                 lstJobCode.Columns.Item(4).Text = "呼叫路径"            'call path
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "依工作編號+房間批次建立/更新"
                 TabPage1.Text = "批次建立"
                 TabPage2.Text = "批次更新"

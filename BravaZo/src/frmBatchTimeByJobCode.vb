@@ -6,7 +6,7 @@ Public Class frmBatchTimeByJobCode
     ''' </summary>
     Private Sub ApplyLanguage()
         Try
-            If (iLanguage = 2) Then
+            If (iLanguage = language.Chinese) Then
                 Me.Text = "基于任务代码创建/更新升级时间"
                 Me.TabPage1.Text = "创建"
                 Me.TabPage2.Text = "更新"
@@ -20,7 +20,7 @@ Public Class frmBatchTimeByJobCode
                 Me.lstJobCode.Columns(5).Text = "时间"
                 Me.Label4.Text = "升级时间（分钟）"
                 Me.Button2.Text = "更新"
-            ElseIf (iLanguage = 3) Then
+            ElseIf (iLanguage = language.ChineseTraditional) Then
                 Me.Text = "基於工作編號建立/更新升級時間"
                 Me.TabPage1.Text = "建立"
                 Me.TabPage2.Text = "更新"

@@ -11,7 +11,7 @@ Public Class frmCodeTemplate
         Try
             ' 2 selects Simplified and 3 Traditional Chinese; any other value keeps the designer's
             ' English labels.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "查找紧急代码"
                 GroupBox1.Text = "搜索"
                 GroupBox2.Text = "明细"
@@ -22,7 +22,7 @@ Public Class frmCodeTemplate
                 lstMessage.Columns(4).Text = "物业"
                 lstMessage.Columns(5).Text = "群组"
 
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "尋找緊急編號"
                 GroupBox1.Text = "搜尋"
                 GroupBox2.Text = "詳細資料"

@@ -3,7 +3,7 @@ Public Class frmCourtesy
     Private Sub ApplyLanguage()
         Try
             ' Any other iLanguage value keeps the English designer text.
-            If iLanguage = 2 Then       'Chinese
+            If iLanguage = language.Chinese Then       'Chinese
                 Me.Text = "礼节性询问"
                 TabPage1.Text = "任务明细"
                 TabPage2.Text = "问卷"
@@ -34,7 +34,7 @@ Public Class frmCourtesy
                 GroupBox3.Text = "询问明细"
                 GroupBox4.Text = "客人回馈"
                 Button1.Text = "储存"
-            ElseIf iLanguage = 3 Then   'Chinese-Traditional
+            ElseIf iLanguage = language.ChineseTraditional Then   'Chinese-Traditional
                 Me.Text = "禮節性詢問"
                 TabPage1.Text = "工作詳細資料"
                 TabPage2.Text = "問卷"

@@ -53,7 +53,7 @@ Public Class frmDM
     End Sub
     Private Sub ApplyLanguage()
         Try
-            If Common.iLanguage = 2 Then
+            If Common.iLanguage = language.Chinese Then
                 Me.Text = "值班经理日志"
                 TabPage1.Text = "创建/编辑"
                 TabPage2.Text = "调查"
@@ -129,7 +129,7 @@ Public Class frmDM
                 lstDM.Columns(22).Text = "取消者"
                 lstDM.Columns(23).Text = "房间"
 
-            ElseIf Common.iLanguage = 3 Then
+            ElseIf Common.iLanguage = language.ChineseTraditional Then
                 Me.Text = "值班經理日誌"
                 TabPage1.Text = "建立/編輯"
                 TabPage2.Text = "調查"

@@ -7,7 +7,7 @@ Public Class frmDMCodeInput
         Try
             ' A value of 2 gives Simplified Chinese and 3 gives Traditional Chinese. Any other
             ' value leaves the English designer text.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "DM部门代码"
                 GroupBox1.Text = "编辑"
                 GroupBox2.Text = "明细"
@@ -24,7 +24,7 @@ Public Class frmDMCodeInput
                 Button2.Text = "更新"
                 Button3.Text = "删除"
                 Button4.Text = "打印"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "DM部門編號"
                 GroupBox1.Text = "編輯"
                 GroupBox2.Text = "詳細資料"

@@ -10,7 +10,7 @@ Public Class frmDMTemplate
         Try
             ' 2 is simplified and 3 is traditional Chinese; any other value keeps the designer's
             ' English labels. Columns 0 and 1 keep their names.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "DM代码搜索"
                 GroupBox1.Text = "搜索"
                 GroupBox2.Text = "明细"
@@ -20,7 +20,7 @@ Public Class frmDMTemplate
                 lstJob.Columns(3).Text = "部门"
                 lstJob.Columns(4).Text = "项目"
 
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "DM編號搜尋"
                 GroupBox1.Text = "搜尋"
                 GroupBox2.Text = "詳細資料"

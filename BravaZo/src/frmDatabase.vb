@@ -16,7 +16,7 @@ Partial Public Class frmDatabase
     ''' </summary>
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "数据库设置"
                 TabPage1.Text = "任务类型"
                 TabPage2.Text = "部门"
@@ -68,7 +68,7 @@ Partial Public Class frmDatabase
                 Button13.Text = "删除"
                 Button14.Text = "打印"
 
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "資料庫設定"
                 TabPage1.Text = "工作類型"
                 TabPage2.Text = "部門"

@@ -4,7 +4,7 @@ Public Class frmDivert
             ' 3 selects Traditional and 2 Simplified Chinese. Any other value keeps the English
             ' texts from the designer. Columns 0 and 1 (idx and the zero-width ID) always keep
             ' their designer text.
-            If iLanguage = 3 Then
+            If iLanguage = language.ChineseTraditional Then
                 Me.Text = "轉寄"
                 GroupBox1.Text = "轉寄"
                 GroupBox2.Text = "清單"
@@ -28,7 +28,7 @@ Public Class frmDivert
                 Button2.Text = "更新"
                 Button3.Text = "刪除"
 
-            ElseIf iLanguage = 2 Then
+            ElseIf iLanguage = language.Chinese Then
                 Me.Text = "转发"
                 GroupBox1.Text = "转发"
                 GroupBox2.Text = "列表"

@@ -18,7 +18,7 @@ Public Class frmEditJob
         Try
             ' Only values 2 and 3 relabel the form. Any other value keeps the English designer
             ' text. Columns 0 and 1 (idx, ID) are left untouched.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 '"SChinese"
                 Me.Text = "编辑任务"
                 Me.GroupBox1.Text = "任务"
@@ -45,7 +45,7 @@ Public Class frmEditJob
                 Me.Button3.Text = "删除"
                 Me.Button4.Text = "打印"
 
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 '"TChinese"
                 Me.Text = "編輯工作"
                 Me.GroupBox1.Text = "工作"

@@ -10,7 +10,7 @@ Partial Public Class frmJobAssignment
         Try
             ' The language 2 and language 3 branches set the same controls in the same order. A
             ' control added to one branch must also be added to the other.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "任务分配"
 
                 TabPage1.Text = "(3) 按任务类型+房间"
@@ -123,7 +123,7 @@ Partial Public Class frmJobAssignment
                 Button25.Text = "更新"
                 Button26.Text = "删除"
                 Button27.Text = "打印"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "工作分配"
 
                 TabPage1.Text = "(3) 依工作類型+房間"

@@ -16,7 +16,7 @@ Public Class frmJobTemplateReport
     Private Sub ApplyLanguage()
         Try
 
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "任务列表"
                 GroupBox1.Text = "搜索"
                 GroupBox2.Text = "列表"
@@ -26,7 +26,7 @@ Public Class frmJobTemplateReport
                 lstJob.Columns.Item(2).Text = "群组"
                 lstJob.Columns.Item(3).Text = "描述"
                 lstJob.Columns.Item(4).Text = "代码"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "工作清單"
                 GroupBox1.Text = "搜尋"
                 GroupBox2.Text = "清單"

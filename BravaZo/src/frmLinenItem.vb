@@ -7,7 +7,7 @@ Public Class frmLinenItem
         Try
             ' A value of 2 selects Simplified Chinese and 3 Traditional Chinese; any other value
             ' keeps the English texts set in the designer.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "布草项目"
                 GroupBox1.Text = "布草项目"
                 GroupBox2.Text = "明细"
@@ -18,7 +18,7 @@ Public Class frmLinenItem
                 Button2.Text = "更新"
                 Button3.Text = "删除"
                 Button4.Text = "打印"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "布草單項"
                 GroupBox1.Text = "布草單項"
                 GroupBox2.Text = "詳細資料"

@@ -129,7 +129,7 @@ Public Class frmLinenReport
     ''' </summary>
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "布草报表"
                 GroupBox1.Text = "明细"
                 GroupBox2.Text = "日期范围"
@@ -151,7 +151,7 @@ Public Class frmLinenReport
                 Button5.Text = "项目总结"
                 Button6.Text = "按RA"
                 Button7.Text = "RA总结"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "布草報表"
                 GroupBox1.Text = "詳細資料"
                 GroupBox2.Text = "日期範圍"

@@ -28,9 +28,9 @@ Public Class frmLogin
     End Sub
     Private Sub ApplyLanguage()
         Try
-            If Common.iLanguage = 2 Then
+            If Common.iLanguage = language.Chinese Then
                 Me.Text = "登录"
-            ElseIf Common.iLanguage = 3 Then
+            ElseIf Common.iLanguage = language.ChineseTraditional Then
                 Me.Text = "登录"
             End If
         Catch ex As Exception

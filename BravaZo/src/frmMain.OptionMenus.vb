@@ -32,7 +32,7 @@ Partial Public Class frmMain
     ''' checks exactly one menu item and then relabels the window.
     ''' </summary>
     Private Sub EnglishToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EnglishToolStripMenuItem.Click
-        iLanguage = 1
+        iLanguage = language.English
         Call ProfileSaveItem("Advance", "Language", iLanguage, "")
         EnglishToolStripMenuItem.Checked = True
         ChineseSimplifiedToolStripMenuItem.Checked = False
@@ -42,7 +42,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ChineseSimplifiedToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChineseSimplifiedToolStripMenuItem.Click
-        iLanguage = 2
+        iLanguage = language.Chinese
         Call ProfileSaveItem("Advance", "Language", iLanguage, "")
         EnglishToolStripMenuItem.Checked = False
         ChineseSimplifiedToolStripMenuItem.Checked = True
@@ -52,7 +52,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ChineseTraditionalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChineseTraditionalToolStripMenuItem.Click
-        iLanguage = 3
+        iLanguage = language.ChineseTraditional
         Call ProfileSaveItem("Advance", "Language", iLanguage, "")
         EnglishToolStripMenuItem.Checked = False
         ChineseSimplifiedToolStripMenuItem.Checked = False

@@ -32,13 +32,13 @@ Partial Public Class frmMain
 
             ' 2 selects Simplified Chinese, 3 selects Traditional Chinese, and any other number
             ' falls back to English. Exactly one of the three menu items is left checked.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 ApplyLanguageChinese()
                 LanguageToolStripMenuItem.Text = "语言"
                 EnglishToolStripMenuItem.Checked = False
                 ChineseSimplifiedToolStripMenuItem.Checked = True
                 ChineseTraditionalToolStripMenuItem.Checked = False
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 ApplyLanguageChineseTrad()
                 LanguageToolStripMenuItem.Text = "語言"
                 EnglishToolStripMenuItem.Checked = False

@@ -13,7 +13,7 @@ Public Class frmMaterialInput
         Try
             ' 2 selects Simplified and 3 Traditional Chinese. Any other value keeps the designer's
             ' English text.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "物料录入"
                 GroupBox1.Text = "输入"
                 GroupBox2.Text = "物料列表"
@@ -29,7 +29,7 @@ Public Class frmMaterialInput
                 lstMaterial.Columns(7).Text = "提交者"
                 Button1.Text = "添加"
                 Button2.Text = "删除"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "物料寫入"
                 GroupBox1.Text = "輸入"
                 GroupBox2.Text = "物料清單"

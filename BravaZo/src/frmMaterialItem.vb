@@ -5,7 +5,7 @@ Public Class frmMaterialItem
         Try
             ' Values other than 2 and 3 keep the English texts from the designer; the Idx and ID
             ' headers are never translated.
-            If (iLanguage = 2) Then 'CN
+            If (iLanguage = language.Chinese) Then 'CN
                 Me.Text = "物料项目"
                 GroupBox1.Text = "物料项目"
                 GroupBox2.Text = "明细"
@@ -15,7 +15,7 @@ Public Class frmMaterialItem
                 Button2.Text = "更新"
                 Button3.Text = "删除"
                 Button4.Text = "打印"
-            ElseIf (iLanguage = 3) Then
+            ElseIf (iLanguage = language.ChineseTraditional) Then
                 Me.Text = "物料單項"
                 GroupBox1.Text = "物料單項"
                 GroupBox2.Text = "詳細資料"

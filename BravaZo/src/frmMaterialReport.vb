@@ -6,7 +6,7 @@ Public Class frmMaterialReport
     ''' </summary>
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "物料报表"
                 GroupBox1.Text = "明细"
                 GroupBox2.Text = "日期范围"
@@ -32,7 +32,7 @@ Public Class frmMaterialReport
                 Button6.Text = "按RA"
                 Button7.Text = "RA总结"
 
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "物料報表"
                 GroupBox1.Text = "詳細資料"
                 GroupBox2.Text = "日期範圍"

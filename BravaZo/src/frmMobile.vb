@@ -102,7 +102,7 @@ Public Class frmMobile
     ''' </summary>
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Text = "手机及群组"
                 TabPage1.Text = "手机"
                 TabPage2.Text = "手机群组"
@@ -138,7 +138,7 @@ Public Class frmMobile
                 Button7.Text = "删除"
                 Button8.Text = "按群组打印"
                 Button9.Text = "按用户打印"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Text = "手機及群組"
                 TabPage1.Text = "手機"
                 TabPage2.Text = "手機群組"

@@ -6,7 +6,7 @@ Public Class frmNewJob
     Dim cboPropertySelected As Integer
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "创建任务"
 
                 ' Tabs
@@ -71,7 +71,7 @@ Public Class frmNewJob
                 ' CheckBox
                 chkSchedule.Text = "计划任务"
 
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "建立工作"
 
                 ' Tabs

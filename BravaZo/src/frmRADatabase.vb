@@ -3,7 +3,7 @@ Public Class frmRADatabase
 
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "RA设置"
                 GroupBox1.Text = "RA"
                 GroupBox2.Text = "RA列表"
@@ -17,7 +17,7 @@ Public Class frmRADatabase
                 Button2.Text = "更新"
                 Button3.Text = "删除"
                 Button4.Text = "打印"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "RA設定"
                 GroupBox1.Text = "RA"
                 GroupBox2.Text = "RA清單"

@@ -9,7 +9,7 @@ Public Class frmReplyJob
     ''' </summary>
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "回复任务"
                 Label2.Text = "任务状态"
                 Label3.Text = "完工者"
@@ -19,7 +19,7 @@ Public Class frmReplyJob
                 Label7.Text = "分"
                 ToolStripButton1.Text = "提交"
                 ToolStripButton2.Text = "物料"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "回覆工作"
                 Label2.Text = "工作狀態"
                 Label3.Text = "完工者"

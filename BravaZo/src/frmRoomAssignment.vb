@@ -232,7 +232,7 @@ Public Class frmRoomAssignment
         Try
             ' Only values 2 and 3 replace captions. Any other value keeps the designer's English
             ' text, and message boxes stay in English.
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "房间分配"
                 GroupBox1.Text = "选项"
                 GroupBox2.Text = "报表"
@@ -266,7 +266,7 @@ Public Class frmRoomAssignment
                 lstRoomSelected.Columns(3).Text = "RA"
                 lstRoomSelected.Columns(4).Text = "优先"
 
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "房間分配"
                 GroupBox1.Text = "選項"
                 GroupBox2.Text = "報表"

@@ -14,7 +14,7 @@ Public Class frmScheduleJob
     ''' </summary>
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "预防性维护设置"
                 GroupBox1.Text = "明细"
                 GroupBox2.Text = "列表"
@@ -43,7 +43,7 @@ Public Class frmScheduleJob
                 Button2.Text = "更新"
                 Button3.Text = "删除"
                 Button4.Text = "打印"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "預防性維護設定"
                 GroupBox1.Text = "詳細資料"
                 GroupBox2.Text = "清單"

@@ -68,7 +68,7 @@ Public Class frmSearchItems
     ''' </summary>
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "搜索项目"
                 GroupBox1.Text = "搜索"
                 GroupBox2.Text = "列表"
@@ -78,7 +78,7 @@ Public Class frmSearchItems
                 ' Column 0 is the narrow blank first column, so headers start at index 1.
                 lstJob.Columns(1).Text = "代码"
                 lstJob.Columns(2).Text = "描述"
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "搜尋項目"
                 GroupBox1.Text = "搜尋"
                 GroupBox2.Text = "清單"

@@ -2,7 +2,7 @@ Imports ADODB
 Public Class frmUserLogin
     Private Sub ApplyLanguage()
         Try
-            If iLanguage = 2 Then
+            If iLanguage = language.Chinese Then
                 Me.Text = "用户管理"
                 Me.TabPage1.Text = "用户群组"
                 Me.TabPage3.Text = "用户"
@@ -37,7 +37,7 @@ Public Class frmUserLogin
                 Me.Label11.Text = "用户群组"
                 Me.GroupBox1.Text = "允许显示任务列表"
 
-            ElseIf iLanguage = 3 Then
+            ElseIf iLanguage = language.ChineseTraditional Then
                 Me.Text = "使用者管理"
                 Me.TabPage1.Text = "使用者群組"
                 Me.TabPage3.Text = "使用者"
