@@ -734,7 +734,7 @@ Module Common
                 End If
 
             End If
-            If g_Connection.State <> 1 Then
+            If g_Connection.State <> ADODB.ObjectStateEnum.adStateOpen Then
                 g_Connection.Execute(sSQL)
             Else
                 g_Connection.Execute(sSQL)

@@ -45,7 +45,7 @@ Module INI
             len = GetPrivateProfileString(lpSectionName, lpKeyName, defaultValue, sb, sb.Capacity, filepath)
             If len <> 0 Then
                 ' Left keeps only the characters the API reported.
-                ProfileGetItem = Left(sb.ToString(), CInt(len.ToString))
+                ProfileGetItem = Left(sb.ToString(), len)
             Else
                 ' A zero count, from an empty value or an empty default, returns a single space,
                 ' not an empty string.

@@ -1012,7 +1012,7 @@ Public Class frmNewJob
         Dim nQty As Integer = 0
         Dim i As Short
         Try
-            If e.KeyValue = 13 Then
+            If e.KeyValue = Keys.Enter Then
                 i = 0
                 i = CShort(lstJobItems.Items.Count)
                 i = CShort(i + 1)
@@ -1060,7 +1060,7 @@ Public Class frmNewJob
 
     Private Sub cboCode_KeyDown(sender As Object, e As KeyEventArgs) Handles cboCode.KeyDown
         Try
-            If e.KeyValue = 13 Then
+            If e.KeyValue = Keys.Enter Then
                 txtItemSelected.Text = Common.After(cboCode.Text, "||").Trim
                 sSelectedJobCode = Common.Before(cboCode.Text, "||").Trim
                 If TabControl1.SelectedIndex = 1 Then

@@ -32,7 +32,7 @@ Public Class frmReplyJob
             End If
 
         Catch ex As Exception
-            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, CStr("Err"))
+            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, "Err")
         End Try
     End Sub
     Private Sub frmReplyJob_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -78,7 +78,7 @@ Public Class frmReplyJob
             cboDay.SelectedIndex = 0
 
         Catch ex As Exception
-            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, CStr("Err"))
+            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, "Err")
         End Try
     End Sub
 
@@ -107,7 +107,7 @@ Public Class frmReplyJob
             End If
 
         Catch ex As Exception
-            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, CStr("Err"))
+            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, "Err")
         End Try
     End Sub
 
@@ -312,7 +312,7 @@ Public Class frmReplyJob
             Me.Close()
 
         Catch ex As Exception
-            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, CStr("Err"))
+            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, "Err")
         End Try
     End Sub
 
@@ -321,7 +321,7 @@ Public Class frmReplyJob
             Dim frmcomd As New frmMaterialInput
             frmcomd.ShowMessageDetail(m_strJobID)
         Catch ex As Exception
-            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, CStr("Err"))
+            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, "Err")
         End Try
     End Sub
 
@@ -336,7 +336,7 @@ Public Class frmReplyJob
             Me.Show()
 
         Catch ex As Exception
-            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, CStr("Err"))
+            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, "Err")
         End Try
     End Sub
 
@@ -364,7 +364,6 @@ Public Class frmReplyJob
                 End If
                 objRS.Close()
                 objRS = Nothing
-                GetGuestEmailAddress = GetGuestEmailAddress
                 Exit Function
             Else
                 GetGuestEmailAddress = ""
@@ -372,7 +371,7 @@ Public Class frmReplyJob
 
 
         Catch ex As Exception
-            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, CStr("Err"))
+            DisplayMessage(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodInfo.GetCurrentMethod.Name & " :" & ex.Message, "Err")
         Finally
             If objRS IsNot Nothing AndAlso objRS.State = ADODB.ObjectStateEnum.adStateOpen Then objRS.Close()
         End Try

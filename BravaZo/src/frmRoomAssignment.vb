@@ -922,7 +922,7 @@ Public Class frmRoomAssignment
             ' the old state. The row being toggled is added when it was unchecked and taken back
             ' out when it was checked. Example: two rows of credit 3 are checked and a third of
             ' credit 5 is being checked, giving 3+3+5 = 11 and count 3.
-            If e.CurrentValue = 0 Then
+            If e.CurrentValue = CheckState.Unchecked Then
                 Credit += lstRoom.Items(e.Index).SubItems(5).Text
                 count = count + 1
             Else

@@ -28,7 +28,7 @@ Public Class DatabaseTests
             g_Connection = Nothing
             UseDatabase()
         End Try
-        Assert.Equal(1, g_Connection.State)
+        Assert.Equal(ADODB.ObjectStateEnum.adStateOpen, g_Connection.State)
     End Sub
 
     <Fact>

@@ -11,7 +11,7 @@ Friend Module TestSupport
     Public Sub UseDatabase()
         Dim k As RegistryKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\WOW6432Node\ODBC\ODBC.INI\CallCenter")
         k.SetValue("Server", "127.0.0.1\SQLEXPRESS") : k.SetValue("Database", "CallCenter") : k.Close()
-        If g_Connection Is Nothing OrElse g_Connection.State = 0 Then Assert.True(ConnectDB())
+        If g_Connection Is Nothing OrElse g_Connection.State = ADODB.ObjectStateEnum.adStateClosed Then Assert.True(ConnectDB())
     End Sub
 
     ''' <summary>First column of the first row, or Nothing when there is no row.</summary>

@@ -196,9 +196,9 @@ Public Class Form1
         Try
 
             If rs Is Nothing Then rs = New ADODB.Recordset
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
             rs.Open(sSQL, g_Connection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-            If rs.State = 1 Then
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then
                 ExecRS = True
                 If rs.EOF Then
                     ExecRS = False
