@@ -189,7 +189,7 @@ Public Class FrmBatchByJobType
     ''' lists. Its text carries "&gt; " for ascending or "&lt; " for descending.
     ''' </summary>
     Private m_SortingColumn As ColumnHeader
-    Private Sub lstCallPathDetail2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstCallPathDetail.ColumnClick
+    Private Sub lstCallPathDetail_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstCallPathDetail.ColumnClick
         Try
             ' Get the new sorting column.
             Dim new_sorting_column As ColumnHeader = Me.lstCallPathDetail.Columns(e.Column)

@@ -45,7 +45,7 @@ Public Class frmBatchByJobCode
             DisplayMessage(System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "-" & Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
         End Try
     End Sub
-    Private Sub frnBatchByJobCode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmBatchByJobCode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Labels are set before the lists are filled, and the list columns are filled by
             ' index.

@@ -3,7 +3,7 @@ Imports System.IO
 Public Class frmLogin
     Private client As TcpClient
     Private sWriter As StreamWriter
-    Private NIckFrefix As Integer = New Random().Next(1111, 9999)
+    Private NickPrefix As Integer = New Random().Next(1111, 9999)
     Private Shared strBuffer As String
     Private Shared txtData As String
     Public Delegate Sub _xUpdate(ByVal str As String)

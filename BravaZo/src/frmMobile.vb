@@ -647,7 +647,7 @@ Public Class frmMobile
     ''' <summary>
     ''' Enter runs the search. An empty box lists every mobile again.
     ''' </summary>
-    Private Sub TextBox4_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSearch.KeyDown
+    Private Sub txtSearch_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSearch.KeyDown
         Dim SearchKey As String
         If e.KeyCode = Keys.Return Then
             SearchKey = txtSearch.Text

@@ -910,7 +910,7 @@ Public Class frmNewJob
         End Try
     End Sub
 
-    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboFilterDept.SelectedIndexChanged
+    Private Sub cboFilterDept_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboFilterDept.SelectedIndexChanged
         If cboFilterDept.Text <> "*" Then
             ReloadPaging(cboFilterDept.Text)
         End If
