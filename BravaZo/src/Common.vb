@@ -77,7 +77,7 @@ Module Common
     ''' </summary>
     ''' <remarks></remarks>
     Public iVELRANEXServer As Int32 = 1
-    Public iOldPassword As Int32 = 0
+    Public iEncryptPassword As Int32 = 0
     Public sFTP_Login As String = ""
     Public sFTP_Password As String = ""
     Public sCompanyName As String = "quaroMex System"

@@ -44,7 +44,7 @@ Public Class frmChangePassword
         Dim strSQL As String
         Dim msg As String = ""
         Try
-            If iOldPassword = False Then
+            If iEncryptPassword = False Then
                 strSQL = "update tbSecurityUser set sUserpassword='" & SqlText(txtNewPW.Text) & "' where sUserid ='" & SqlText(g_UserID) & "'"
             Else
                 strSQL = "update tbSecurityUser set sUserpassword='" & SqlText(Crypto.Encrypt(txtNewPW.Text, "vms123" & g_UserID.ToLower)) & "' where sUserid ='" & SqlText(g_UserID) & "'"
@@ -60,7 +60,7 @@ Public Class frmChangePassword
         Dim strSQL As String
         Dim rs As New ADODB.Recordset
         Try
-            If iOldPassword = False Then
+            If iEncryptPassword = False Then
                 strSQL = "select count(*) from tbSecurityUser where suserid ='" & SqlText(g_UserID) & "' and sUserpassword = '" & SqlText(txtExistingPW.Text) & "'"
             Else
                 strSQL = "select count(*) from tbSecurityUser where suserid ='" & SqlText(g_UserID) & "' and sUserpassword = '" & SqlText(Crypto.Encrypt(txtExistingPW.Text, "vms123" & g_UserID.ToLower)) & "'"

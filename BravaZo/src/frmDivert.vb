@@ -198,13 +198,13 @@ Public Class frmDivert
     ''' The argument is matched against sCallingNo, and the first matching sPagerNo is returned. It
     ''' returns "" in the same cases as GetPagerNumber.
     ''' </summary>
-    Private Function GetPagerName(ByVal sPagerName As String) As String
+    Private Function GetPagerName(ByVal sCallingNo As String) As String
         Dim rsTemp As New ADODB.Recordset
         Dim sSQL As String = ""
 
         Try
             GetPagerName = ""
-            sSQL = "select sPagerNo from tbPagingGroup where sCallingNo ='" & SqlQuote(sPagerName) & "'"
+            sSQL = "select sPagerNo from tbPagingGroup where sCallingNo ='" & SqlQuote(sCallingNo) & "'"
             If ExecRS(sSQL, rsTemp) = True Then
 
                 If rsTemp.EOF = False Then

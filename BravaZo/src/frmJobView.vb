@@ -12,8 +12,8 @@ Public Class frmJobView
             Sql = "Select a.sAddedBy,a.nStatus,a.nJobID,a.sRoomNo,a.sGuestName,a.sAssignToUser,a.sAssignToDept,a.sRemarks,a.dtAddedDate,a.nCount,a.sMobileNo,a.Duration,a.dtNextExpire,a.nIsNew,a.sCourtesy,b.Description,a.sExtNo,a.nPicture,a.nAssignType,a.dtSettledDate FROM tbJobMaster As a, tbJobDetail As b where a.sJobType=b.sJobType And a.dtAddedDate between '" & DTStartDate.Value.ToString("yyyy-MM-dd") & " 00:00:00.000' and '" & DTEndDate.Value.ToString("yyyy-MM-dd") & " 23:59:59.000'"
             ' The chosen statuses, departments and location filter as in frmMain.ReloadJob; an
             ' empty fragment adds no filter.
-            st = frmMain.GetJobStatus({chkStatus0, chkStatus1, chkStatus2, chkStatus3, chkStatus4, chkStatus5})
-            sDept = frmMain.GetDeptCode({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
+            st = frmMain.BuildStatusFilter({chkStatus0, chkStatus1, chkStatus2, chkStatus3, chkStatus4, chkStatus5})
+            sDept = frmMain.BuildDeptFilter({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
             If st <> "" Then Sql &= " AND (" & st & ")"
             If sDept <> "" Then Sql &= " AND " & sDept
             If chkRoom.Checked = True And chkCommonArea.Checked = False Then
@@ -42,7 +42,7 @@ Public Class frmJobView
     End Sub
 
     Private Sub frmJobView_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        frmMain.LoadDeptCombo({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
+        frmMain.LabelDeptBoxes({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
         ReloadJob()
     End Sub
 

@@ -155,7 +155,7 @@ Public Class frmLogin
         Try
             lblResult.Text = "'"
 
-            If Common.iOldPassword = 0 Then
+            If Common.iEncryptPassword = 0 Then
                 sSqlStmt = "select * from tbSecurityUser where sUserId = '" & Replace(txtUserID.Text, "'", "''") & "' and sUserPassword = '" & Replace(txtPassword.Text, "'", "''") & "'"
 
                 If Common.ExecRS(sSqlStmt, rs) Then

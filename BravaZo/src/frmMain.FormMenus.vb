@@ -13,7 +13,7 @@ Partial Public Class frmMain
     ''' order. Rows after the ninth are ignored. With fewer rows, the remaining boxes keep their
     ''' current text.
     ''' </summary>
-    Friend Shared Sub LoadDeptCombo(ByVal arDept() As CheckBox)
+    Friend Shared Sub LabelDeptBoxes(ByVal arDept() As CheckBox)
         Try
             Dim sql As String
             Dim rs As ADODB.Recordset
@@ -319,7 +319,7 @@ Partial Public Class frmMain
     ''' Builds the job-status part of the WHERE clause from the seven status boxes; an empty result
     ''' means no status filter.
     ''' </summary>
-    Friend Shared Function GetJobStatus(ByVal ar() As CheckBox) As String
+    Friend Shared Function BuildStatusFilter(ByVal ar() As CheckBox) As String
         Dim first As Boolean = True
         Dim value As Integer
         Dim count As Integer = 0
@@ -396,9 +396,9 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Builds the department part of the WHERE clause. The nth box maps to job type "00n" by its
-    ''' position, not by the label text set in LoadDeptCombo.
+    ''' position, not by the label text set in LabelDeptBoxes.
     ''' </summary>
-    Friend Shared Function GetDeptCode(ByVal arDept() As CheckBox) As String
+    Friend Shared Function BuildDeptFilter(ByVal arDept() As CheckBox) As String
         Dim first As Boolean = True
         Dim value As Integer
         Dim count As Integer = 0

@@ -130,7 +130,7 @@ Partial Public Class frmMain
             res = ExecRS(sSQL, recTemp)
             If res Then
                 If Not recTemp.EOF Then
-                    iOldPassword = recTemp.Fields(0).Value.Trim
+                    iEncryptPassword = recTemp.Fields(0).Value.Trim
                     recTemp.Close()
                 End If
                 recTemp = Nothing
@@ -138,7 +138,7 @@ Partial Public Class frmMain
                 DisplayMessage("EncryptPassword not defined in tbCCSsetting!", "Err")
                 ' Keep this value equal to the '1' written by the insert below, so this run and
                 ' later runs agree.
-                iOldPassword = 1
+                iEncryptPassword = 1
                 Dim sSQL2 As String = "insert into tbCCSsetting(setting_name,setting_value) VALUES('EncryptPassword','1')"
                 ExecQuery(sSQL2, "")
             End If
@@ -242,9 +242,9 @@ Partial Public Class frmMain
             Me.Cursor = Cursors.WaitCursor
 
             'status
-            st = GetJobStatus({chkStatus0, chkStatus1, chkStatus2, chkStatus3, chkStatus4, chkStatus5, chkStatus6})
+            st = BuildStatusFilter({chkStatus0, chkStatus1, chkStatus2, chkStatus3, chkStatus4, chkStatus5, chkStatus6})
             'dept
-            sDept = GetDeptCode({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
+            sDept = BuildDeptFilter({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
 
             ' Both SELECTs of the UNION ALL must list the same columns in the same order; adding
             ' or moving a column in one half means the same change in the other.

@@ -105,7 +105,7 @@ Partial Public Class frmMain
 
             INI.ProfileSaveItem("General", "LastLoginUser", g_UserID, "")
 
-            LoadDeptCombo({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
+            LabelDeptBoxes({chkDept1, chkDept2, chkDept3, chkDept4, chkDept5, chkDept6, chkDept7, chkDept8, chkDept9})
 
             ReloadOptions()
 

@@ -99,12 +99,12 @@ Public Class frmUserLogin
             ReloadJobType()
             If UCase(g_UserID) = "VENDOR" Then
                 Button6.Visible = True
-                If iOldPassword = "1" Then
+                If iEncryptPassword = "1" Then
                     Button7.Visible = True
                 End If
 
             End If
-            'With iOldPassword:0 for plain pawword,1 for encrypted
+            'With iEncryptPassword:0 for plain pawword,1 for encrypted
             'Display Jobs
             cboDisplayJob.Items.Clear()
             cboDisplayJob.Items.Add("3-All")
@@ -486,7 +486,7 @@ Public Class frmUserLogin
                     Exit Sub
                 End If
                 Dim sPassword As String
-                If iOldPassword = 0 Then  'Plain password used
+                If iEncryptPassword = 0 Then  'Plain password used
                     sPassword = txtPassword.Text
                 Else ' encrypted password used
                     sPassword = Crypto.Encrypt(txtPassword.Text, "vms123" & txtUserID.Text.ToLower)
@@ -602,8 +602,8 @@ Public Class frmUserLogin
                     Exit Sub
                 End If
                 Dim sPassword As String
-                'iOldPassword 0 for plain pawword,1 for encrypted
-                If iOldPassword = 0 Then  'Plain password used
+                'iEncryptPassword 0 for plain pawword,1 for encrypted
+                If iEncryptPassword = 0 Then  'Plain password used
                     sPassword = txtPassword.Text.Trim
                 ElseIf txtPassword.Text = txtPassword.Tag Then ' unchanged: still the stored, encrypted text
                     sPassword = txtPassword.Text
@@ -637,7 +637,7 @@ Public Class frmUserLogin
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
-        If iOldPassword = 0 Then
+        If iEncryptPassword = 0 Then
             MsgBox(txtPassword.Text)
         Else
             MsgBox(Crypto.Decrypt(txtPassword.Text, "vms123" & txtUserID.Text.ToLower))

@@ -240,7 +240,7 @@ Public Class HousekeepingTests
     Public Sub GroupRightsReachTheMenusOfItsUsers()
         Clean()
         Menu(Function(w) w.UserLoginToolStripMenuItem)
-        Dim f = Forms.frmUserLogin, oldMode = iOldPassword
+        Dim f = Forms.frmUserLogin, oldMode = iEncryptPassword
         f.TabControl1.SelectedIndex = 0 : f.txtGDesc.Text = "H11T group"
         For Each it As ListViewItem In f.ListView1.Items
             it.Checked = it.SubItems(1).Text = "17" OrElse it.SubItems(1).Text = "20"
@@ -250,7 +250,7 @@ Public Class HousekeepingTests
         Dim rights = "select group_concat(FunctionID order by FunctionID) from tbSecurityUserGroupFunction where UserGroupId=" & gid
         Assert.Equal("17,20", Scalar(rights))
         ' A user of the group whose ID is the group's number, with an encrypted password.
-        iOldPassword = 1
+        iEncryptPassword = 1
         f.TabControl1.SelectedIndex = 1
         f.txtUserID.Text = gid : f.txtName.Text = "H11T" : f.txtPassword.Text = "pw" : f.txtcpassword.Text = "pw"
         f.cboUserGroup.Text = gid & " || H11T group" : f.Button1.PerformClick()
@@ -260,7 +260,7 @@ Public Class HousekeepingTests
         m.Dispose()
         ' Updating the user without retyping the password keeps it; deleting the user keeps the group's rights.
         Pick(Row(f.ListView2, 1, gid)) : f.txtName.Text = "H11T 2" : f.Button3.PerformClick()
-        iOldPassword = oldMode
+        iEncryptPassword = oldMode
         Assert.Equal(Crypto.Encrypt("pw", "vms123" & gid), Scalar("select sUserPassword from tbSecurityUser where sUserName='H11T 2'"))
         Pick(Row(f.ListView2, 1, gid)) : f.Button2.PerformClick()
         Assert.Null(Scalar("select sUserId from tbSecurityUser where sUserId='" & gid & "'"))

@@ -41,7 +41,7 @@ Public Class LoginTests
 
     <Fact>
     Public Sub LoginChecksTheEncryptedPasswordSendsLoginAndSetsTheDept()
-        UseDatabase() : MakeUser("pw1") : iOldPassword = 1 : g_UserDept = Nothing
+        UseDatabase() : MakeUser("pw1") : iEncryptPassword = 1 : g_UserDept = Nothing
         Dim l As TcpListener = Listen()
         Try
             Dim f As frmLogin = Forms.frmLogin
@@ -59,7 +59,7 @@ Public Class LoginTests
 
     <Fact>
     Public Sub WrongPasswordKeepsTheDialog()
-        UseDatabase() : MakeUser("pw1") : iOldPassword = 1 : g_UserID = "nobody"
+        UseDatabase() : MakeUser("pw1") : iEncryptPassword = 1 : g_UserID = "nobody"
         Dim l As TcpListener = Listen()
         Dim f As frmLogin = Forms.frmLogin
         Try

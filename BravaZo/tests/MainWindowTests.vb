@@ -141,7 +141,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ChangePasswordStoresTheKeyTheLoginUses()
-        UseDatabase() : MakeUser("old1") : g_UserID = H4User : iOldPassword = 1
+        UseDatabase() : MakeUser("old1") : g_UserID = H4User : iEncryptPassword = 1
         Try
             Forms.frmMain.ChangePasswordToolStripMenuItem.PerformClick()
             Dim f As frmChangePassword = Forms.frmChangePassword
