@@ -1,4 +1,4 @@
-' Duty-manager log entry and enquiry, and DM codes (J39-J41), through frmDM, frmDMTemplate and
+' Duty-manager log entry and enquiry, and DM codes, through frmDM, frmDMTemplate and
 ' frmDMCodeInput; attachments go to the FTP server of stubs/start-servers.sh.
 Public Class DMTests
     Implements IDisposable
@@ -26,7 +26,7 @@ Public Class DMTests
     End Function
 
     <Fact>
-    Public Sub J41_DMCodesAddUpdateDeletePrint()
+    Public Sub DMCodesAddUpdateDeletePrint()
         Dim f = Forms.frmDMCodeInput : f.Show()
         f.txtServiceCode.Text = "T10H" : f.txtDept.Text = "T10Eng" : f.txtItems.Text = "Leak"
         Click(f.Button1)
@@ -41,7 +41,7 @@ Public Class DMTests
     End Sub
 
     <Fact>
-    Public Sub J39_GuestAndInterDeptLogsAreSavedWithTheirAttachments()
+    Public Sub GuestAndInterDeptLogsAreSavedWithTheirAttachments()
         Dim f = Forms.frmDM : f.Show()
         f.txtRoomNo.Text = "T10R1" : Enter(f.txtRoomNo)
         Assert.Equal({"T10 Guest", "EN", "1"}, {f.txtGuestName.Text, f.txtLanguage.Text, CStr(f.cboProperty.SelectedIndex)})
@@ -68,7 +68,7 @@ Public Class DMTests
     End Sub
 
     <Fact>
-    Public Sub J40_EnquiryOpensALogListsAndDeletesItsFilesAndPrints()
+    Public Sub EnquiryOpensALogListsAndDeletesItsFilesAndPrints()
         Dim id = NewLog("Opened", 1)
         FtpFolderCreate($"ftp://127.0.0.1/DMLog/{id}", sFTP_Login, sFTP_Password)
         uploadFileViaFTP($"ftp://127.0.0.1/DMLog/{id}", MakePic("t10e.jpg"), sFTP_Login, sFTP_Password)

@@ -1,4 +1,4 @@
-' J51: Settings > Database (frmDatabase), each tab driven through its own handlers.
+' Settings > Database (frmDatabase), each tab driven through its own handlers.
 Public Class DatabaseFormTests
 
     ''' <summary>Settings > Database, then the tab (its buttons click only while it shows).</summary>

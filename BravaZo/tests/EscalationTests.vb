@@ -1,4 +1,4 @@
-' J54 expiry times, J55 runner assignment, J56 batch escalation, through the forms opened from
+' Expiry times, runner assignment and batch escalation, through the forms opened from
 ' the main window. Own rooms 9998-10002 (10001 missing), paths H8T1/H8T2, codes 8871/8872, floor H8TF.
 Public Class EscalationTests
     Const Rooms As String = "('9998','9999','10000','10002')"

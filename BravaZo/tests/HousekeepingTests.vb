@@ -1,5 +1,5 @@
-' Housekeeping, concierge, materials, PMS options, users and the log (J33, J37, J38, J42-J46,
-' J48-J50, J52, J57, J58), each opened from the main window's menu. Rows use H11 codes.
+' Housekeeping, concierge, materials, PMS options, users and the log, each opened from the main
+' window's menu. Rows use H11 codes.
 Imports System.Reflection
 
 Public Class HousekeepingTests

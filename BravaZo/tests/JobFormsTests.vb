@@ -1,4 +1,4 @@
-' The job forms: job detail (J9), query (J21), call paths (J53), lost and found (J47).
+' The job forms: job detail, query, call paths, lost and found.
 ' Rows use job IDs 961xx and names starting H6T, and are removed afterwards.
 Public Class JobFormsTests
 

@@ -1,4 +1,4 @@
-' One test per dispatcher job (J10-J13, J16-J20, J29, J35, J36) through the forms' own handlers.
+' One test per dispatcher job, through the forms' own handlers.
 Public Class JobData
     Implements IDisposable
 

@@ -46,9 +46,9 @@ Public Class LoginTests
         Try
             Dim f As frmLogin = Forms.frmLogin
             f.Show() : Server("127.0.0.1")
-            f.txtUserID.Text = H4User : f.txtPassword.Text = "pw1"
+            f.txtUserID.Text = LoginUserID : f.txtPassword.Text = "pw1"
             f.Button1.PerformClick()
-            Assert.Equal(H4User, g_UserID)
+            Assert.Equal(LoginUserID, g_UserID)
             Assert.Equal("H4DEPT", g_UserDept)
             Assert.False(f.Visible)
             Assert.Contains("<Login><UserId>h4user</UserId><Password>" & Crypto.Encrypt("pw1", "vms123h4user") & "</Password>", ReadUntil(l.AcceptTcpClient(), "</Login>"))
@@ -64,7 +64,7 @@ Public Class LoginTests
         Dim f As frmLogin = Forms.frmLogin
         Try
             f.Show() : Server("127.0.0.1")
-            f.txtUserID.Text = H4User : f.txtPassword.Text = "pw2"
+            f.txtUserID.Text = LoginUserID : f.txtPassword.Text = "pw2"
             Raise(f.txtPassword, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal("Invalid User ID or Password!", f.lblResult.Text)
             Assert.True(f.Visible)
@@ -74,8 +74,8 @@ Public Class LoginTests
         End Try
     End Sub
 
-    ' J1 from the program's start: FirstRun.dat present -> connect, login dialog, the user's menu
-    ' rights (J4), title, refresh timer, and the update prompt that starts QuaneTra.exe.
+    ' The program's start: FirstRun.dat present -> connect, login dialog, the user's menu
+    ' rights, title, refresh timer, and the update prompt that starts QuaneTra.exe.
     <Fact>
     Public Sub StartLogsInAppliesTheRightsAndStartsTheUpdater()
         UseDatabase() : MakeUser("pw1") : g_UserDept = Nothing
@@ -89,7 +89,7 @@ Public Class LoginTests
         Dim login As New Timer With {.Interval = 200}
         AddHandler login.Tick, Sub()
                                    For Each f As frmLogin In Application.OpenForms.OfType(Of frmLogin).Where(Function(x) x.Visible).ToList()
-                                       f.txtUserID.Text = H4User : f.txtPassword.Text = "pw1" : f.Button1.PerformClick()
+                                       f.txtUserID.Text = LoginUserID : f.txtPassword.Text = "pw1" : f.Button1.PerformClick()
                                    Next
                                End Sub
         Forms.frmMain = Nothing ' a new main window, as at the program's start
@@ -119,8 +119,8 @@ Public Class LoginTests
 End Class
 
 ''' <summary>A user of these tests (group 94: New Job and User Login rights) and a VELRANEX server on 127.0.0.2.</summary>
-Friend Module H4
-    Public Const H4User As String = "h4user"
+Friend Module LoginUser
+    Public Const LoginUserID As String = "h4user"
 
     Public Sub MakeUser(pw As String)
         DropUser()

@@ -17,7 +17,7 @@ Public Class MainWindowTests
         Dim cols As String = " (nJobID, dtAddedDate, sAddedBy, nStatus, sRoomNo, sGuestCode, sJobType, sGuestName, sAssignToUser, sRemarks, sAddedUserDept, nCount, dtNextExpire) values "
         ExecQuery("insert into tbJobMaster" & cols & "(9400001, '2031-03-03 10:00:00', 'h4user', 1, '9401', 'Guest', '001', 'Ann', 'amy', 'towels', 'H4DEPT', 0, '2031-03-03 10:30:00'), (9400002, '2031-03-03 11:00:00', 'h4user', 0, 'Lobby', 'CommonArea', '002', 'Bob', 'ben', 'lamp', 'H4DEPT', 0, '2031-03-03 11:30:00')", "")
         ExecQuery("insert into tbJobMasterSchedule" & cols & "(9400003, '2031-03-04 14:07:09', 'h4user', 8, '9403', 'Guest', '003', 'Cy', 'cal', 'fix tap', 'H4DEPT', 0, '2031-03-04 14:37:09')", "")
-        g_UserID = H4User : g_UserDept = "H4DEPT" : strShowAddedBy = "3"
+        g_UserID = LoginUserID : g_UserDept = "H4DEPT" : strShowAddedBy = "3"
         Dim main As frmMain = Forms.frmMain
         For Each c As CheckBox In {main.chkStatus0, main.chkStatus1, main.chkStatus2, main.chkStatus3, main.chkStatus4, main.chkStatus5, main.chkStatus6, main.chkDept1, main.chkDept2, main.chkDept3, main.chkDept4, main.chkDept5, main.chkDept6, main.chkDept7, main.chkDept8, main.chkDept9, main.chkRoom, main.chkCommonArea}
             c.Checked = True
@@ -57,7 +57,7 @@ Public Class MainWindowTests
         Assert.Equal("9400003,9400001", Ids(main))
         Raise(main.Timer1, "OnTick", EventArgs.Empty)
         Assert.Equal("9400003", Ids(main))
-        ExecQuery("update tbJobMasterSchedule set sAddedBy = 'h4other', sAddedUserDept = 'H4OTHER', sNotifyUsers = '^" & H4User & "^' where nJobID = 9400003", "")
+        ExecQuery("update tbJobMasterSchedule set sAddedBy = 'h4other', sAddedUserDept = 'H4OTHER', sNotifyUsers = '^" & LoginUserID & "^' where nJobID = 9400003", "")
         main.RefreshToolStripMenuItem.PerformClick()
         Assert.Equal("9400003", Ids(main))
         ClearJobs()
@@ -101,7 +101,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub TimerReconnectsAfterTheServerClosesTheConnection()
-        UseDatabase() : g_UserID = H4User
+        UseDatabase() : g_UserID = LoginUserID
         Dim main As frmMain = Forms.frmMain, l As Net.Sockets.TcpListener = Listen()
         Try
             Forms.frmLogin.TCPConnectServer()
@@ -125,7 +125,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ClosingSendsLogoutAndSavesTheFilters()
-        UseDatabase() : MakeUser("pw1") : g_UserID = H4User
+        UseDatabase() : MakeUser("pw1") : g_UserID = LoginUserID
         Dim main As frmMain = Forms.frmMain, l As Net.Sockets.TcpListener = Listen()
         Try
             Forms.frmLogin.TCPConnectServer() : Server("127.0.0.1")
@@ -141,7 +141,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ChangePasswordStoresTheKeyTheLoginUses()
-        UseDatabase() : MakeUser("old1") : g_UserID = H4User : iEncryptPassword = 1
+        UseDatabase() : MakeUser("old1") : g_UserID = LoginUserID : iEncryptPassword = 1
         Try
             Forms.frmMain.ChangePasswordToolStripMenuItem.PerformClick()
             Dim f As frmChangePassword = Forms.frmChangePassword

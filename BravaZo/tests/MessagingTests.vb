@@ -1,4 +1,4 @@
-' Ad-hoc messages, call-out, speed dial, divert, mobiles and groups (J22-J26, J30-J32, J34), through
+' Ad-hoc messages, call-out, speed dial, divert, mobiles and groups, through
 ' the forms' handlers, against the FTP and HTTP servers of stubs/start-servers.sh.
 Friend Module MessagingSupport
     Public Const Www As String = "/var/tmp/bravazo-www/"
@@ -101,7 +101,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub J22_RecipientsMoveAndAGroupOpensItsMembers()
+    Public Sub RecipientsMoveAndAGroupOpensItsMembers()
         Dim f = Adhoc()
         Pick(f.lstUser, 1, "T10Amy") : Click(f.Button8)
         Assert.Equal("9100101", Pick(f.lstSelectedUser, 1, "T10Amy").SubItems(2).Text)
@@ -116,7 +116,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub J23_TemplateCodeAndPictures()
+    Public Sub TemplateCodeAndPictures()
         Exec("insert into tbJobInput (sJobGroup,JobDetail,sJobCode) values ('009','T10 Umbrella','T10U')")
         Dim f = Adhoc()
         OnOpen(Of frmJobTemplateReport)(Sub(d)
@@ -143,7 +143,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub J24_SendExpandsTheGroupAndUploadsThePicture()
+    Public Sub SendExpandsTheGroupAndUploadsThePicture()
         Dim f = Adhoc()
         Pick(f.lstUser, 1, "_T10Team") : Click(f.Button8)
         Pick(f.lstUser, 1, "T10Cat") : Click(f.Button8)
@@ -191,7 +191,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub J25_StatusListsMessagesAndFetchesTheirPictures()
+    Public Sub StatusListsMessagesAndFetchesTheirPictures()
         Dim id = SendGetNextJobCounter("Adhoc")
         Exec($"insert into tbGroupPaging (AdhocID,dtAddedDate,sAddedBy,sPagingGroupNo,sJobType,sRemarks,nPicture) values ({id},'{Now:yyyy-MM-dd HH:mm:ss}','T10user','9100103','888','T10 status',1)",
              $"insert into tbMobilePhoto (nJobID,sPath,nPhotoType) values ({id},'uploads/message/{id}/t10c.jpg','Message')")
@@ -211,7 +211,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub J26_CallOutMobilesAddUpdateDeletePrint()
+    Public Sub CallOutMobilesAddUpdateDeletePrint()
         Dim f = Forms.frmCallOutMobile : Forms.frmAdhoc.Show() : Click(Forms.frmAdhoc.Button7)
         Assert.Contains("9100101", f.cboMobile.Items.Cast(Of Object).Select(Function(o) CStr(o)))
         f.cboCode.Text = "T10E" : f.cboMobile.Text = "9100101" : f.txtVoiceFile.Text = "t10.wav"
@@ -227,7 +227,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub J30_DivertAddUpdateDelete()
+    Public Sub DivertAddUpdateDelete()
         Dim f = Forms.frmDivert : f.Show()
         f.cboPagerName.SelectedItem = "T10Amy"
         Assert.Equal("9100101", f.cboPagerNumber.Text)
@@ -243,7 +243,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub J31_MobilesAreSavedAndEachChangeIsPosted()
+    Public Sub MobilesAreSavedAndEachChangeIsPosted()
         Using r As New IO.StreamReader(New IO.FileStream("/var/tmp/http.log", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite))
             r.BaseStream.Seek(0, IO.SeekOrigin.End) ' what the mobile server stand-in logs from here on
             Dim f = Forms.frmMobile : f.Show()
@@ -269,7 +269,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub J32_GroupMembersAddUpdateDeletePrint()
+    Public Sub GroupMembersAddUpdateDeletePrint()
         Dim f = Forms.frmMobile : f.Show() : f.TabControl1.SelectedIndex = 1
         f.txtSearch.Text = "T10" : Enter(f.txtSearch)
         Assert.Equal({"T10Amy", "T10Bob", "T10Cat"}, Col(f.lstPagerNo, 1))
@@ -290,7 +290,7 @@ Public Class MessagingTests
     End Sub
 
     <Fact>
-    Public Sub J34_SpeedDialCodesAddUpdateDeletePrint()
+    Public Sub SpeedDialCodesAddUpdateDeletePrint()
         Dim f = Forms.frmAdhocSpeedDial : f.Show()
         f.txtCode.Text = "T10S" : f.txtMessage.Text = "T10 lift fault" : f.cboPager.SelectedItem = "_T10Team"
         Click(f.cmdAdd)
