@@ -72,8 +72,6 @@ Public Class frmChangePassword
             Else
                 CheckPassword = False
             End If
-        Catch ex As Exception
-            Throw
         Finally
             If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End Try

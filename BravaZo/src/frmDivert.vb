@@ -135,7 +135,7 @@ Public Class frmDivert
                 Else
                     lstDivert.Items.Clear()
                 End If
-                If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
+                rsTemp.Close()
                 rsTemp = Nothing
             End If
         Catch ex As Exception

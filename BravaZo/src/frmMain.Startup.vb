@@ -586,7 +586,7 @@ Partial Public Class frmMain
                     End While
 
                 End If
-                If RS.State <> ADODB.ObjectStateEnum.adStateClosed Then RS.Close()
+                RS.Close()
                 RS = Nothing
             End If
 

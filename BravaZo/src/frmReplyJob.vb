@@ -291,7 +291,7 @@ Public Class frmReplyJob
                     sSQLstmt = "update tbJobMaster set nStatus = " & CStr(cboStatus.SelectedIndex) & ", nIsNew = 0,nTurnAroundTime =" & CStr(iTime + lSLA) & ",Duration=" & objRSch(2).Value + iTime & _
                       ",dtNextExpire = '" & DateAdd(Microsoft.VisualBasic.DateInterval.Minute, iTime, dtelapsed).ToString("yyyy-MM-dd HH:mm:ss.000") & "'" & _
                        " where nJobID = " & sJobID & " AND nStatus <> 7"
-                    If objRSch.State = ADODB.ObjectStateEnum.adStateOpen Then objRSch.Close()
+                    objRSch.Close()
                     If Not ExecQuery(sSQLstmt, strConnection) Then
                         Call DisplayMessage(Me.Name & " Reply Job : " & sSQLstmt, "Err")
                     End If
