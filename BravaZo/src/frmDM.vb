@@ -739,9 +739,9 @@ Public Class frmDM
                         sSQL = sSQL & ",CancelledDate='" & Now().ToString("yyyy-MM-dd HH:mm:ss") & ".000',CancelledBy='" & Common.g_UserID & "'"
                     End If
                     sSQL = sSQL & ",ArrivalDate='" & DTCIDate.Value.ToString("yyyy-MM-dd") & "',DepartureDate='" & DTCODate.Value.ToString("yyyy-MM-dd") & "'"
-                    sSQL = sSQL & ",Room='" & SqlText(txtRoomNo.Text) & "',GuestName='" & SqlText(txtGuestName.Text) & "',sCheckIn='" & SqlText(txtCheckedIn.Text)
+                    sSQL = sSQL & ",Room='" & SqlText(txtRoomNo.Text) & "',GuestName=N'" & SqlText(txtGuestName.Text) & "',sCheckIn='" & SqlText(txtCheckedIn.Text)
                     sSQL = sSQL & "',sLanguage='" & SqlText(txtLanguage.Text) & "',sLocation=N'" & SqlText(txtLocation.Text) & "',IncidentDate='" & DTIncidentDate.Value.ToString("yyyy-MM-dd") & " " & DTIncidentTime.Value.ToString("HH:mm:ss") & ".000'"
-                    sSQL = sSQL & ",CaseGroup='" & SqlText(cboCaseGroup.Text) & "',CaseDept=N'" & SqlText(txtCaseDepartment.Text) & "',bRoom=1"
+                    sSQL = sSQL & ",CaseGroup=N'" & SqlText(cboCaseGroup.Text) & "',CaseDept=N'" & SqlText(txtCaseDepartment.Text) & "',bRoom=1"
                     sSQL = sSQL & " where ID =" & LogID.Text
                 End If
             Else
@@ -752,22 +752,24 @@ Public Class frmDM
 
                 Else
                     sSQL = "Update tbDMLog set Property = N'" & SqlText(Trim(cboProperty1.Text)) & "',sStatus='" & SqlText(cboStatus.Text) & "',sAttachment ='" & i & "',IncidentDetail=N'" & SqlText(Trim(txtIncident.Text)) & "',IncidentFinding=N'" & SqlText(Trim(txtFinding.Text)) & "'"
-                    sSQL = sSQL & ",CaseGroup='" & SqlText(cboCaseGroup.Text) & "',CaseDept='" & SqlText(Trim(txtCaseDepartment.Text)) & "'"
+                    sSQL = sSQL & ",CaseGroup=N'" & SqlText(cboCaseGroup.Text) & "',CaseDept=N'" & SqlText(Trim(txtCaseDepartment.Text)) & "'"
+                    sSQL = sSQL & ",Room=N'" & SqlText(txtLocation1.Text) & "',GuestName=N'" & SqlText(cboRequest.Text) & "',sLocation=N'" & SqlText(Trim(cboChooseDept.Text)) & "',bRoom=0"
                     If cboStatus.Text = "Completed" Then
                         sSQL = sSQL & ",ClosedDate='" & Now().ToString("yyyy-MM-dd HH:mm:ss") & ".000',ClosedBy='" & Common.g_UserID & "'"
 
                     ElseIf cboStatus.Text = "Cancelled" Then
-                        sSQL = sSQL & ",CancelledDate='" & Now().ToString("yyyy-MM-dd HH:mm:ss") & ".000',CancelledBy='" & Common.g_UserID & "',bRoom=0"
+                        sSQL = sSQL & ",CancelledDate='" & Now().ToString("yyyy-MM-dd HH:mm:ss") & ".000',CancelledBy='" & Common.g_UserID & "'"
                     End If
                     sSQL = sSQL & " where ID =" & LogID.Text
                 End If
             End If
             If Not Common.ExecQuery(sSQL, sJobCode) Then
                 Common.DisplayMessage(Me.Name & " Add : " & sSQL, "Err")
+                Exit Sub
             End If
 
             If LogID.Text = "" Then
-                sSQL = "select TOP 1 ID from tbDMLog order by ID desc"
+                sSQL = "select @@IDENTITY"
                 If Common.ExecRS(sSQL, oRs) Then
 
                     If Not oRs.EOF Then

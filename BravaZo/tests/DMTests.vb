@@ -86,6 +86,10 @@ Public Class DMTests
         f.cboStatus.SelectedItem = "Completed" : f.txtFinding.Text = "T10 settled"
         Assert.Equal({$"DM Log ID :{id} Updated."}, CloseDialogs(Sub() Click(f.Button1)))
         Assert.Equal("Completed|T10 settled|T10user|0", Scalar($"select concat(sStatus,'|',IncidentFinding,'|',ClosedBy,'|',sAttachment) from tbDMLog where ID={id}"))
+        Pick(f.lstDM, 1, id) : Raise(f.lstDM, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+        Click(f.RadioButton2) : f.txtLocation1.Text = "T10 Lobby"
+        CloseDialogs(Sub() Click(f.Button1))
+        Assert.Equal("T10 Lobby|0", Scalar($"select concat(Room,'|',bRoom) from tbDMLog where ID={id}"))
         Click(f.Button7)
         Assert.Equal({"DMLogByResults.rpt", sDMPrintResults}, {sReportName, GetParameters(0)})
     End Sub
