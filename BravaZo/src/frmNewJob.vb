@@ -918,6 +918,7 @@ Public Class frmNewJob
 
     Private Sub cboChooseProperty_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboChooseProperty.SelectedIndexChanged
         If cboPropertySelected <> cboChooseProperty.SelectedIndex Then
+            cboPropertySelected = cboChooseProperty.SelectedIndex
             ReloadDept()
         End If
     End Sub

@@ -156,7 +156,8 @@ Public Class JobTests
         iVELRANEXServer = 1
         Dim f As frmNewJob = OpenNewJob()
         f.TabControl1.SelectedIndex = 1
-        f.cboFloor.SelectedItem = "H9TF"
+        f.cboChooseProperty.SelectedItem = "*" : f.cboChooseProperty.SelectedItem = "Hotel"
+        f.cboFloor.SelectedItem = "H9TF" : Assert.Equal("H9TF", f.cboFloor.Text)
         Pick(f.lstLocation, 1, "H9TL1")
         f.cboChooseDept.SelectedIndex = f.cboChooseDept.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString() = "H9TDept")
         f.cboRequest.SelectedItem = "H9T Runner2 93922" : f.txtRequest.Text = typedRequester
