@@ -872,10 +872,9 @@ Module Common
                             ElseIf i = 6 Then
 
                             ElseIf i = 12 Then
-                                ' Field 12 is converted to a date here. A value that cannot be
-                                ' converted raises, which stops the whole fill for the rows that
-                                ' remain.
-                                status = sString
+                                ' Field 12 is converted to a date here; an empty one gives the
+                                ' zero date.
+                                status = If(sString = "", New DateTime(), CDate(sString))
 
 
                                 If Not String.IsNullOrEmpty(sString) And bFieldContainBusyRoom Then
@@ -1194,7 +1193,9 @@ Module Common
         Catch ex As WebException
             ' if getting response error
             Dim response As FtpWebResponse = DirectCast(ex.Response, FtpWebResponse)
-            If response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
+            If response Is Nothing Then
+                DisplayMessage("FtpFolderCreate :" & ex.Message, "Err")
+            ElseIf response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
                 Return False
             Else
                 DisplayMessage("FtpFolderCreate :" & response.StatusDescription, "Err")

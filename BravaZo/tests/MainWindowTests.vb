@@ -49,6 +49,7 @@ Public Class MainWindowTests
         Assert.Equal("9400003,9400002,9400001", Ids(main))
         Assert.Equal("Scheduled", main.ListView1.Items(0).SubItems(2).Text)
         ExecQuery("delete from tbJobMaster where nJobID = 9400002", "")
+        ExecQuery("update tbJobMasterSchedule set dtNextExpire = NULL where nJobID = 9400003", "")
         main.RefreshToolStripMenuItem.PerformClick()
         Assert.Equal("9400003,9400001", Ids(main))
         ExecQuery("delete from tbJobMaster where nJobID = 9400001", "")
