@@ -101,11 +101,11 @@ Public Class HousekeepingTests
         Menu(Function(m) m.InventoryToolStripMenuItem)
         Dim f = Forms.frmConciergeStock
         f.cboJobCode.Text = "H11T Umbrella~~H11T" : f.txtUnitPrice.Text = "2.5"
-        f.txtQty.Text = "10" : f.cboDir.SelectedIndex = 0 : f.Button1.PerformClick()
-        Assert.Equal(15, CInt(Scalar("select CurrentStock from tbConcierge where sJobCode='H11T'")))
+        f.txtQty.Text = "1,000" : f.cboDir.SelectedIndex = 0 : f.Button1.PerformClick()
+        Assert.Equal(1005, CInt(Scalar("select CurrentStock from tbConcierge where sJobCode='H11T'")))
         f.txtQty.Text = "3" : f.cboDir.SelectedIndex = 1 : f.Button1.PerformClick()
-        Assert.Equal(12, CInt(Scalar("select CurrentStock from tbConcierge where sJobCode='H11T'")))
-        Assert.Equal("Stock In 25.0000|Stock Out 7.5000", Scalar("select group_concat(concat(Direction,' ',TotalPrice) order by ID separator '|') from tbConciergeStock where Itemcode='H11T'"))
+        Assert.Equal(1002, CInt(Scalar("select CurrentStock from tbConcierge where sJobCode='H11T'")))
+        Assert.Equal("Stock In 2500.0000|Stock Out 7.5000", Scalar("select group_concat(concat(Direction,' ',TotalPrice) order by ID separator '|') from tbConciergeStock where Itemcode='H11T'"))
         f.Button2.PerformClick()
         Assert.Equal(2, f.lstJob.Items.Cast(Of ListViewItem)().Count(Function(i) i.SubItems(4).Text = "H11T"))
         f.Close() : Clean()
