@@ -260,7 +260,7 @@ Public Class frmLogin
             GetResult = -1
             Common.DisplayMessage("<< " & strReturn, "")
         Catch ex As Exception
-            GetResult = ""
+            GetResult = 0
         End Try
     End Function
 End Class
