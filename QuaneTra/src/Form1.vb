@@ -105,8 +105,8 @@ Public Class Form1
 
             txtAction.Text += "Unzipping BravaZo.zip" + vbCrLf
 
-            bDownloadStatus = True
             System.IO.Compression.ZipFile.ExtractToDirectory(zipPath, extractPath)
+            bDownloadStatus = True
             System.Windows.Forms.Application.DoEvents()
             System.Threading.Thread.Sleep(1500)
 
@@ -144,7 +144,7 @@ Public Class Form1
             objFSO.Close()
             DisplayMessage = True
         Catch ex As Exception
-            DisplayMessage("Common-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
+            If Type <> "Err" Then DisplayMessage("Common-" & System.Reflection.MethodBase.GetCurrentMethod().Name & " :" & ex.Message, "Err")
         End Try
     End Function
 

@@ -46,6 +46,19 @@ Public Class RunprocessTests
     End Sub
 
     <Fact>
+    Public Sub ZipEntryThatCannotBeExtractedLeavesStatusFalse()
+        Dim zip As New MemoryStream
+        Using archive As New ZipArchive(zip, ZipArchiveMode.Create, True)
+            archive.CreateEntry("BravaZo.exe")
+            archive.CreateEntry("BravaZo.exe.config")
+        End Using
+        Dim folder = NewFolder()
+        File.WriteAllText(Path.Combine(folder, "BravaZo.exe.config"), "old config")
+        Assert.False(RunUpdate(New Dictionary(Of String, Byte()) From {{"/uploads/BravaZo.zip", zip.ToArray()}}, folder))
+        Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
     Public Sub MissingZipOnServerLeavesStatusFalse()
         Dim folder = NewFolder()
         File.WriteAllText(Path.Combine(folder, "BravaZo.zip"), "stale")
