@@ -269,7 +269,7 @@ Public Class frmNewJob
                 sPagerInfo = Common.After(itm.SubItems(4).Text, "||").Trim
                 sGuestCode = Common.After(sPagerInfo, ";").Trim
                 sAssignUser = Common.Before(sPagerInfo, ";").Trim
-                If itm.SubItems(2).Text.Substring(0, 2) = "**" Then
+                If itm.SubItems(2).Text.StartsWith("**") Then
                     bPrintSlip = False
                     sRemarks = itm.SubItems(3).Text & " x " & itm.SubItems(2).Text.Substring(2).Replace(vbCrLf, "") & " " & itm.SubItems(5).Text.Replace(vbCrLf, "")
                 Else
@@ -461,7 +461,7 @@ Public Class frmNewJob
                 If Not rs.EOF Then
                     col.Add("*")
                     While Not rs.EOF
-                        If Not String.IsNullOrEmpty(rs.Fields(0).Value) Then
+                        If Not String.IsNullOrEmpty(rs.Fields(0).Value.ToString) Then
                             Dim s As New Dept(rs.Fields(0).Value)
                             col.Add(s)
                         End If

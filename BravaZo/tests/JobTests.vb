@@ -7,7 +7,7 @@ Public Class JobData
         Dispose()
         Run("insert into Room (RoomNo,ExtNo,GuestName,CustomerID,CheckInDate,CheckOutDate,Language,BlockNo,GroupID,Email,VIP) values ('H9T1','H9TE1','Mr Hnine Test','H9TC1','2024-06-01 14:00:00','2024-06-08 12:00:00','EN','1','Room','h9t@example.com','H9TV'),('H9T2','H9TE2','Ms Hnine Test','H9TC2','2024-06-02 14:00:00','2024-06-09 12:00:00','ZH','1','Room',NULL,NULL),('H9T3','H9TE3','Mr Hthree Test','H9TC3','2024-06-03 14:00:00',NULL,'EN','1','Room',NULL,NULL)",
             "insert into tbVIP (VIP,VIPDesc) values ('H9TV','GoldVIP')",
-            "insert into tbPagingGroup (sPagingName,sPagerNo,sCallingNo,sProperty,sDepartment) values ('H9T Runner','H9TP1','93921','Hotel','H9TDept'),('H9T Runner2','H9TP2','93922','Hotel','H9TDept')",
+            "insert into tbPagingGroup (sPagingName,sPagerNo,sCallingNo,sProperty,sDepartment) values ('H9T Runner','H9TP1','93921','Hotel','H9TDept'),('H9T Runner2','H9TP2','93922','Hotel','H9TDept'),('H9T Nodept','H9TP3','93923','Hotel',NULL)",
             "insert into tbJobInput (sJobGroup,JobDetail,sJobCode) values ('009','H9T Towel','9394')",
             "insert into tbEscalationByJobcode (sJobCode,sPath) values ('9394','H9TPath')",
             "insert into tbCallPath values ('H9TPath',0,'000000','235959','H9TP1')",
@@ -32,7 +32,7 @@ Public Class JobData
             "delete from tbJobMasterScheduleLog where sRoomNo='H9T1'", "delete from tbJobSent where sJobcode='9394'",
             "delete from tbJobReminder where sPagingName in ('H9TP1','H9TP2')", "delete from tbGroupPaging where sPagingGroupNo='93921'",
             "delete from tbGCMMessage where userPaged in ('H9TP1','H9TP2','93921')", "delete from Room where RoomNo in ('H9T1','H9T2','H9T3')",
-            "delete from tbPagingGroup where sDepartment='H9TDept'", "delete from tbJobInput where sJobCode in ('9394','9395')",
+            "delete from tbPagingGroup where sDepartment='H9TDept' or sPagerNo='H9TP3'", "delete from tbJobInput where sJobCode in ('9394','9395')",
             "delete from tbEscalationByJobcode where sJobCode='9394'", "delete from tbCallPath where sPath='H9TPath'",
             "delete from tbLocation where LocationID='H9TL1'", "delete from tbJobExpireLocation where sFloor='H9TF'",
             "delete from tbJobExpireByJob where sJobCode in ('9394','9395','9396')", "delete from tbMaterialItem where itemDesc='H9T Bulb'",
@@ -82,10 +82,11 @@ Public Class JobTests
         Return f
     End Function
 
-    Private Shared Sub AddItem(f As frmNewJob, qty As String)
+    Private Shared Sub AddItem(f As frmNewJob, qty As String, Optional detail As String = Nothing)
         f.txtSearch.Text = "H9T Towel" : Raise(f.txtSearch, "OnKeyDown", Enter)
         Pick(f.lstJob, 4, "9394")
         Raise(f.lstJob, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+        If detail IsNot Nothing Then f.txtItemSelected.Text = detail
         f.txtQuantity.Text = qty
         Raise(f.cboIndv, "OnKeyDown", Enter)
         Raise(f.cboIndv, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
@@ -113,7 +114,9 @@ Public Class JobTests
         AddItem(f, "2")
         Assert.Equal(1, f.lstJobItems.Items.Count)
         Assert.Equal("H9T Runner || 93921;H9TP1", f.lstJobItems.Items(0).SubItems(4).Text)
+        AddItem(f, "3", "")
         Send(f)
+        Assert.NotNull(Scalar("select 1 from tbJobMaster where sRoomNo='H9T1' and sRemarks like 'Mr Hnine Test-3 x %'"))
         Dim id As Long = CLng(Scalar("select nJobID from tbJobMaster where sRoomNo='H9T1' and sRemarks like '%2 x H9T Towel%'"))
         Assert.Equal("1|H9TP1|25|93921", Scalar("select concat(nStatus,'|',sAssignToUser,'|',Duration,'|',sMobileNo) from tbJobMaster where nJobID=" & id))
         Assert.Equal(2L, CLng(Scalar("select nQty from tbJobSent where nJobID=" & id)))
