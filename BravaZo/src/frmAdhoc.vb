@@ -254,7 +254,7 @@ Public Class frmAdhoc
                         cboDepartment.Items.Add("*")
                         If rs.EOF = False Then
                             Do While Not rs.EOF
-                                If Not String.IsNullOrEmpty(rs.Fields(0).Value) Then
+                                If Not String.IsNullOrEmpty(rs.Fields(0).Value.ToString) Then
                                     cboDepartment.Items.Add(rs.Fields(0).Value)
                                 End If
 

@@ -77,14 +77,14 @@ Public Class MessagingTests
 
     Public Sub New()
         UseServers()
-        Exec("insert into tbPagingGroup (sPagingName,sPagerNo,sCallingNo,sProperty,sDepartment) values ('T10 Amy','T10Amy','9100101','Hotel','T10D'),('T10 Bob','T10Bob','9100102','Hotel','T10D'),('T10 Cat','T10Cat','9100103','Hotel','T10D')",
+        Exec("insert into tbPagingGroup (sPagingName,sPagerNo,sCallingNo,sProperty,sDepartment) values ('T10 Amy','T10Amy','9100101','Hotel','T10D'),('T10 Bob','T10Bob','9100102','Hotel','T10D'),('T10 Cat','T10Cat','9100103','Hotel','T10D'),('X10 Nodept','X10Nod','9200109','Hotel',NULL)",
              "insert into tbPagingGroupDetail (sGroupName,sCallingNo,sPagerNo) values ('_T10Team','9100101','T10Amy'),('_T10Team','9100102','T10Bob')",
              "insert into tbEmergency (code,sMessage,sProperty,sPageGroup) values ('T10E','T10 fire drill','*','_T10Team')")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         CloseForms()
-        Exec("delete from tbPagingGroup where sPagingName like 'T10 %'", "delete from tbPagingGroupDetail where sCallingNo like '91001%' or sGroupName='_T10Crew'",
+        Exec("delete from tbPagingGroup where sPagingName like 'T10 %' or sPagerNo='X10Nod'", "delete from tbPagingGroupDetail where sCallingNo like '91001%' or sGroupName='_T10Crew'",
              "delete from tbEmergency where code like 'T10%'", "delete from tbGroupPaging where sAddedBy='T10user'", "delete from tbGCMMessage where sAddedBy='T10user'",
              "delete from tbJobInput where sJobCode='T10U'", "delete from tbMobilePhoto where sPath like 'uploads/message/%/t10%'", "delete from tbCallOutMobile where code='T10E'", "delete from tbPagingGroupDivert where sPagerNo='T10Amy'",
              "delete from tbCallPath where sPath='T10P'")
@@ -113,6 +113,8 @@ Public Class MessagingTests
         Assert.Equal(2, f.lstGroupUsers.CheckedItems.Count)
         Click(f.Button10)
         Assert.Equal({"_T10Team", "9100101", "9100102"}, Col(f.lstSelectedUser, 2))
+        f.cboProperty.SelectedItem = "Hotel"
+        Assert.Contains("T10D", f.cboDepartment.Items.Cast(Of Object).Select(Function(o) CStr(o)))
     End Sub
 
     <Fact>
