@@ -790,7 +790,10 @@ Public Class frmDM
             Else
                 Common.DeleteFilesFromFolder("C:\Temp_VELRANEX")
 
+                ' Files already on the server are listed by bare name; only files added from disk
+                ' (full paths) are uploaded.
                 For Each lwItem As ListViewItem In lstviewFile.Items
+                    If Not Path.IsPathRooted(lwItem.SubItems(0).Text) Then Continue For
                     Common.uploadFileViaFTP("ftp://" & Common.sServerIP & "/DMLog/" & LogID.Text, lwItem.SubItems(0).Text, Common.sFTP_Login, Common.sFTP_Password)
                     iCount = iCount + 1
                 Next
