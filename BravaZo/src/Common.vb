@@ -484,7 +484,7 @@ Module Common
                 AddFieldToTable("tbDutyRosterReport", "supervisorOutTime", "[datetime] NULL", "")
                 AddFieldToTable("tbDutyRosterReport", "priority", "[smallint] NULL", "")
                 AddFieldToTable("tbDutyRosterReport", "active", "[tinyint] NULL", "")
-                AddFieldToTable("tbDutyRosterReport", "remark", "[nvarchar] NULL", "")
+                AddFieldToTable("tbDutyRosterReport", "remark", "[nvarchar](255) NULL", "")
             End If
             If TableExists("tbConcierge") = False Then
                 sSQLstring = "CREATE TABLE [dbo].[tbConcierge]([ID] [int] IDENTITY(1,1) NOT NULL,[ConciergeGroup] [nvarchar](20) NULL,[category] [nchar](20) NULL,[sJobCode] [nvarchar](5) NULL,[AptCharge] [smallmoney] NULL,[GuestCharge] [smallmoney] NULL,[CurrentStock] [smallint] NULL,[ReserveStock] [smallint] NULL,[Availability] [smallint] NULL) ON [PRIMARY]"
@@ -1050,7 +1050,7 @@ Module Common
                 If Not rs.EOF Then
                     Do While Not rs.EOF
                         strResult = rs.Fields(0).Value.ToString
-                        sPagerNo = rs.Fields(1).Value.trim
+                        sPagerNo = rs.Fields(1).Value.ToString.Trim
                         sSQLstring = "insert into tbGroupPaging (dtAddedDate, sAddedBy, sPagingGroupNo, sJobType,sRemarks) values ('"
                         sSQLstring = sSQLstring & Now.ToString("yyyy-MM-dd HH:mm:ss") & ".000','user','" & Replace(strResult, "'", "''") & "','"
                         sSQLstring = sSQLstring & "888','" & Replace(sStatus, "'", "''") & "')"
@@ -1625,9 +1625,9 @@ Module Common
         End Try
     End Function
     ''' <summary>
-    ''' Builds ALTER TABLE ... ADD. A defaultValue of "*" adds no DEFAULT clause. A value longer
-    ''' than one character is used as written. An empty or one-character value, "0" included,
-    ''' becomes DEFAULT ' '.
+    ''' Builds ALTER TABLE ... ADD. A defaultValue of "*" or empty adds no DEFAULT clause. A value
+    ''' longer than one character is used as written. A one-character value, "0" included, becomes
+    ''' DEFAULT ' '.
     ''' </summary>
     Function AddFieldToTable(ByVal TableName As String, ByVal FieldName As String, ByVal FieldType As String, ByVal defaultValue As String) As Boolean
         Dim sSQL As String
@@ -1637,7 +1637,7 @@ Module Common
 
             sSQL = "ALTER TABLE " & TableName & " ADD " & FieldName & " " & FieldType
 
-            If Trim(defaultValue) <> "*" Then
+            If Trim(defaultValue) <> "*" And Trim(defaultValue) <> "" Then
                 If Len(Trim(defaultValue)) > 1 Then
                     sSQL = sSQL & " DEFAULT " & defaultValue
                 Else
