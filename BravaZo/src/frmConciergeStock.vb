@@ -151,15 +151,17 @@ Public Class frmConciergeStock
                 txtUnitPrice.Focus()
                 Exit Sub
             End If
+            Dim nQty As Decimal = CDec(Trim(txtQty.Text))
+            Dim nUnitPrice As Decimal = CDec(Trim(txtUnitPrice.Text))
 
             ss = "insert into tbConciergeStock " & _
                 "(sRoomNo,Itemcode,Quantity,UnitPrice,TotalPrice,Direction,sUserId,sRemark) VALUES ("
             ss &= "'" & Replace(Trim(cboRoomNo.Text), "'", "''") & "',"
             ss &= "'" & Replace(After(Trim(cboJobCode.Text), "~~"), "'", "''") & "',"
-            ss &= CDec(Trim(txtQty.Text)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-            ss &= CDec(Trim(txtUnitPrice.Text)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            ss &= nQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            ss &= nUnitPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             ' Total is unit price times quantity, e.g. 2.5 * 4 = 10.
-            ss &= (CDec(Trim(txtUnitPrice.Text)) * CDec(Trim(txtQty.Text))).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            ss &= (nUnitPrice * nQty).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             ss &= "'" & Replace(Trim(cboDir.Text), "'", "''") & "','" & g_UserID & "',"
             ss &= "N'" & Replace(Trim(txtRemark.Text), "'", "''") & "')"
             If Not ExecQuery(ss, rr) Then DisplayMessage(Me.Name & " Add : " & ss, "Err")
@@ -167,7 +169,7 @@ Public Class frmConciergeStock
             ' Uses the same item code as the insert above, so the stock update hits the item just
             ' recorded. A "Stock Out" takes the quantity off, as frmNewJob does for issued items.
             ss = "Update tbConcierge set " & _
-                "CurrentStock = CurrentStock " & If(Trim(cboDir.Text) = "Stock Out", "- ", "+ ") & CDec(Trim(txtQty.Text)).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where sJobCode='" & Replace(After(Trim(cboJobCode.Text), "~~"), "'", "''") & "'"
+                "CurrentStock = CurrentStock " & If(Trim(cboDir.Text) = "Stock Out", "- ", "+ ") & nQty.ToString(System.Globalization.CultureInfo.InvariantCulture) & " where sJobCode='" & Replace(After(Trim(cboJobCode.Text), "~~"), "'", "''") & "'"
             If Not ExecQuery(ss, rr) Then DisplayMessage(Me.Name & " Add : " & ss, "Err")
             DisplayMessage("tbConcierge Update for: " & Trim(After(Trim(cboJobCode.Text), "~~")) & "-" & Trim(txtQty.Text) & "," & Trim(cboDir.Text), "")
 
